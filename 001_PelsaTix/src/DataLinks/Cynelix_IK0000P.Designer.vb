@@ -1,0 +1,130 @@
+Imports ASNA.DataGate.Client
+Imports ASNA.DataGate.Common
+Imports System.IO
+
+
+Namespace DataLinks
+<Serializable(), System.ComponentModel.ToolboxItem(False)>
+Public Class Cynelix_IK0000P
+   Inherits AdgDataSet
+
+   Public Shared ReadOnly xmlStr As String = _
+   "<?xml version=""1.0"" encoding=""utf-16""?>" & vbCrLf & _
+   "<xs:schema id=""GenericDataLinkDataSet"" targetNamespace=""http://www.tempuri.org/ibfil%2FIK0000P.xsd"" xmlns:mstns=""http://www.tempuri.org/ibfil%2FIK0000P.xsd"" xmlns=""http://www.tempuri.org/ibfil%2FIK0000P.xsd"" xmlns:xs=""http://www.w3.org/2001/XMLSchema"" xmlns:msdata=""urn:schemas-microsoft-com:xml-msdata"" xmlns:msprop=""urn:schemas-microsoft-com:xml-msprop"" attributeFormDefault=""qualified"" elementFormDefault=""qualified"">" & vbCrLf & _
+   "  <xs:element name=""GenericDataLinkDataSet"" msdata:IsDataSet=""true"" msdata:UseCurrentLocale=""true"" msprop:cFormats=""1"">" & vbCrLf & _
+   "    <xs:complexType>" & vbCrLf & _
+   "      <xs:choice minOccurs=""0"" maxOccurs=""unbounded"">" & vbCrLf & _
+   "        <xs:element name=""IK0000P1"" msprop:formatID=""OhRdr3L1NStFb6+1fMfXCOL+ty0="" msprop:iFormat=""0"" msprop:key=""&lt;?xml version=&quot;1.0&quot; encoding=&quot;utf-16&quot;?&gt;&#xD;&#xA;&lt;xs:schema id=&quot;IK0000P1_key&quot; xmlns=&quot;&quot; xmlns:xs=&quot;http://www.w3.org/2001/XMLSchema&quot; xmlns:msdata=&quot;urn:schemas-microsoft-com:xml-msdata&quot; xmlns:msprop=&quot;urn:schemas-microsoft-com:xml-msprop&quot;&gt;&#xD;&#xA;  &lt;xs:element name=&quot;IK0000P1_key&quot; msdata:IsDataSet=&quot;true&quot; msdata:UseCurrentLocale=&quot;true&quot;&gt;&#xD;&#xA;    &lt;xs:complexType&gt;&#xD;&#xA;      &lt;xs:choice minOccurs=&quot;0&quot; maxOccurs=&quot;unbounded&quot;&gt;&#xD;&#xA;        &lt;xs:element name=&quot;IK0000P1_key&quot; msprop:formatID=&quot;OhRdr3L1NStFb6+1fMfXCOL+ty0=&quot; msprop:iFormat=&quot;0&quot; msprop:format=&quot;IK0000P1&quot;&gt;&#xD;&#xA;          &lt;xs:complexType&gt;&#xD;&#xA;            &lt;xs:sequence&gt;&#xD;&#xA;              &lt;xs:element name=&quot;IKKJOR&quot; msprop:dgtype=&quot;Zoned&quot; msprop:direction=&quot;6&quot; msprop:fieldType=&quot;Zoned&quot; msprop:scale=&quot;0&quot; msprop:precision=&quot;4&quot; type=&quot;xs:decimal&quot; default=&quot;0&quot; /&gt;&#xD;&#xA;            &lt;/xs:sequence&gt;&#xD;&#xA;          &lt;/xs:complexType&gt;&#xD;&#xA;        &lt;/xs:element&gt;&#xD;&#xA;      &lt;/xs:choice&gt;&#xD;&#xA;    &lt;/xs:complexType&gt;&#xD;&#xA;  &lt;/xs:element&gt;&#xD;&#xA;&lt;/xs:schema&gt;"" msprop:format=""IK0000P1"">" & vbCrLf & _
+   "          <xs:complexType>" & vbCrLf & _
+   "            <xs:sequence>" & vbCrLf & _
+   "              <xs:element name=""IKKJOR"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""4"" type=""xs:decimal"" default=""0"" />" & vbCrLf & _
+   "              <xs:element name=""IKKJOH"" msprop:length=""31"" msprop:fieldType=""Char"" msprop:direction=""6"" default=""                               "">" & vbCrLf & _
+   "                <xs:simpleType>" & vbCrLf & _
+   "                  <xs:restriction base=""xs:string"">" & vbCrLf & _
+   "                    <xs:maxLength value=""31"" />" & vbCrLf & _
+   "                  </xs:restriction>" & vbCrLf & _
+   "                </xs:simpleType>" & vbCrLf & _
+   "              </xs:element>" & vbCrLf & _
+   "            </xs:sequence>" & vbCrLf & _
+   "          </xs:complexType>" & vbCrLf & _
+   "        </xs:element>" & vbCrLf & _
+   "      </xs:choice>" & vbCrLf & _
+   "    </xs:complexType>" & vbCrLf & _
+   "  </xs:element>" & vbCrLf & _
+   "</xs:schema>"
+
+   Public Sub New()
+      MyBase.New("Cynelix_IK0000P")
+   End Sub
+
+   Protected Sub New(ByVal e As System.Runtime.Serialization.SerializationInfo, ByVal i As System.Runtime.Serialization.StreamingContext)
+      MyBase.New(e, i)
+   End Sub
+
+   Public Overrides Sub InitializeFormats()
+      RecordFormat = New IK0000P1(Me.Tables("IK0000P1"), Me)
+   End Sub
+
+   Public Overrides Sub Initialize()
+      Dim sr As New System.IO.StringReader(xmlStr)
+      Me.ReadXmlSchema(sr)
+      InitializeFormats()
+   End Sub
+
+   Public RecordFormat As IK0000P1
+
+   <Serializable()> _
+   Public Class IK0000P1
+      Inherits AdgTable
+      Public Sub New(ByVal e As System.Data.DataTable, ByVal i As AdgDataSet)
+         MyBase.New(e, i)
+      End Sub
+      <FieldType(DataTypes.Zoned), FixedDecimal(4, 0), Direction(6)> _
+      Public Property IKKJOR() As Decimal
+         Get
+            Return DirectCast(Me.Row(0), Decimal)
+         End Get
+         Set(ByVal value As Decimal)
+            MyBase.Row(0) = value
+         End Set
+      End Property
+      <FieldType(DataTypes.Char), VectorLength(31), Direction(6)> _
+      Public Property IKKJOH() As String
+         Get
+            Return DirectCast(Me.Row(1), String)
+         End Get
+         Set(ByVal value As String)
+            MyBase.Row(1) = value
+         End Set
+      End Property
+
+
+      <Serializable()> Public Class Key
+         Inherits AdgKeyTable
+
+         Public Sub New()
+            MyBase.new(keyFormat)
+         End Sub
+
+         Shared Sub New()
+            Dim ds As New DataSet("IK0000P1_key")
+            ds.ReadXmlSchema(New StringReader( _
+            "<?xml version=""1.0"" encoding=""utf-16""?>" & vbCrLf & _
+            "<xs:schema id=""IK0000P1_key"" xmlns="""" xmlns:xs=""http://www.w3.org/2001/XMLSchema"" xmlns:msdata=""urn:schemas-microsoft-com:xml-msdata"" xmlns:msprop=""urn:schemas-microsoft-com:xml-msprop"">" & vbCrLf & _
+            "  <xs:element name=""IK0000P1_key"" msdata:IsDataSet=""true"" msdata:UseCurrentLocale=""true"">" & vbCrLf & _
+            "    <xs:complexType>" & vbCrLf & _
+            "      <xs:choice minOccurs=""0"" maxOccurs=""unbounded"">" & vbCrLf & _
+            "        <xs:element name=""IK0000P1_key"" msprop:formatID=""OhRdr3L1NStFb6+1fMfXCOL+ty0="" msprop:iFormat=""0"" msprop:format=""IK0000P1"">" & vbCrLf & _
+            "          <xs:complexType>" & vbCrLf & _
+            "            <xs:sequence>" & vbCrLf & _
+            "              <xs:element name=""IKKJOR"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""4"" type=""xs:decimal"" default=""0"" />" & vbCrLf & _
+            "            </xs:sequence>" & vbCrLf & _
+            "          </xs:complexType>" & vbCrLf & _
+            "        </xs:element>" & vbCrLf & _
+            "      </xs:choice>" & vbCrLf & _
+            "    </xs:complexType>" & vbCrLf & _
+            "  </xs:element>" & vbCrLf & _
+            "</xs:schema>"))
+            keyFormat = ds.Tables(0)
+         End Sub
+         Private Shared keyFormat As DataTable
+
+         <FieldType(DataTypes.Zoned), FixedDecimal(4, 0), Direction(6)> _
+         Public Property IKKJOR() As [Decimal]
+            Get
+               Return DirectCast(Row(0), [Decimal])
+            End Get
+            Set(ByVal value As [Decimal])
+               Row(0) = value
+            End Set
+         End Property
+
+      End Class
+
+
+   End Class
+
+
+End Class
+
+End Namespace

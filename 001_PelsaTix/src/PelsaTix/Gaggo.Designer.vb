@@ -1,0 +1,349 @@
+Namespace PelsaTix
+Partial Class Gaggo
+	Inherits System.Windows.Forms.Form
+
+  Private WithEvents timer1 As Timer
+  Private WithEvents btnAdd As Button
+  Private WithEvents btnDelete As Button
+  Private WithEvents btnChange As Button
+  Private WithEvents txtwNumer As TextBox
+  Private WithEvents txtwLysing As TextBox
+  Private WithEvents label1 As Label
+  Private WithEvents LblPonr As Label
+  Private WithEvents toolStripMnyEyda As ToolStripMenuItem
+  Private WithEvents Msg As Label
+  Private WithEvents label6 As Label
+  Private WithEvents PopupMenu As ContextMenuStrip
+  Private WithEvents toolStripMnuBreyta As ToolStripMenuItem
+  Private WithEvents toolStripMnuNy As ToolStripMenuItem
+  Private WithEvents tbxNumer As TextBox
+  Private WithEvents wRRN1 As DataGridViewTextBoxColumn
+  Private WithEvents groupbox1 As GroupBox
+  Private WithEvents wLysing As DataGridViewTextBoxColumn
+  Private WithEvents wNumer As DataGridViewTextBoxColumn
+  Private WithEvents btnExit As Button
+  Private WithEvents dataGridView As DataGridView
+  Private WithEvents label2 As Label
+  Private components As System.ComponentModel.IContainer
+
+  Private Sub InitializeComponent()
+    Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Gaggo))
+    Dim DataGridViewCellStyle2 As DataGridViewCellStyle = New DataGridViewCellStyle()
+    Dim DataGridViewCellStyle3 As DataGridViewCellStyle = New DataGridViewCellStyle()
+    Dim DataGridViewCellStyle4 As DataGridViewCellStyle = New DataGridViewCellStyle()
+    Me.components = New System.ComponentModel.Container()
+    Me.timer1 = New System.Windows.Forms.Timer(Me.components)
+    Me.btnAdd = New System.Windows.Forms.Button()
+    Me.btnDelete = New System.Windows.Forms.Button()
+    Me.btnChange = New System.Windows.Forms.Button()
+    Me.txtwNumer = New System.Windows.Forms.TextBox()
+    Me.txtwLysing = New System.Windows.Forms.TextBox()
+    Me.label1 = New System.Windows.Forms.Label()
+    Me.LblPonr = New System.Windows.Forms.Label()
+    Me.toolStripMnyEyda = New System.Windows.Forms.ToolStripMenuItem()
+    Me.Msg = New System.Windows.Forms.Label()
+    Me.label6 = New System.Windows.Forms.Label()
+    Me.PopupMenu = New System.Windows.Forms.ContextMenuStrip(Me.components)
+    Me.toolStripMnuBreyta = New System.Windows.Forms.ToolStripMenuItem()
+    Me.toolStripMnuNy = New System.Windows.Forms.ToolStripMenuItem()
+    Me.tbxNumer = New System.Windows.Forms.TextBox()
+    Me.wRRN1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+    Me.groupbox1 = New System.Windows.Forms.GroupBox()
+    Me.wLysing = New System.Windows.Forms.DataGridViewTextBoxColumn()
+    Me.wNumer = New System.Windows.Forms.DataGridViewTextBoxColumn()
+    Me.btnExit = New System.Windows.Forms.Button()
+    Me.dataGridView = New System.Windows.Forms.DataGridView()
+    Me.label2 = New System.Windows.Forms.Label()
+    Me.PopupMenu.SuspendLayout()
+    Me.groupbox1.SuspendLayout()
+    CType(Me.dataGridView, System.ComponentModel.ISupportInitialize).BeginInit()
+    Me.SuspendLayout()
+    '
+    'timer1
+    '
+    '
+    'btnAdd
+    '
+    Me.btnAdd.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+    Me.btnAdd.Image = CType(resources.GetObject("btnAdd.Image"), System.Drawing.Image)
+    Me.btnAdd.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+    Me.btnAdd.Location = New System.Drawing.Point(241, 31)
+    Me.btnAdd.Name = "btnAdd"
+    Me.btnAdd.Size = New System.Drawing.Size(74, 24)
+    Me.btnAdd.TabIndex = 4
+    Me.btnAdd.Text = "Stofna"
+    Me.btnAdd.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+    Me.btnAdd.Visible = False
+    '
+    'btnDelete
+    '
+    Me.btnDelete.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+    Me.btnDelete.Image = CType(resources.GetObject("btnDelete.Image"), System.Drawing.Image)
+    Me.btnDelete.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+    Me.btnDelete.Location = New System.Drawing.Point(246, 31)
+    Me.btnDelete.Name = "btnDelete"
+    Me.btnDelete.Size = New System.Drawing.Size(72, 24)
+    Me.btnDelete.TabIndex = 6
+    Me.btnDelete.Text = "Eyða"
+    Me.btnDelete.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+    Me.btnDelete.Visible = False
+    '
+    'btnChange
+    '
+    Me.btnChange.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+    Me.btnChange.Image = CType(resources.GetObject("btnChange.Image"), System.Drawing.Image)
+    Me.btnChange.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+    Me.btnChange.Location = New System.Drawing.Point(241, 31)
+    Me.btnChange.Name = "btnChange"
+    Me.btnChange.Size = New System.Drawing.Size(72, 24)
+    Me.btnChange.TabIndex = 5
+    Me.btnChange.Text = "&Breyta"
+    Me.btnChange.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+    Me.btnChange.Visible = False
+    '
+    'txtwNumer
+    '
+    Me.txtwNumer.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+    Me.txtwNumer.Location = New System.Drawing.Point(8, 34)
+    Me.txtwNumer.MaxLength = 3
+    Me.txtwNumer.Name = "txtwNumer"
+    Me.txtwNumer.Size = New System.Drawing.Size(42, 20)
+    Me.txtwNumer.TabIndex = 2
+    '
+    'txtwLysing
+    '
+    Me.txtwLysing.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+    Me.txtwLysing.Location = New System.Drawing.Point(68, 34)
+    Me.txtwLysing.MaxLength = 21
+    Me.txtwLysing.Name = "txtwLysing"
+    Me.txtwLysing.Size = New System.Drawing.Size(164, 20)
+    Me.txtwLysing.TabIndex = 3
+    '
+    'label1
+    '
+    Me.label1.AutoSize = True
+    Me.label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+    Me.label1.Location = New System.Drawing.Point(66, 17)
+    Me.label1.Name = "label1"
+    Me.label1.Size = New System.Drawing.Size(64, 13)
+    Me.label1.TabIndex = 15
+    Me.label1.Text = "Nafn hverfis"
+    Me.label1.TextAlign = System.Drawing.ContentAlignment.TopRight
+    '
+    'LblPonr
+    '
+    Me.LblPonr.AutoSize = True
+    Me.LblPonr.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+    Me.LblPonr.Location = New System.Drawing.Point(6, 17)
+    Me.LblPonr.Name = "LblPonr"
+    Me.LblPonr.Size = New System.Drawing.Size(38, 13)
+    Me.LblPonr.TabIndex = 8
+    Me.LblPonr.Text = "Númer"
+    Me.LblPonr.TextAlign = System.Drawing.ContentAlignment.TopRight
+    '
+    'toolStripMnyEyda
+    '
+    Me.toolStripMnyEyda.Name = "toolStripMnyEyda"
+    Me.toolStripMnyEyda.Size = New System.Drawing.Size(143, 22)
+    Me.toolStripMnyEyda.Text = "Eyða færslu"
+    '
+    'Msg
+    '
+    Me.Msg.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
+                Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+    Me.Msg.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+    Me.Msg.ForeColor = System.Drawing.Color.MidnightBlue
+    Me.Msg.Location = New System.Drawing.Point(21, 399)
+    Me.Msg.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+    Me.Msg.Name = "Msg"
+    Me.Msg.Size = New System.Drawing.Size(218, 20)
+    Me.Msg.TabIndex = 38
+    Me.Msg.Text = "Hægri smella á valda línu = Valmynd"
+    Me.Msg.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+    '
+    'label6
+    '
+    Me.label6.AutoSize = True
+    Me.label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+    Me.label6.Location = New System.Drawing.Point(21, 33)
+    Me.label6.Name = "label6"
+    Me.label6.Size = New System.Drawing.Size(102, 13)
+    Me.label6.TabIndex = 32
+    Me.label6.Text = "&Slá inn hverfisnúmer"
+    '
+    'PopupMenu
+    '
+    Me.PopupMenu.ImageScalingSize = New System.Drawing.Size(28, 28)
+    Me.PopupMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.toolStripMnuBreyta, Me.toolStripMnuNy, Me.toolStripMnyEyda})
+    Me.PopupMenu.Name = "MnuPonr"
+    Me.PopupMenu.Size = New System.Drawing.Size(144, 70)
+    Me.PopupMenu.Text = "Viðhald"
+    '
+    'toolStripMnuBreyta
+    '
+    Me.toolStripMnuBreyta.Name = "toolStripMnuBreyta"
+    Me.toolStripMnuBreyta.Size = New System.Drawing.Size(143, 22)
+    Me.toolStripMnuBreyta.Text = "Breyta færslu"
+    '
+    'toolStripMnuNy
+    '
+    Me.toolStripMnuNy.Name = "toolStripMnuNy"
+    Me.toolStripMnuNy.Size = New System.Drawing.Size(143, 22)
+    Me.toolStripMnuNy.Text = "Ný færsla"
+    '
+    'tbxNumer
+    '
+    Me.tbxNumer.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+    Me.tbxNumer.Location = New System.Drawing.Point(129, 30)
+    Me.tbxNumer.MaxLength = 3
+    Me.tbxNumer.Name = "tbxNumer"
+    Me.tbxNumer.Size = New System.Drawing.Size(55, 20)
+    Me.tbxNumer.TabIndex = 33
+    '
+    'wRRN1
+    '
+    Me.wRRN1.DataPropertyName = "mRRN1"
+    Me.wRRN1.FillWeight = 70.0!
+    Me.wRRN1.HeaderText = "RRN1"
+    Me.wRRN1.MinimumWidth = 9
+    Me.wRRN1.Name = "wRRN1"
+    Me.wRRN1.ReadOnly = True
+    Me.wRRN1.Visible = False
+    Me.wRRN1.Width = 70
+    '
+    'groupbox1
+    '
+    Me.groupbox1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
+                Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+    Me.groupbox1.Controls.Add(Me.btnAdd)
+    Me.groupbox1.Controls.Add(Me.btnDelete)
+    Me.groupbox1.Controls.Add(Me.btnChange)
+    Me.groupbox1.Controls.Add(Me.txtwNumer)
+    Me.groupbox1.Controls.Add(Me.txtwLysing)
+    Me.groupbox1.Controls.Add(Me.label1)
+    Me.groupbox1.Controls.Add(Me.LblPonr)
+    Me.groupbox1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+    Me.groupbox1.Location = New System.Drawing.Point(21, 323)
+    Me.groupbox1.Name = "groupbox1"
+    Me.groupbox1.Size = New System.Drawing.Size(325, 63)
+    Me.groupbox1.TabIndex = 36
+    Me.groupbox1.TabStop = False
+    Me.groupbox1.Text = "Ákveðið hverfi"
+    Me.groupbox1.Visible = False
+    '
+    'wLysing
+    '
+    Me.wLysing.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
+    Me.wLysing.DataPropertyName = "mLysing"
+    DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+    Me.wLysing.DefaultCellStyle = DataGridViewCellStyle2
+    Me.wLysing.FillWeight = 250.0!
+    Me.wLysing.HeaderText = "Nafn hverfis"
+    Me.wLysing.MaxInputLength = 31
+    Me.wLysing.MinimumWidth = 9
+    Me.wLysing.Name = "wLysing"
+    Me.wLysing.ReadOnly = True
+    Me.wLysing.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+    '
+    'wNumer
+    '
+    Me.wNumer.DataPropertyName = "mNumer"
+    DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+    Me.wNumer.DefaultCellStyle = DataGridViewCellStyle3
+    Me.wNumer.FillWeight = 70.0!
+    Me.wNumer.HeaderText = "Númer"
+    Me.wNumer.MaxInputLength = 4
+    Me.wNumer.MinimumWidth = 9
+    Me.wNumer.Name = "wNumer"
+    Me.wNumer.ReadOnly = True
+    Me.wNumer.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+    Me.wNumer.Width = 70
+    '
+    'btnExit
+    '
+    Me.btnExit.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+    Me.btnExit.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+    Me.btnExit.Image = CType(resources.GetObject("btnExit.Image"), System.Drawing.Image)
+    Me.btnExit.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+    Me.btnExit.Location = New System.Drawing.Point(272, 397)
+    Me.btnExit.Name = "btnExit"
+    Me.btnExit.Size = New System.Drawing.Size(74, 24)
+    Me.btnExit.TabIndex = 35
+    Me.btnExit.Text = "&Hætta"
+    Me.btnExit.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+    '
+    'dataGridView
+    '
+    Me.dataGridView.AllowUserToAddRows = False
+    Me.dataGridView.AllowUserToDeleteRows = False
+    Me.dataGridView.AllowUserToResizeColumns = False
+    Me.dataGridView.AllowUserToResizeRows = False
+    Me.dataGridView.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+                Or System.Windows.Forms.AnchorStyles.Left) _
+                Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+    Me.dataGridView.BackgroundColor = System.Drawing.SystemColors.ButtonFace
+    DataGridViewCellStyle4.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+    DataGridViewCellStyle4.BackColor = System.Drawing.SystemColors.Control
+    DataGridViewCellStyle4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.142858!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+    DataGridViewCellStyle4.ForeColor = System.Drawing.SystemColors.WindowText
+    DataGridViewCellStyle4.SelectionBackColor = System.Drawing.SystemColors.Control
+    DataGridViewCellStyle4.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+    DataGridViewCellStyle4.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+    Me.dataGridView.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle4
+    Me.dataGridView.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+    Me.dataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.wNumer, Me.wLysing, Me.wRRN1})
+    Me.dataGridView.ContextMenuStrip = Me.PopupMenu
+    Me.dataGridView.Location = New System.Drawing.Point(21, 55)
+    Me.dataGridView.Margin = New System.Windows.Forms.Padding(2)
+    Me.dataGridView.Name = "dataGridView"
+    Me.dataGridView.ReadOnly = True
+    Me.dataGridView.RowHeadersVisible = False
+    Me.dataGridView.RowHeadersWidth = 72
+    Me.dataGridView.RowTemplate.Height = 24
+    Me.dataGridView.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+    Me.dataGridView.Size = New System.Drawing.Size(325, 262)
+    Me.dataGridView.TabIndex = 34
+    '
+    'label2
+    '
+    Me.label2.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+    Me.label2.AutoSize = True
+    Me.label2.Font = New System.Drawing.Font("Arial", 16.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+    Me.label2.ForeColor = System.Drawing.Color.MidnightBlue
+    Me.label2.Location = New System.Drawing.Point(198, 6)
+    Me.label2.Margin = New System.Windows.Forms.Padding(2, 0, 2, 0)
+    Me.label2.Name = "label2"
+    Me.label2.Size = New System.Drawing.Size(189, 26)
+    Me.label2.TabIndex = 37
+    Me.label2.Text = "Gagnfræðaskólar"
+    '
+    'Gaggo
+    '
+    Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+    Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+    Me.ClientSize = New System.Drawing.Size(393, 435)
+    Me.Controls.Add(Me.Msg)
+    Me.Controls.Add(Me.label6)
+    Me.Controls.Add(Me.tbxNumer)
+    Me.Controls.Add(Me.groupbox1)
+    Me.Controls.Add(Me.btnExit)
+    Me.Controls.Add(Me.dataGridView)
+    Me.Controls.Add(Me.label2)
+    Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+    Me.Name = "Gaggo"
+    Me.Text = "Gagnfræðaskólar"
+    Me.PopupMenu.ResumeLayout(False)
+    Me.groupbox1.ResumeLayout(False)
+    Me.groupbox1.PerformLayout()
+    CType(Me.dataGridView, System.ComponentModel.ISupportInitialize).EndInit()
+    Me.ResumeLayout(False)
+    Me.PerformLayout()
+
+  End Sub
+
+  Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+    If disposing AndAlso components IsNot Nothing Then components.Dispose()
+    MyBase.Dispose(disposing)
+  End Sub
+End Class
+End Namespace

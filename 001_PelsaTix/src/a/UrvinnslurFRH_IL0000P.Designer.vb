@@ -1,0 +1,94 @@
+Imports System
+Imports System.Data
+Imports System.IO
+Imports System.Runtime.Serialization
+Imports ASNA.DataGate.Client
+Imports ASNA.DataGate.Common
+
+Namespace a
+
+  <Serializable(), System.ComponentModel.ToolboxItem(False)> _
+  Public Class UrvinnslurFRH_IL0000P
+      Inherits AdgDataSet
+
+      Public Sub New()
+          MyBase.New("UrvinnslurFRH_IL0000P")
+      End Sub
+
+      Protected Sub New(ByVal info As SerializationInfo, ByVal context As StreamingContext)
+          MyBase.New(info, context)
+      End Sub
+
+      Public Overrides Sub InitializeFormats()
+          Me.FormatIL0000P1 = New IL0000P1(Me.Tables("IL0000P1"), Me)
+      End Sub
+
+      Public Overrides Sub Initialize()
+          Me.ReadXmlSchema(New StringReader(xmlStr))
+          InitializeFormats()
+      End Sub
+
+      Public FormatIL0000P1 As IL0000P1
+
+#Region "Table Class"
+      <Serializable()> _
+      Public Class IL0000P1
+          Inherits ASNA.DataGate.Client.AdgTable
+          Public Sub New(ByVal table As DataTable, ByVal ds As AdgDataSet)
+              MyBase.New(table, ds)
+          End Sub
+
+          <FixedDecimal(4, 0), FieldType(DataTypes.Zoned), Direction(6)> _
+          Public Property ILHVER() As Decimal
+              Get
+                  Return DirectCast(Me.Row(0), Decimal)
+              End Get
+              Set(ByVal Value As Decimal)
+                  Me.Row(0) = Value
+              End Set
+          End Property
+
+          <FieldType(DataTypes.Char), Direction(6), VectorLength(31)> _
+          Public Property ILHVEH() As String
+              Get
+                  Return DirectCast(Me.Row(1), String)
+              End Get
+              Set(ByVal Value As String)
+                  Me.Row(1) = Value
+              End Set
+          End Property
+
+#Region "KeyTable Class"
+          <Serializable()> _
+          Public Class Key
+              Inherits AdgKeyTable
+              Public Sub New()
+                  MyBase.New(keyFormat)
+              End Sub
+
+              Private Shared keyFormat As DataTable
+
+              Shared Sub New()
+                  Dim ds As DataSet = New DataSet("IL0000P1_key")
+                  ds.ReadXmlSchema(New StringReader("<?xml version=""1.0"" encoding=""utf-16""?>" & vbCrLf & "<xs:schema id=""IL0000P1_key"" xmlns="""" xmlns:xs=""http://www.w3.org/2001/XMLSchema"" xmlns:msdata=""urn:schemas-microsoft-com:xml-msdata"" xmlns:msprop=""urn:schemas-microsoft-com:xml-msprop"">" & vbCrLf & "  <xs:element name=""IL0000P1_key"" msdata:IsDataSet=""true"" msdata:UseCurrentLocale=""true"">" & vbCrLf & "    <xs:complexType>" & vbCrLf & "      <xs:choice minOccurs=""0"" maxOccurs=""unbounded"">" & vbCrLf & "        <xs:element name=""IL0000P1_key"" msprop:formatID=""m9ML/x13D0iQ8dnpR0oJu7Zuras="" msprop:iFormat=""0"" msprop:format=""IL0000P1"">" & vbCrLf & "          <xs:complexType>" & vbCrLf & "            <xs:sequence>" & vbCrLf & "              <xs:element name=""ILHVER"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""4"" type=""xs:decimal"" default=""0"" />" & vbCrLf & "            </xs:sequence>" & vbCrLf & "          </xs:complexType>" & vbCrLf & "        </xs:element>" & vbCrLf & "      </xs:choice>" & vbCrLf & "    </xs:complexType>" & vbCrLf & "  </xs:element>" & vbCrLf & "</xs:schema>"))
+                  keyFormat = ds.Tables(0)
+              End Sub
+
+              <FixedDecimal(4, 0), FieldType(DataTypes.Zoned), Direction(6)> _
+              Public Property ILHVER() As Decimal
+                  Get
+                      Return DirectCast(Me.Row(0), Decimal)
+                  End Get
+                  Set(ByVal value As Decimal)
+                      Me.Row(0) = value
+                  End Set
+              End Property
+
+          End Class
+#End Region
+      End Class
+#End Region
+
+      Public Shared ReadOnly xmlStr As String = "<?xml version=""1.0"" encoding=""utf-16""?>" & vbCrLf & "<xs:schema id=""GenericDataLinkDataSet"" targetNamespace=""http://www.tempuri.org/ibfil%2FIL0000P.xsd"" xmlns:mstns=""http://www.tempuri.org/ibfil%2FIL0000P.xsd"" xmlns=""http://www.tempuri.org/ibfil%2FIL0000P.xsd"" xmlns:xs=""http://www.w3.org/2001/XMLSchema"" xmlns:msdata=""urn:schemas-microsoft-com:xml-msdata"" xmlns:msprop=""urn:schemas-microsoft-com:xml-msprop"" attributeFormDefault=""qualified"" elementFormDefault=""qualified"">" & vbCrLf & "  <xs:element name=""GenericDataLinkDataSet"" msdata:IsDataSet=""true"" msdata:UseCurrentLocale=""true"" msprop:cFormats=""1"">" & vbCrLf & "    <xs:complexType>" & vbCrLf & "      <xs:choice minOccurs=""0"" maxOccurs=""unbounded"">" & vbCrLf & "        <xs:element name=""IL0000P1"" msprop:formatID=""m9ML/x13D0iQ8dnpR0oJu7Zuras="" msprop:iFormat=""0"" msprop:key=""&lt;?xml version=&quot;1.0&quot; encoding=&quot;utf-16&quot;?&gt;&#xD;&#xA;&lt;xs:schema id=&quot;IL0000P1_key&quot; xmlns=&quot;&quot; xmlns:xs=&quot;http://www.w3.org/2001/XMLSchema&quot; xmlns:msdata=&quot;urn:schemas-microsoft-com:xml-msdata&quot; xmlns:msprop=&quot;urn:schemas-microsoft-com:xml-msprop&quot;&gt;&#xD;&#xA;  &lt;xs:element name=&quot;IL0000P1_key&quot; msdata:IsDataSet=&quot;true&quot; msdata:UseCurrentLocale=&quot;true&quot;&gt;&#xD;&#xA;    &lt;xs:complexType&gt;&#xD;&#xA;      &lt;xs:choice minOccurs=&quot;0&quot; maxOccurs=&quot;unbounded&quot;&gt;&#xD;&#xA;        &lt;xs:element name=&quot;IL0000P1_key&quot; msprop:formatID=&quot;m9ML/x13D0iQ8dnpR0oJu7Zuras=&quot; msprop:iFormat=&quot;0&quot; msprop:format=&quot;IL0000P1&quot;&gt;&#xD;&#xA;          &lt;xs:complexType&gt;&#xD;&#xA;            &lt;xs:sequence&gt;&#xD;&#xA;              &lt;xs:element name=&quot;ILHVER&quot; msprop:dgtype=&quot;Zoned&quot; msprop:direction=&quot;6&quot; msprop:fieldType=&quot;Zoned&quot; msprop:scale=&quot;0&quot; msprop:precision=&quot;4&quot; type=&quot;xs:decimal&quot; default=&quot;0&quot; /&gt;&#xD;&#xA;            &lt;/xs:sequence&gt;&#xD;&#xA;          &lt;/xs:complexType&gt;&#xD;&#xA;        &lt;/xs:element&gt;&#xD;&#xA;      &lt;/xs:choice&gt;&#xD;&#xA;    &lt;/xs:complexType&gt;&#xD;&#xA;  &lt;/xs:element&gt;&#xD;&#xA;&lt;/xs:schema&gt;"" msprop:format=""IL0000P1"">" & vbCrLf & "          <xs:complexType>" & vbCrLf & "            <xs:sequence>" & vbCrLf & "              <xs:element name=""ILHVER"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""4"" type=""xs:decimal"" default=""0"" />" & vbCrLf & "              <xs:element name=""ILHVEH"" msprop:length=""31"" msprop:fieldType=""Char"" msprop:direction=""6"" default=""                               "">" & vbCrLf & "                <xs:simpleType>" & vbCrLf & "                  <xs:restriction base=""xs:string"">" & vbCrLf & "                    <xs:maxLength value=""31"" />" & vbCrLf & "                  </xs:restriction>" & vbCrLf & "                </xs:simpleType>" & vbCrLf & "              </xs:element>" & vbCrLf & "            </xs:sequence>" & vbCrLf & "          </xs:complexType>" & vbCrLf & "        </xs:element>" & vbCrLf & "      </xs:choice>" & vbCrLf & "    </xs:complexType>" & vbCrLf & "  </xs:element>" & vbCrLf & "</xs:schema>"
+  End Class
+End Namespace

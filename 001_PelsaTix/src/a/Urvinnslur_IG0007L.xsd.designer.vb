@@ -1,0 +1,368 @@
+Option Strict On
+Option Explicit On
+
+Imports System.Data
+Imports System.Runtime.Serialization
+
+Imports ASNA.DataGate.Client
+Imports ASNA.DataGate.Common
+
+Namespace a
+<Serializable()> _
+<System.ComponentModel.ToolboxItem(False)>
+Public Class Urvinnslur_IG0007L
+    Inherits ASNA.DataGate.Client.AdgDataSet
+    Public Shared ReadOnly xmlStr As String = "<?xml version=""1.0"" encoding=""utf-16""?>" & vbCrLf &
+        "<xs:schema id=""GenericDataLinkDataSet"" targetNamespace=""http://www.tempuri.org/IBFIL%2FIG0007L.xsd"" xmlns:mstns=""http://www.tempuri.org/IBFIL%2FIG0007L.xsd"" xmlns=""http://www.tempuri.org/IBFIL%2FIG0007L.xsd"" xmlns:xs=""http://www.w3.org/2001/XMLSchema"" xmlns:msdata=""urn:schemas-microsoft-com:xml-msdata"" xmlns:msprop=""urn:schemas-microsoft-com:xml-msprop"" attributeFormDefault=""qualified"" elementFormDefault=""qualified"">" & vbCrLf &
+        "  <xs:element name=""GenericDataLinkDataSet"" msdata:IsDataSet=""true"" msdata:UseCurrentLocale=""true"" msprop:cFormats=""1"">" & vbCrLf &
+        "    <xs:complexType>" & vbCrLf &
+        "      <xs:choice minOccurs=""0"" maxOccurs=""unbounded"">" & vbCrLf &
+        "        <xs:element name=""IG0000P1"" msprop:formatID=""WgLg+P4/UQIQGv83/0nhPO3mTXA="" msprop:iFormat=""0"" msprop:key=""" &
+        "&lt;?xml version=&quot;1.0&quot; encoding=&quot;utf-16&quot;?&gt;&#xD;&#xA;" &
+        "&lt;xs:schema id=&quot;IG0000P1_key&quot; xmlns=&quot;&quot; xmlns:xs=&quot;http://www.w3.org/2001/XMLSchema&quot; xmlns:msdata=&quot;urn:schemas-microsoft-com:xml-msdata&quot; xmlns:msprop=&quot;urn:schemas-microsoft-com:xml-msprop&quot;&gt;&#xD;&#xA;" &
+        "  &lt;xs:element name=&quot;IG0000P1_key&quot; msdata:IsDataSet=&quot;true&quot; msdata:UseCurrentLocale=&quot;true&quot;&gt;&#xD;&#xA;" &
+        "    &lt;xs:complexType&gt;&#xD;&#xA;" &
+        "      &lt;xs:choice minOccurs=&quot;0&quot; maxOccurs=&quot;unbounded&quot;&gt;&#xD;&#xA;" &
+        "        &lt;xs:element name=&quot;IG0000P1_key&quot; msprop:formatID=&quot;WgLg+P4/UQIQGv83/0nhPO3mTXA=&quot; msprop:iFormat=&quot;0&quot; msprop:format=&quot;IG0000P1&quot;&gt;&#xD;&#xA;" &
+        "          &lt;xs:complexType&gt;&#xD;&#xA;" &
+        "            &lt;xs:sequence&gt;&#xD;&#xA;" &
+        "              &lt;xs:element name=&quot;IGSKOL&quot; msprop:dgtype=&quot;Zoned&quot; msprop:direction=&quot;6&quot; msprop:fieldType=&quot;Zoned&quot; msprop:scale=&quot;0&quot; msprop:precision=&quot;4&quot; type=&quot;xs:decimal&quot; default=&quot;0&quot; /&gt;&#xD;&#xA;" &
+        "              &lt;xs:element name=&quot;IGGATA&quot; msprop:length=&quot;31&quot; msprop:fieldType=&quot;Char&quot; msprop:direction=&quot;6&quot; default=&quot;                               &quot;&gt;&#xD;&#xA;" &
+        "                &lt;xs:simpleType&gt;&#xD;&#xA;" &
+        "                  &lt;xs:restriction base=&quot;xs:string&quot;&gt;&#xD;&#xA;" &
+        "                    &lt;xs:maxLength value=&quot;31&quot; /&gt;&#xD;&#xA;" &
+        "                  &lt;/xs:restriction&gt;&#xD;&#xA;" &
+        "                &lt;/xs:simpleType&gt;&#xD;&#xA;" &
+        "              &lt;/xs:element&gt;&#xD;&#xA;" &
+        "            &lt;/xs:sequence&gt;&#xD;&#xA;" &
+        "          &lt;/xs:complexType&gt;&#xD;&#xA;" &
+        "        &lt;/xs:element&gt;&#xD;&#xA;" &
+        "      &lt;/xs:choice&gt;&#xD;&#xA;" &
+        "    &lt;/xs:complexType&gt;&#xD;&#xA;" &
+        "  &lt;/xs:element&gt;&#xD;&#xA;" &
+        "&lt;/xs:schema&gt;"" msprop:format=""IG0000P1"">" & vbCrLf &
+        "          <xs:complexType>" & vbCrLf &
+        "            <xs:sequence>" & vbCrLf &
+        "              <xs:element name=""IGGATA"" msprop:length=""31"" msprop:fieldType=""Char"" msprop:direction=""6"" default=""                               "">" & vbCrLf &
+        "                <xs:simpleType>" & vbCrLf &
+        "                  <xs:restriction base=""xs:string"">" & vbCrLf &
+        "                    <xs:maxLength value=""31"" />" & vbCrLf &
+        "                  </xs:restriction>" & vbCrLf &
+        "                </xs:simpleType>" & vbCrLf &
+        "              </xs:element>" & vbCrLf &
+        "              <xs:element name=""IGGATS"" msprop:length=""10"" msprop:fieldType=""Char"" msprop:direction=""6"" default=""          "">" & vbCrLf &
+        "                <xs:simpleType>" & vbCrLf &
+        "                  <xs:restriction base=""xs:string"">" & vbCrLf &
+        "                    <xs:maxLength value=""10"" />" & vbCrLf &
+        "                  </xs:restriction>" & vbCrLf &
+        "                </xs:simpleType>" & vbCrLf &
+        "              </xs:element>" & vbCrLf &
+        "              <xs:element name=""IGNUMF"" msprop:length=""4"" msprop:fieldType=""Char"" msprop:direction=""6"" default=""    "">" & vbCrLf &
+        "                <xs:simpleType>" & vbCrLf &
+        "                  <xs:restriction base=""xs:string"">" & vbCrLf &
+        "                    <xs:maxLength value=""4"" />" & vbCrLf &
+        "                  </xs:restriction>" & vbCrLf &
+        "                </xs:simpleType>" & vbCrLf &
+        "              </xs:element>" & vbCrLf &
+        "              <xs:element name=""IGNUMT"" msprop:length=""4"" msprop:fieldType=""Char"" msprop:direction=""6"" default=""    "">" & vbCrLf &
+        "                <xs:simpleType>" & vbCrLf &
+        "                  <xs:restriction base=""xs:string"">" & vbCrLf &
+        "                    <xs:maxLength value=""4"" />" & vbCrLf &
+        "                  </xs:restriction>" & vbCrLf &
+        "                </xs:simpleType>" & vbCrLf &
+        "              </xs:element>" & vbCrLf &
+        "              <xs:element name=""IGFLOK"" msprop:length=""1"" msprop:fieldType=""Char"" msprop:direction=""6"" default="" "">" & vbCrLf &
+        "                <xs:simpleType>" & vbCrLf &
+        "                  <xs:restriction base=""xs:string"">" & vbCrLf &
+        "                    <xs:maxLength value=""1"" />" & vbCrLf &
+        "                  </xs:restriction>" & vbCrLf &
+        "                </xs:simpleType>" & vbCrLf &
+        "              </xs:element>" & vbCrLf &
+        "              <xs:element name=""IGHVER"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""4"" type=""xs:decimal"" default=""0"" />" & vbCrLf &
+        "              <xs:element name=""IGSTGR"" msprop:length=""4"" msprop:fieldType=""Char"" msprop:direction=""6"" default=""    "">" & vbCrLf &
+        "                <xs:simpleType>" & vbCrLf &
+        "                  <xs:restriction base=""xs:string"">" & vbCrLf &
+        "                    <xs:maxLength value=""4"" />" & vbCrLf &
+        "                  </xs:restriction>" & vbCrLf &
+        "                </xs:simpleType>" & vbCrLf &
+        "              </xs:element>" & vbCrLf &
+        "              <xs:element name=""IGLEIK"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""4"" type=""xs:decimal"" default=""0"" />" & vbCrLf &
+        "              <xs:element name=""IGSKOL"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""4"" type=""xs:decimal"" default=""0"" />" & vbCrLf &
+        "              <xs:element name=""IGKJOR"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""4"" type=""xs:decimal"" default=""0"" />" & vbCrLf &
+        "              <xs:element name=""IGKOD1"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""4"" type=""xs:decimal"" default=""0"" />" & vbCrLf &
+        "              <xs:element name=""IGKOD2"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""4"" type=""xs:decimal"" default=""0"" />" & vbCrLf &
+        "              <xs:element name=""IGKOD3"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""4"" type=""xs:decimal"" default=""0"" />" & vbCrLf &
+        "              <xs:element name=""IGKOD4"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""4"" type=""xs:decimal"" default=""0"" />" & vbCrLf &
+        "            </xs:sequence>" & vbCrLf &
+        "          </xs:complexType>" & vbCrLf &
+        "        </xs:element>" & vbCrLf &
+        "      </xs:choice>" & vbCrLf &
+        "    </xs:complexType>" & vbCrLf &
+        "  </xs:element>" & vbCrLf &
+        "</xs:schema>"
+    '
+    ' Construct the DataSet
+    '
+    Public Sub New()
+        MyBase.New("Urvinnslur_IG0007L")
+    End Sub
+
+    Protected Sub New(info As SerializationInfo, context As StreamingContext)
+        MyBase.New(info, context)
+    End Sub
+
+    Public Overrides Sub InitializeFormats()
+        asb = New IG0000P1(MyBase.Tables("IG0000P1"), Me)
+    End Sub
+
+    Public Overrides Sub Initialize()
+        MyBase.ReadXmlSchema(New System.IO.StringReader(Urvinnslur_IG0007L.xmlStr))
+        Me.InitializeFormats()
+    End Sub
+
+    <Serializable()> _
+    Public Class IG0000P1
+        Inherits ASNA.DataGate.Client.AdgTable
+
+        Public Sub New(t As DataTable, s As AdgDataSet)
+            MyBase.New(t, s)
+        End Sub
+
+        <FieldTypeAttribute(DataTypes.Character)> _
+        <VectorLength(31)> _
+        <Direction(6)> _
+        Public Property IGGATA As String
+            Get
+                Return DirectCast(MyBase.Row(0), String)
+            End Get
+            Set(Value As String)
+                MyBase.Row(0) = Value
+            End Set
+        End Property
+
+        <FieldTypeAttribute(DataTypes.Character)> _
+        <VectorLength(10)> _
+        <Direction(6)> _
+        Public Property IGGATS As String
+            Get
+                Return DirectCast(MyBase.Row(1), String)
+            End Get
+            Set(Value As String)
+                MyBase.Row(1) = Value
+            End Set
+        End Property
+
+        <FieldTypeAttribute(DataTypes.Character)> _
+        <VectorLength(4)> _
+        <Direction(6)> _
+        Public Property IGNUMF As String
+            Get
+                Return DirectCast(MyBase.Row(2), String)
+            End Get
+            Set(Value As String)
+                MyBase.Row(2) = Value
+            End Set
+        End Property
+
+        <FieldTypeAttribute(DataTypes.Character)> _
+        <VectorLength(4)> _
+        <Direction(6)> _
+        Public Property IGNUMT As String
+            Get
+                Return DirectCast(MyBase.Row(3), String)
+            End Get
+            Set(Value As String)
+                MyBase.Row(3) = Value
+            End Set
+        End Property
+
+        <FieldTypeAttribute(DataTypes.Character)> _
+        <VectorLength(1)> _
+        <Direction(6)> _
+        Public Property IGFLOK As String
+            Get
+                Return DirectCast(MyBase.Row(4), String)
+            End Get
+            Set(Value As String)
+                MyBase.Row(4) = Value
+            End Set
+        End Property
+
+        <FieldTypeAttribute(DataTypes.Zoned)> _
+        <FixedDecimal(4, 0)> _
+        <Direction(6)> _
+        Public Property IGHVER As Decimal
+            Get
+                Return DirectCast(MyBase.Row(5), Decimal)
+            End Get
+            Set(Value As Decimal)
+                MyBase.Row(5) = Value
+            End Set
+        End Property
+
+        <FieldTypeAttribute(DataTypes.Character)> _
+        <VectorLength(4)> _
+        <Direction(6)> _
+        Public Property IGSTGR As String
+            Get
+                Return DirectCast(MyBase.Row(6), String)
+            End Get
+            Set(Value As String)
+                MyBase.Row(6) = Value
+            End Set
+        End Property
+
+        <FieldTypeAttribute(DataTypes.Zoned)> _
+        <FixedDecimal(4, 0)> _
+        <Direction(6)> _
+        Public Property IGLEIK As Decimal
+            Get
+                Return DirectCast(MyBase.Row(7), Decimal)
+            End Get
+            Set(Value As Decimal)
+                MyBase.Row(7) = Value
+            End Set
+        End Property
+
+        <FieldTypeAttribute(DataTypes.Zoned)> _
+        <FixedDecimal(4, 0)> _
+        <Direction(6)> _
+        Public Property IGSKOL As Decimal
+            Get
+                Return DirectCast(MyBase.Row(8), Decimal)
+            End Get
+            Set(Value As Decimal)
+                MyBase.Row(8) = Value
+            End Set
+        End Property
+
+        <FieldTypeAttribute(DataTypes.Zoned)> _
+        <FixedDecimal(4, 0)> _
+        <Direction(6)> _
+        Public Property IGKJOR As Decimal
+            Get
+                Return DirectCast(MyBase.Row(9), Decimal)
+            End Get
+            Set(Value As Decimal)
+                MyBase.Row(9) = Value
+            End Set
+        End Property
+
+        <FieldTypeAttribute(DataTypes.Zoned)> _
+        <FixedDecimal(4, 0)> _
+        <Direction(6)> _
+        Public Property IGKOD1 As Decimal
+            Get
+                Return DirectCast(MyBase.Row(10), Decimal)
+            End Get
+            Set(Value As Decimal)
+                MyBase.Row(10) = Value
+            End Set
+        End Property
+
+        <FieldTypeAttribute(DataTypes.Zoned)> _
+        <FixedDecimal(4, 0)> _
+        <Direction(6)> _
+        Public Property IGKOD2 As Decimal
+            Get
+                Return DirectCast(MyBase.Row(11), Decimal)
+            End Get
+            Set(Value As Decimal)
+                MyBase.Row(11) = Value
+            End Set
+        End Property
+
+        <FieldTypeAttribute(DataTypes.Zoned)> _
+        <FixedDecimal(4, 0)> _
+        <Direction(6)> _
+        Public Property IGKOD3 As Decimal
+            Get
+                Return DirectCast(MyBase.Row(12), Decimal)
+            End Get
+            Set(Value As Decimal)
+                MyBase.Row(12) = Value
+            End Set
+        End Property
+
+        <FieldTypeAttribute(DataTypes.Zoned)> _
+        <FixedDecimal(4, 0)> _
+        <Direction(6)> _
+        Public Property IGKOD4 As Decimal
+            Get
+                Return DirectCast(MyBase.Row(13), Decimal)
+            End Get
+            Set(Value As Decimal)
+                MyBase.Row(13) = Value
+            End Set
+        End Property
+
+        <Serializable()> _
+        Public Class Key
+            Inherits ASNA.DataGate.Client.AdgKeyTable
+
+            Private Shared keyFormat As DataTable
+
+            Shared Sub New()
+                Dim ds As New DataSet("IG0000P1_key")
+                ds.ReadXmlSchema(New System.IO.StringReader("<?xml version=""1.0"" encoding=""utf-16""?>" & vbCrLf &
+                    "<xs:schema id=""IG0000P1_key"" xmlns="""" xmlns:xs=""http://www.w3.org/2001/XMLSchema"" xmlns:msdata=""urn:schemas-microsoft-com:xml-msdata"" xmlns:msprop=""urn:schemas-microsoft-com:xml-msprop"">" & vbCrLf &
+                    "  <xs:element name=""IG0000P1_key"" msdata:IsDataSet=""true"" msdata:UseCurrentLocale=""true"">" & vbCrLf &
+                    "    <xs:complexType>" & vbCrLf &
+                    "      <xs:choice minOccurs=""0"" maxOccurs=""unbounded"">" & vbCrLf &
+                    "        <xs:element name=""IG0000P1_key"" msprop:formatID=""WgLg+P4/UQIQGv83/0nhPO3mTXA="" msprop:iFormat=""0"" msprop:format=""IG0000P1"">" & vbCrLf &
+                    "          <xs:complexType>" & vbCrLf &
+                    "            <xs:sequence>" & vbCrLf &
+                    "              <xs:element name=""IGSKOL"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""4"" type=""xs:decimal"" default=""0"" />" & vbCrLf &
+                    "              <xs:element name=""IGGATA"" msprop:length=""31"" msprop:fieldType=""Char"" msprop:direction=""6"" default=""                               "">" & vbCrLf &
+                    "                <xs:simpleType>" & vbCrLf &
+                    "                  <xs:restriction base=""xs:string"">" & vbCrLf &
+                    "                    <xs:maxLength value=""31"" />" & vbCrLf &
+                    "                  </xs:restriction>" & vbCrLf &
+                    "                </xs:simpleType>" & vbCrLf &
+                    "              </xs:element>" & vbCrLf &
+                    "            </xs:sequence>" & vbCrLf &
+                    "          </xs:complexType>" & vbCrLf &
+                    "        </xs:element>" & vbCrLf &
+                    "      </xs:choice>" & vbCrLf &
+                    "    </xs:complexType>" & vbCrLf &
+                    "  </xs:element>" & vbCrLf &
+                    "</xs:schema>"))
+                keyFormat = ds.Tables(0)
+            End Sub
+
+            Public Sub New()
+                MyBase.New(keyFormat)
+            End Sub
+
+            <FieldTypeAttribute(DataTypes.Zoned)> _
+            <FixedDecimal(4, 0)> _
+            <Direction(6)> _
+            Public Property IGSKOL As Decimal
+                Get
+                    Return DirectCast(Me.Row(0), Decimal)
+                End Get
+                Set(Value As Decimal)
+                    Me.Row(0) = Value
+                End Set
+            End Property
+
+            <FieldTypeAttribute(DataTypes.Character)> _
+            <VectorLength(31)> _
+            <Direction(6)> _
+            Public Property IGGATA As String
+                Get
+                    Return DirectCast(Me.Row(1), String)
+                End Get
+                Set(Value As String)
+                    Me.Row(1) = Value
+                End Set
+            End Property
+
+        End Class
+
+    End Class
+
+    Public asb As IG0000P1
+
+End Class
+End Namespace
