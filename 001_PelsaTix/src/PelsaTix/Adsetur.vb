@@ -225,7 +225,7 @@ Partial Class Adsetur
         CenterToScreen()
         Cursor = Cursors.WaitCursor
         MemFileAdsetur.Open()
-        AM0002L.Open(Globals.FerliDB, CType(128, ASNA.DataGate.Common.AccessMode), False, False, CType(0, ASNA.DataGate.Common.ServerCursors))
+        AM0002L.Open(Globals.ValneroDB, CType(128, ASNA.DataGate.Common.AccessMode), False, False, CType(0, ASNA.DataGate.Common.ServerCursors))
         ' Any value other than "U" takes the Else branch. The selection in btnUtlistun_Click
         ' accepts only "U" or "I", so any other value lists nothing.
         If HelperFunctions.CompareStrings(Globals.xglbAdSeturAdgerd, "U") = 0 Then
@@ -300,10 +300,10 @@ Partial Class Adsetur
         ' These two files are opened on the first listing and closed in MainForm_FormClosing.
         ' AM0002L is already open from the Load handler.
         If AM0030P.IsOpen = False Then
-            AM0030P.Open(Globals.FerliDB, CType(128, ASNA.DataGate.Common.AccessMode), False, False, CType(0, ASNA.DataGate.Common.ServerCursors))
+            AM0030P.Open(Globals.ValneroDB, CType(128, ASNA.DataGate.Common.AccessMode), False, False, CType(0, ASNA.DataGate.Common.ServerCursors))
         End If
         If AM0005P.IsOpen = False Then
-            AM0005P.Open(Globals.FerliDB, CType(128, ASNA.DataGate.Common.AccessMode), False, False, CType(0, ASNA.DataGate.Common.ServerCursors))
+            AM0005P.Open(Globals.ValneroDB, CType(128, ASNA.DataGate.Common.AccessMode), False, False, CType(0, ASNA.DataGate.Common.ServerCursors))
         End If
 
         LblTeljari.Text = " "

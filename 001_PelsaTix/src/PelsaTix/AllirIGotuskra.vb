@@ -258,10 +258,10 @@ Partial Public Class AllirIGotuskra
         ' Open App Files
         '* Skráarkerfi
         If Not am0108l.IsOpen Then
-            am0108l.Open(Globals.FerliDB, AccessMode.Read, False, False, ServerCursors.Default)
+            am0108l.Open(Globals.ValneroDB, AccessMode.Read, False, False, ServerCursors.Default)
         End If
         If Not IG0001L.IsOpen Then
-            IG0001L.Open(Globals.FerliDB, AccessMode.Read, False, False, ServerCursors.Default)
+            IG0001L.Open(Globals.ValneroDB, AccessMode.Read, False, False, ServerCursors.Default)
         End If
         '* Gögn
         progressBar1.Visible = True

@@ -322,11 +322,11 @@ Partial Public Class EruGoturOK
         ' The files are opened on the first search and stay open for later searches. FormClosing
         ' closes them.
         If Not am0106l.IsOpen Then
-            am0106l.Open(Globals.FerliDB, CType(128, ASNA.DataGate.Common.AccessMode), False, False, CType(0, ASNA.DataGate.Common.ServerCursors))
+            am0106l.Open(Globals.ValneroDB, CType(128, ASNA.DataGate.Common.AccessMode), False, False, CType(0, ASNA.DataGate.Common.ServerCursors))
         End If
 
         If Not IG0001L.IsOpen Then
-            IG0001L.Open(Globals.FerliDB, CType(128, ASNA.DataGate.Common.AccessMode), False, False, CType(0, ASNA.DataGate.Common.ServerCursors))
+            IG0001L.Open(Globals.ValneroDB, CType(128, ASNA.DataGate.Common.AccessMode), False, False, CType(0, ASNA.DataGate.Common.ServerCursors))
         End If
 
         progressBar1.Visible = True

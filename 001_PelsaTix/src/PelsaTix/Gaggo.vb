@@ -47,7 +47,7 @@ Private Sub MainForm_Load(ByVal sender As System.Object, ByVal e As System.Event
 	' UpDateTimer restarts it.
 	timer1.Interval = AVRConvert.ToInt32(Globals.xgblTimerTimi2)
 	timer1.Start()
-	IQ0000P.Open(Globals.FerliDB, CType(204, AccessMode), False, False, ServerCursors.None)
+	IQ0000P.Open(Globals.ValneroDB, CType(204, AccessMode), False, False, ServerCursors.None)
     ' OPna grunnskrames
 	MemGaggo.Open()
 	

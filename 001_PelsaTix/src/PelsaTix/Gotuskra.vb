@@ -117,7 +117,7 @@ Partial Public Class Gotuskra
 
         ' IG0000P is opened once here and stays open until the form closes. The lookup files are
         ' opened and closed again by the combo fill routines.
-        IG0000P.Open(Globals.FerliDB, 204, False, False, 0)
+        IG0000P.Open(Globals.ValneroDB, 204, False, False, 0)
 
         MemFileG.Open()
         MemFileG2.Open()
@@ -793,7 +793,7 @@ Partial Public Class Gotuskra
     Private Sub FyllaCboHverfi()
 
         If Not IH0000P.IsOpen Then
-            IH0000P.Open(Globals.FerliDB, 204, False, False, 0)
+            IH0000P.Open(Globals.ValneroDB, 204, False, False, 0)
         End If
 
         Dim lykill = TryCast(IH0000P, IH0000P_f).KeyIH0000P1
@@ -852,7 +852,7 @@ Partial Public Class Gotuskra
         Dim xxx = "    "
 
         If Not IL0000P.IsOpen Then
-            IL0000P.Open(Globals.FerliDB, 204, False, False, 0)
+            IL0000P.Open(Globals.ValneroDB, 204, False, False, 0)
         End If
 
         Dim lykill = TryCast(IL0000P, IL0000P_f).KeyIL0000P1
@@ -902,7 +902,7 @@ Partial Public Class Gotuskra
         Dim xxx = "    "
 
         If Not IS0000P.IsOpen Then
-            IS0000P.Open(Globals.FerliDB, 204, False, False, 0)
+            IS0000P.Open(Globals.ValneroDB, 204, False, False, 0)
         End If
 
         Dim lykill = TryCast(IS0000P, IS0000P_f).KeyIS0000P1
@@ -952,7 +952,7 @@ Partial Public Class Gotuskra
         Dim xxx = "    "
 
         If Not IQ0000P.IsOpen Then
-            IQ0000P.Open(Globals.FerliDB, 204, False, False, 0)
+            IQ0000P.Open(Globals.ValneroDB, 204, False, False, 0)
         End If
 
         Dim lykill = TryCast(IQ0000P, IQ0000P_f).KeyIQ0000P1
@@ -1002,7 +1002,7 @@ Partial Public Class Gotuskra
         Dim xxx = "    "
 
         If Not IK0000P.IsOpen Then
-            IK0000P.Open(Globals.FerliDB, 204, False, False, 0)
+            IK0000P.Open(Globals.ValneroDB, 204, False, False, 0)
         End If
 
         Dim lykill = TryCast(IK0000P, IK0000P_f).KeyIK0000P1
@@ -1167,23 +1167,23 @@ Partial Public Class Gotuskra
         ' The lookup files were closed after the combos were filled, so they are reopened here for
         ' the per-row name lookups and stay open until the form closes.
         If Not IH0000P.IsOpen Then
-            IH0000P.Open(Globals.FerliDB, 204, False, False, 0)
+            IH0000P.Open(Globals.ValneroDB, 204, False, False, 0)
         End If
 
         If Not IK0000P.IsOpen Then
-            IK0000P.Open(Globals.FerliDB, 204, False, False, 0)
+            IK0000P.Open(Globals.ValneroDB, 204, False, False, 0)
         End If
 
         If Not IL0000P.IsOpen Then
-            IL0000P.Open(Globals.FerliDB, 204, False, False, 0)
+            IL0000P.Open(Globals.ValneroDB, 204, False, False, 0)
         End If
 
         If Not IS0000P.IsOpen Then
-            IS0000P.Open(Globals.FerliDB, 204, False, False, 0)
+            IS0000P.Open(Globals.ValneroDB, 204, False, False, 0)
         End If
 
         If Not IQ0000P.IsOpen Then
-            IQ0000P.Open(Globals.FerliDB, 204, False, False, 0)
+            IQ0000P.Open(Globals.ValneroDB, 204, False, False, 0)
         End If
 
         Dim Xxafgr As Int32

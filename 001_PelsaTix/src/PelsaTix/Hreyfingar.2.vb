@@ -84,13 +84,13 @@ Partial Public Class Hreyfingar
     ' Files are opened read-only and only when not already open, so repeated searches reuse them.
     ' MainForm_FormClosing closes them.
     If TalnefenStofn.IsOpen = False Then
-      TalnefenStofn.Open(Globals.FerliDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Default)
+      TalnefenStofn.Open(Globals.ValneroDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Default)
     End If
     If ip0001L.IsOpen = False Then
-      ip0001L.Open(Globals.FerliDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Default)
+      ip0001L.Open(Globals.ValneroDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Default)
     End If
     If ip0002L.IsOpen = False Then
-      ip0002L.Open(Globals.FerliDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Default)
+      ip0002L.Open(Globals.ValneroDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Default)
     End If
 
     'progressbar

@@ -602,12 +602,12 @@ Partial Public Class HreyfingarEinn
         If Not ip0000p.IsOpen Then
             ' Opened on the first search and kept open until FormClosing, so later searches reuse
             ' the open file.
-            ip0000p.Open(Globals.FerliDB, CType(128, ASNA.DataGate.Common.AccessMode), False, False, CType(0, ASNA.DataGate.Common.ServerCursors))
+            ip0000p.Open(Globals.ValneroDB, CType(128, ASNA.DataGate.Common.AccessMode), False, False, CType(0, ASNA.DataGate.Common.ServerCursors))
         End If
 
         ' Test if file IS open otherwise open it
         If Not TalnefenStofn.IsOpen Then
-            TalnefenStofn.Open(Globals.FerliDB, CType(128, ASNA.DataGate.Common.AccessMode), False, False, CType(0, ASNA.DataGate.Common.ServerCursors))
+            TalnefenStofn.Open(Globals.ValneroDB, CType(128, ASNA.DataGate.Common.AccessMode), False, False, CType(0, ASNA.DataGate.Common.ServerCursors))
         End If
 
         'Upphafstilla framvindustiku

@@ -187,7 +187,7 @@ Partial Public Class Husaskra
         Teljari = 0D
 
         If Not AM0030L.IsOpen Then
-            AM0030L.Open(Globals.FerliDB, AccessMode.Read, False, False, ServerCursors.Default)
+            AM0030L.Open(Globals.ValneroDB, AccessMode.Read, False, False, ServerCursors.Default)
         End If
 
         Msg.Text = "Er að leita... "
@@ -356,11 +356,11 @@ Partial Public Class Husaskra
         ssString = 6
 
         If Not AM0030L.IsOpen Then
-            AM0030L.Open(Globals.FerliDB, AccessMode.Read, False, False, ServerCursors.Default)
+            AM0030L.Open(Globals.ValneroDB, AccessMode.Read, False, False, ServerCursors.Default)
         End If
 
         If Not AM0005P.IsOpen Then
-            AM0005P.Open(Globals.FerliDB, AccessMode.Read, False, False, ServerCursors.Default)
+            AM0005P.Open(Globals.ValneroDB, AccessMode.Read, False, False, ServerCursors.Default)
         End If
 
         wSimi = FixedDecimal.Truncate(mRRN1, 5, 0, False)
@@ -530,11 +530,11 @@ Partial Public Class Husaskra
         If Not AM0030P.IsOpen Then
             ' Opened with write access because missing codes are added to AM0030P; the registry
             ' file is only read.
-            AM0030P.Open(Globals.FerliDB, AccessMode.RWCD, False, False, ServerCursors.Default)
+            AM0030P.Open(Globals.ValneroDB, AccessMode.RWCD, False, False, ServerCursors.Default)
         End If
 
         If Not Talnefenstofn.IsOpen Then
-            Talnefenstofn.Open(Globals.FerliDB, AccessMode.Read, False, False, ServerCursors.Default)
+            Talnefenstofn.Open(Globals.ValneroDB, AccessMode.Read, False, False, ServerCursors.Default)
         End If
 
         ' The designer's Maximum is replaced with the real record count. PerformStep stops at

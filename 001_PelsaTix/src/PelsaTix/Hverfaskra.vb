@@ -84,7 +84,7 @@ Partial Public Class Hverfaskra : Inherits System.Windows.Forms.Form
     timer1.Interval = AVRConvert.ToInt32(Globals.xgblTimerTimi2)
 
     timer1.Start()
-    IH0000P.Open(Globals.FerliDB, CType(204, AccessMode), False, False, CType(0, ServerCursors))
+    IH0000P.Open(Globals.ValneroDB, CType(204, AccessMode), False, False, CType(0, ServerCursors))
     MemFile.Open()
 
     LoadGrid()
@@ -268,14 +268,14 @@ Partial Public Class Hverfaskra : Inherits System.Windows.Forms.Form
     Me.Close()
   End Sub
 
-  Private Sub dataGridView_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs)
+  Private Sub dataGridView_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dataGridView.CellMouseClick
     wlina = FixedDecimal.Truncate(AVRConvert.ToDecimal(dataGridView.CurrentRow.Index), 5, 0, False)
 
     LoadData()
   End Sub
 
 
-  Private Sub dataGridView_MouseClick(sender As Object, e As MouseEventArgs)
+  Private Sub dataGridView_MouseClick(sender As Object, e As MouseEventArgs) Handles dataGridView.MouseClick
     groupbox1.Visible = False
     Msg.Text = "Hægri smella á valda línu = Valmynd"
   End Sub
@@ -298,7 +298,7 @@ Partial Public Class Hverfaskra : Inherits System.Windows.Forms.Form
   End Sub
 
 
-  Private Sub dataGridView_DoubleClick(sender As Object, e As EventArgs)
+  Private Sub dataGridView_DoubleClick(sender As Object, e As EventArgs) Handles dataGridView.DoubleClick
 
 
   End Sub
@@ -337,7 +337,7 @@ Partial Public Class Hverfaskra : Inherits System.Windows.Forms.Form
     btnDelete.Visible = True
   End Sub
 
-  Private Sub dataGridView_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs)
+  Private Sub dataGridView_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles dataGridView.CellFormatting
     If HelperFunctions.CompareStrings(dataGridView.Columns(e.ColumnIndex).Name, "wNumer") = 0 Then
       If e.Value Is Nothing Then
 
@@ -371,7 +371,7 @@ Partial Public Class Hverfaskra : Inherits System.Windows.Forms.Form
     timer1.Enabled = True
   End Sub
 
-  Private Sub timer1_Tick(sender As Object, e As EventArgs)
+  Private Sub timer1_Tick(sender As Object, e As EventArgs) Handles timer1.Tick
     ' Closing raises FormClosing, which closes both files.
     Me.Close()
   End Sub

@@ -173,7 +173,7 @@ Public Class Kerfiskenni
         Try
             ' Any failure to open the registry file closes the form through the exit button. A
             ' DataGate error also tells the user the file has not been set up.
-            am0545L.Open(Globals.FerliDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Default)
+            am0545L.Open(Globals.ValneroDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Default)
         Catch gle As ASNA.VisualRPG.Runtime.DataGateException
             MessageBox.Show(Me, "Hafið samband við þjónustuaðila Íbúasýnar ef þið viljið bæta Kerfiskennitöluskrá við í gagnadreifingu..", "ATH: Kerfiskennitöluskráin hefur ekki verið sett upp hjá ykkur !", MessageBoxButtons.OK, MessageBoxIcon.None, MessageBoxDefaultButton.Button1)
             Me.Cursor = Cursors.Default

@@ -163,7 +163,7 @@ Partial Public Class Kjorskra
         timer1.Interval = AVRConvert.ToInt32(Globals.xgblTimerTimi2)
         timer1.Start()
 
-        IK0000P.Open(Globals.FerliDB, CType(204, AccessMode), False, False, CType(0, ServerCursors))
+        IK0000P.Open(Globals.ValneroDB, CType(204, AccessMode), False, False, CType(0, ServerCursors))
         MemKjorFile.Open()
 
         ' The file was opened positioned at its first record, so the first load lists from the

@@ -58,7 +58,7 @@ Partial Public Class Leikskolar
         timer1.Interval = AVRConvert.ToInt32(Globals.xgblTimerTimi2)
         timer1.Start()
 
-        IL0000P.Open(Globals.FerliDB, CType(204, AccessMode), False, False, CType(0, ServerCursors))
+        IL0000P.Open(Globals.ValneroDB, CType(204, AccessMode), False, False, CType(0, ServerCursors))
 
         MemLeikFile.Open()
 

@@ -52,7 +52,7 @@ Public Class Nafnognetfang
         timer1.Interval = ASNA.VisualRPG.Runtime.AVRConvert.ToInt32(Globals.xgblTimerTimi2)
         timer1.Start()
         ' The file must be open before NA_I_Rec chains on it. It is closed again in FormClosing.
-        IN0000P.Open(Globals.FerliDB, CType(204, ASNA.DataGate.Common.AccessMode), False, False, CType(0, ASNA.DataGate.Common.ServerCursors))
+        IN0000P.Open(Globals.ValneroDB, CType(204, ASNA.DataGate.Common.AccessMode), False, False, CType(0, ASNA.DataGate.Common.ServerCursors))
         ' Uppercased and brought to INUSER's 30-character width so it can serve as the key.
         wUSER = ASNA.VisualRPG.Runtime.FixedString.AdjustRightLength(System.Environment.UserName.ToUpper(), 30)
         NA_I_Rec()

@@ -220,11 +220,11 @@ Partial Public Class Rikisfong
         ' Opna gagnaskrár ef þær eru lokaðar
         If Not Me.am0101l.IsOpen Then
             ' Both files are opened on the first search and left open; FormClosing closes them.
-            Me.am0101l.Open(Globals.FerliDB, CType(128, AccessMode), False, False, CType(0, ServerCursors))
+            Me.am0101l.Open(Globals.ValneroDB, CType(128, AccessMode), False, False, CType(0, ServerCursors))
         End If
 
         If Not Me.am0006p.IsOpen Then
-            Me.am0006p.Open(Globals.FerliDB, CType(128, AccessMode), False, False, CType(0, ServerCursors))
+            Me.am0006p.Open(Globals.ValneroDB, CType(128, AccessMode), False, False, CType(0, ServerCursors))
         End If
 
         progressBar1.Visible = True

@@ -216,8 +216,8 @@ Public Class Samtolulisti
 
         ' Each file is opened only when not already open. BirtaDataGrid2 and
         ' BirtaDataGrid2AlltArid reuse the same file objects and assume they are open.
-        If Not AM0105L.IsOpen Then AM0105L.Open(Globals.FerliDB, CType(128, ASNA.DataGate.Common.AccessMode), False, False, CType(0, ASNA.DataGate.Common.ServerCursors))
-        If Not AM0107L.IsOpen Then AM0107L.Open(Globals.FerliDB, CType(128, ASNA.DataGate.Common.AccessMode), False, False, CType(0, ASNA.DataGate.Common.ServerCursors))
+        If Not AM0105L.IsOpen Then AM0105L.Open(Globals.ValneroDB, CType(128, ASNA.DataGate.Common.AccessMode), False, False, CType(0, ASNA.DataGate.Common.ServerCursors))
+        If Not AM0107L.IsOpen Then AM0107L.Open(Globals.ValneroDB, CType(128, ASNA.DataGate.Common.AccessMode), False, False, CType(0, ASNA.DataGate.Common.ServerCursors))
 
         '*
         progressBar1.Visible = True

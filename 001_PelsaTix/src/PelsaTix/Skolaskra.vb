@@ -243,7 +243,7 @@ Partial Public Class Skolaskra
         timer1.Start()
 
 
-        IS0000P.Open(Globals.FerliDB, CType(204, AccessMode), False, False, CType(0, ServerCursors))
+        IS0000P.Open(Globals.ValneroDB, CType(204, AccessMode), False, False, CType(0, ServerCursors))
         MemSkolaFile.Open()
         LoadGrid()
         ' Columns bind to mNumer, mLysing and mRRN1 by DataPropertyName, so the memory file field

@@ -63,7 +63,7 @@ Partial Public Class Sveitarfelag
         timer1.Interval = AVRConvert.ToInt32(Globals.xgblTimerTimi2)
         timer1.Start()
 
-        AM0004P.Open(Globals.FerliDB, CType(204, AccessMode), False, False, CType(0, ServerCursors))
+        AM0004P.Open(Globals.ValneroDB, CType(204, AccessMode), False, False, CType(0, ServerCursors))
         MemSvfe.Open()
         LoadGrid()
         ' The grid columns bind to the memory file table through their DataPropertyName values

@@ -130,7 +130,7 @@ Partial Public Class Uppfaerslusaga
         ' The host file is opened lazily on the first search and kept open for later searches.
         ' FormClosing closes it.
         If IT0000P.IsOpen = False Then
-            IT0000P.Open(Globals.FerliDB, CType(128, ASNA.DataGate.Common.AccessMode), False, False, CType(0, ASNA.DataGate.Common.ServerCursors))
+            IT0000P.Open(Globals.ValneroDB, CType(128, ASNA.DataGate.Common.AccessMode), False, False, CType(0, ASNA.DataGate.Common.ServerCursors))
         End If
         progressBar1.Visible = True
         Msg.Text = "Er að leita... "

@@ -359,16 +359,16 @@ Partial Public Class Urvinnslur
 
         fyllaCboAldur()
 
-        IL0000P.Open(Globals.FerliDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Unspecified)            '# Stofnanaskrá
-        IS0000P.Open(Globals.FerliDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Unspecified)            '# Starfsemis. fyrirt.
-        IK0000P.Open(Globals.FerliDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Unspecified)            '# ÍBÚAR 
-        IG0002L.Open(Globals.FerliDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Unspecified)            '# Götuskrá
-        IG0003L.Open(Globals.FerliDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Unspecified)            '# Húsalýsing
-        IG0004L.Open(Globals.FerliDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Unspecified)            '# Skólahverfi
-        IG0005L.Open(Globals.FerliDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Unspecified)            '# Leikskólahverfi
-        IG0010L.Open(Globals.FerliDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Unspecified)            '# Kjördeildarskrá
-        IH0000P.Open(Globals.FerliDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Unspecified)            '# Hverfaskrá
-        IQ0000P.Open(Globals.FerliDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Unspecified)              '# Heimilisfangaskrá yfirl.
+        IL0000P.Open(Globals.ValneroDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Unspecified)            '# Stofnanaskrá
+        IS0000P.Open(Globals.ValneroDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Unspecified)            '# Starfsemis. fyrirt.
+        IK0000P.Open(Globals.ValneroDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Unspecified)            '# ÍBÚAR 
+        IG0002L.Open(Globals.ValneroDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Unspecified)            '# Götuskrá
+        IG0003L.Open(Globals.ValneroDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Unspecified)            '# Húsalýsing
+        IG0004L.Open(Globals.ValneroDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Unspecified)            '# Skólahverfi
+        IG0005L.Open(Globals.ValneroDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Unspecified)            '# Leikskólahverfi
+        IG0010L.Open(Globals.ValneroDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Unspecified)            '# Kjördeildarskrá
+        IH0000P.Open(Globals.ValneroDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Unspecified)            '# Hverfaskrá
+        IQ0000P.Open(Globals.ValneroDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Unspecified)              '# Heimilisfangaskrá yfirl.
 
         lblKjordeild.Visible = False
         ioteljari.Visible = False

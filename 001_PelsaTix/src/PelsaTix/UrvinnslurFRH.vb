@@ -212,7 +212,7 @@ Public Class UrvinnslurFRH
         ' than "0" marks the open as failed.
         Thread.SetData(Thread.GetNamedDataSlot("%error"), False)
         Dim openResult As Char = "0"c
-        IV0000P.Open(Globals.FerliDB, AccessMode.Read, False, False, ServerCursors.Default, openResult)
+        IV0000P.Open(Globals.ValneroDB, AccessMode.Read, False, False, ServerCursors.Default, openResult)
         Thread.SetData(Thread.GetNamedDataSlot("%error"), CBool(Thread.GetData(Thread.GetNamedDataSlot("%error"))) OrElse openResult <> "0"c)
         If CBool(Thread.GetData(Thread.GetNamedDataSlot("%error"))) Then
             MessageBox.Show(Me, "Gat ekki opnað iv0000p - Member " & Globals.xglbMember.Trim() & "  - tala við tölvudeild", "Ekki hægt að opna skrá", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
@@ -220,7 +220,7 @@ Public Class UrvinnslurFRH
         End If
         IV0001P.MemberName = Globals.xglbMember.Trim()
         Thread.SetData(Thread.GetNamedDataSlot("%error"), False)
-        IV0001P.Open(Globals.FerliDB, AccessMode.Read, False, False, ServerCursors.Default, openResult)
+        IV0001P.Open(Globals.ValneroDB, AccessMode.Read, False, False, ServerCursors.Default, openResult)
         Thread.SetData(Thread.GetNamedDataSlot("%error"), CBool(Thread.GetData(Thread.GetNamedDataSlot("%error"))) OrElse openResult <> "0"c)
         If CBool(Thread.GetData(Thread.GetNamedDataSlot("%error"))) Then
             MessageBox.Show(Me, "Gat ekki opnað iv0001p - Member " & Globals.xglbMember.Trim() & "  - tala við tölvudeild", "Ekki hægt að opna skrá", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
@@ -845,7 +845,7 @@ Public Class UrvinnslurFRH
 
     ''' <summary>
     ''' Creates all file objects and opens the five district name files and the memory file, calling
-    ''' Globals.FerliDB.Open before each open. IV0000P and IV0001P are only created here; Fylla
+    ''' Globals.ValneroDB.Open before each open. IV0000P and IV0001P are only created here; Fylla
     ''' opens them once their member name is set.
     ''' </summary>
     Private Sub InitFiles()
@@ -853,20 +853,20 @@ Public Class UrvinnslurFRH
         IV0000P = New IV0000P_f(Me, "ibfil/iv0000p", "*FIRST", -1, "*FILE", True, -2, "*NONE", "*NONE", "*NAME", False, True, Nothing)
         IV0001P = New IV0001P_f(Me, "ibfil/iv0001p", "*FIRST", -1, "*FILE", True, -2, "*NONE", "*NONE", "*NAME", False, True, Nothing)
         IH0000P = New IH0000P_f(Me, "ibfil/iH0000p", "*FIRST", -1, "*FILE", True, -2, "*NONE", "*NONE", "*NAME", False, True, Nothing)
-        Globals.FerliDB.Open()
-        IH0000P.Open(Globals.FerliDB, AccessMode.Read, False, False, ServerCursors.Default)
+        Globals.ValneroDB.Open()
+        IH0000P.Open(Globals.ValneroDB, AccessMode.Read, False, False, ServerCursors.Default)
         IS0000P = New IS0000P_f(Me, "ibfil/IS0000P", "*FIRST", -1, "*FILE", True, -2, "*NONE", "*NONE", "*NAME", False, True, Nothing)
-        Globals.FerliDB.Open()
-        IS0000P.Open(Globals.FerliDB, AccessMode.Read, False, False, ServerCursors.Default)
+        Globals.ValneroDB.Open()
+        IS0000P.Open(Globals.ValneroDB, AccessMode.Read, False, False, ServerCursors.Default)
         IQ0000P = New IQ0000P_f(Me, "ibfil/IQ0000P", "*FIRST", -1, "*FILE", True, -2, "*NONE", "*NONE", "*NAME", False, True, Nothing)
-        Globals.FerliDB.Open()
-        IQ0000P.Open(Globals.FerliDB, AccessMode.Read, False, False, ServerCursors.Default)
+        Globals.ValneroDB.Open()
+        IQ0000P.Open(Globals.ValneroDB, AccessMode.Read, False, False, ServerCursors.Default)
         IL0000P = New IL0000P_f(Me, "ibfil/IL0000P", "*FIRST", -1, "*FILE", True, -2, "*NONE", "*NONE", "*NAME", False, True, Nothing)
-        Globals.FerliDB.Open()
-        IL0000P.Open(Globals.FerliDB, AccessMode.Read, False, False, ServerCursors.Default)
+        Globals.ValneroDB.Open()
+        IL0000P.Open(Globals.ValneroDB, AccessMode.Read, False, False, ServerCursors.Default)
         IK0000P = New IK0000P_f(Me, "ibfil/IK0000P", "*FIRST", -1, "*FILE", True, -2, "*NONE", "*NONE", "*NAME", False, True, Nothing)
-        Globals.FerliDB.Open()
-        IK0000P.Open(Globals.FerliDB, AccessMode.Read, False, False, ServerCursors.Default)
+        Globals.ValneroDB.Open()
+        IK0000P.Open(Globals.ValneroDB, AccessMode.Read, False, False, ServerCursors.Default)
         MemFileUrvFrh = New MemFileUrvFrh_f(Me)
         MemFileUrvFrh.Open()
     End Sub

@@ -4,7 +4,7 @@ Imports ASNA.DataGate.Client
 Imports ASNA.DataGate.Common
 Imports System.ComponentModel
 
-Namespace a
+Namespace DiskDataSets
 
   ''' <summary>
   ''' Typed dataset for the IH0000P1 record format. ToolboxItem(False) keeps it out of the designer
@@ -27,8 +27,8 @@ Namespace a
   End Sub
 
   Public Overrides Sub InitializeFormats()
-    ' The name must match the IH0000P1 element in xmlStr. Until this line runs, qh is Nothing.
-    qh = New IH0000P1(Me.Tables("IH0000P1"), Me)
+    ' The name must match the IH0000P1 element in xmlStr. Until this line runs, IH0000P1Data is Nothing.
+    IH0000P1Data = New IH0000P1(Me.Tables("IH0000P1"), Me)
   End Sub
 
   Public Overrides Sub Initialize()
@@ -38,7 +38,7 @@ Namespace a
     InitializeFormats()
   End Sub
 
-  Public qh As IH0000P1
+  Public IH0000P1Data As IH0000P1
 
   <Serializable()> Public Class IH0000P1
     Inherits AdgTable

@@ -1,6 +1,6 @@
 Option Explicit On
 
-Namespace ibu
+Namespace MemoryDataSets
 <System.Serializable()> _
 <System.ComponentModel.ToolboxItem(False)> _
 Public Class Hverfaskra_MemFile
@@ -26,7 +26,7 @@ Public Class Hverfaskra_MemFile
     ''' <summary>
     ''' Typed view of the "MemFileFmt" table; it is Nothing until InitializeFormats runs.
     ''' </summary>
-    Public FmtTable As MemFileFmt
+    Public MemFileFmtData As MemFileFmt
 
     Public Sub New()
         MyBase.New("Hverfaskra_MemFile")
@@ -41,7 +41,7 @@ Public Class Hverfaskra_MemFile
     Public Overrides Sub InitializeFormats()
         ' The name has no trailing digit and must match the element name in xmlStr; otherwise the
         ' lookup returns Nothing.
-        FmtTable = New MemFileFmt(Tables("MemFileFmt"), Me)
+        MemFileFmtData = New MemFileFmt(Tables("MemFileFmt"), Me)
         Return
     End Sub 'InitializeFormats
 
