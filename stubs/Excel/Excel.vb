@@ -1450,6 +1450,7 @@ Namespace Microsoft.Office.Interop.Excel
 
         Private ReadOnly _sheet As Worksheet
         Private ReadOnly _grid As DataGridView
+        Private _userTouched As Boolean
         Private ReadOnly _sincePaint As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew()
 
         Friend Sub New(sheet As Worksheet)
@@ -1474,7 +1475,32 @@ Namespace Microsoft.Office.Interop.Excel
             _grid.ColumnHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
             _grid.RowHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
             _grid.RowTemplate.Height = 20
+            AddHandler _grid.CellPainting, AddressOf PaintMergedCell
+            AddHandler _grid.Enter, AddressOf GridEnter
+            AddHandler _grid.MouseDown, AddressOf GridTouched
+            AddHandler _grid.KeyDown, AddressOf GridTouched
             Controls.Add(_grid)
+        End Sub
+
+        Protected Overrides Sub OnShown(e As EventArgs)
+            MyBase.OnShown(e)
+            ClearCurrentCell()
+        End Sub
+
+        ' The grid picks out A1 when it gets rows or the focus; the sheet is shown with nothing
+        ' picked out until the user clicks or types in it.
+        Private Sub ClearCurrentCell()
+            If _userTouched OrElse _grid.RowCount = 0 Then Return
+            _grid.CurrentCell = Nothing
+            _grid.ClearSelection()
+        End Sub
+
+        Private Sub GridEnter(sender As Object, e As EventArgs)
+            If Not _userTouched AndAlso IsHandleCreated Then BeginInvoke(New Action(AddressOf ClearCurrentCell))
+        End Sub
+
+        Private Sub GridTouched(sender As Object, e As EventArgs)
+            _userTouched = True
         End Sub
 
         ''' <summary>Runs the action on the window's own thread.</summary>
@@ -1508,6 +1534,19 @@ Namespace Microsoft.Office.Interop.Excel
                     Render(r, c)
                 Next
             Next
+            ' A merged area is painted as one; repaint all of its rows when any of it changes.
+            For r = a.R1 To r2
+                Dim m As Area? = Nothing
+                For c = a.C1 To c2
+                    m = _sheet.MergedAreaOf(r, c)
+                    If m.HasValue Then Exit For
+                Next
+                If m.HasValue Then
+                    For mr = m.Value.R1 To Math.Min(m.Value.R2, _grid.RowCount)
+                        _grid.InvalidateRow(mr - 1)
+                    Next
+                End If
+            Next
             ' The program writes cells in a loop on its own thread; paint now and then so the
             ' rows can be seen coming in, as in Excel.
             If Visible AndAlso _sincePaint.ElapsedMilliseconds > 250 Then
@@ -1539,6 +1578,7 @@ Namespace Microsoft.Office.Interop.Excel
             Dim oldRows = _grid.RowCount
             If wantRows > oldRows AndAlso _grid.ColumnCount > 0 Then
                 _grid.Rows.Add(wantRows - oldRows)
+                ClearCurrentCell()
                 For r = oldRows + 1 To wantRows
                     _grid.Rows(r - 1).HeaderCell.Value = r.ToString(CultureInfo.InvariantCulture)
                     For c = 1 To _grid.ColumnCount
@@ -1610,6 +1650,56 @@ Namespace Microsoft.Office.Interop.Excel
             End SyncLock
             Return f
         End Function
+
+        ''' <summary>
+        ''' Paints a merged area as one cell: the top-left cell's fill, text and alignment over
+        ''' the whole area. Every cell of the area paints the whole area, so it comes out right
+        ''' whichever of them is repainted.
+        ''' </summary>
+        Private Sub PaintMergedCell(sender As Object, e As DataGridViewCellPaintingEventArgs)
+            If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
+            Dim found = _sheet.MergedAreaOf(e.RowIndex + 1, e.ColumnIndex + 1)
+            If Not found.HasValue Then Return
+            Dim a = found.Value
+            Dim r1 = a.R1 - 1, c1 = a.C1 - 1
+            Dim r2 = Math.Min(a.R2, _grid.RowCount) - 1
+            Dim c2 = Math.Min(a.C2, _grid.ColumnCount) - 1
+            If r1 >= _grid.RowCount OrElse c1 >= _grid.ColumnCount Then Return
+
+            ' The area's rectangle, worked out from this cell's bounds and the sizes around it.
+            Dim left = e.CellBounds.Left, right = e.CellBounds.Right
+            Dim top = e.CellBounds.Top, bottom = e.CellBounds.Bottom
+            For c = c1 To e.ColumnIndex - 1 : left -= _grid.Columns(c).Width : Next
+            For c = e.ColumnIndex + 1 To c2 : right += _grid.Columns(c).Width : Next
+            For r = r1 To e.RowIndex - 1 : top -= _grid.Rows(r).Height : Next
+            For r = e.RowIndex + 1 To r2 : bottom += _grid.Rows(r).Height : Next
+            Dim rect = System.Drawing.Rectangle.FromLTRB(left, top, right, bottom)
+
+            Dim cell = _grid.Rows(r1).Cells(c1)
+            Dim style = cell.InheritedStyle
+            Dim selected = cell.Selected
+            Dim back = If(selected, style.SelectionBackColor, style.BackColor)
+            Dim fore = If(selected, style.SelectionForeColor, style.ForeColor)
+            Using brush As New System.Drawing.SolidBrush(back)
+                e.Graphics.FillRectangle(brush, rect)
+            End Using
+            Using pen As New System.Drawing.Pen(_grid.GridColor)
+                e.Graphics.DrawLine(pen, rect.Left, rect.Bottom - 1, rect.Right - 1, rect.Bottom - 1)
+                e.Graphics.DrawLine(pen, rect.Right - 1, rect.Top, rect.Right - 1, rect.Bottom - 1)
+            End Using
+            Dim flags = TextFormatFlags.VerticalCenter Or TextFormatFlags.SingleLine Or TextFormatFlags.NoPrefix Or TextFormatFlags.EndEllipsis
+            Select Case style.Alignment
+                Case DataGridViewContentAlignment.MiddleCenter, DataGridViewContentAlignment.TopCenter, DataGridViewContentAlignment.BottomCenter
+                    flags = flags Or TextFormatFlags.HorizontalCenter
+                Case DataGridViewContentAlignment.MiddleRight, DataGridViewContentAlignment.TopRight, DataGridViewContentAlignment.BottomRight
+                    flags = flags Or TextFormatFlags.Right
+                Case Else
+                    flags = flags Or TextFormatFlags.Left
+            End Select
+            Dim textRect = System.Drawing.Rectangle.FromLTRB(rect.Left + 2, rect.Top, rect.Right - 3, rect.Bottom - 1)
+            TextRenderer.DrawText(e.Graphics, TryCast(cell.Value, String), If(style.Font, _grid.Font), textRect, fore, flags)
+            e.Handled = True
+        End Sub
 
         ''' <summary>Sizes the columns to their longest text, as Excel's AutoFit (merged cells are skipped).</summary>
         Friend Sub AutoFitColumns(c1 As Integer, c2 As Integer)
