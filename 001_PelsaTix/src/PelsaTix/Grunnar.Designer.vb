@@ -35,12 +35,14 @@ Partial Class Grunnar
         Me.txtServer.Location = New System.Drawing.Point(108, 56)
         Me.txtServer.Name = "txtServer"
         Me.txtServer.Size = New System.Drawing.Size(264, 20)
+        Me.txtServer.TabIndex = 0
         '
         'btnOK
         '
         Me.btnOK.Location = New System.Drawing.Point(216, 92)
         Me.btnOK.Name = "btnOK"
         Me.btnOK.Size = New System.Drawing.Size(75, 23)
+        Me.btnOK.TabIndex = 1
         Me.btnOK.Text = "Í lagi"
         '
         'btnHaetta
@@ -49,6 +51,7 @@ Partial Class Grunnar
         Me.btnHaetta.Location = New System.Drawing.Point(297, 92)
         Me.btnHaetta.Name = "btnHaetta"
         Me.btnHaetta.Size = New System.Drawing.Size(75, 23)
+        Me.btnHaetta.TabIndex = 2
         Me.btnHaetta.Text = "Hætta"
         '
         'Grunnar
