@@ -8,7 +8,12 @@
 ' (column headers A, B, C, ..., row headers 1, 2, 3, ...), each value shown as Excel would show
 ' it under its number format. Cells set after that update the window.
 '
-' Test hooks: Application.Instances (every Application created), Worksheet.CellValue,
+' As in Excel, a string that reads as a number ("0123") is shown as that number (123, or
+' "0123" under the format "0000"); a leading apostrophe or the text format "@" keeps it text.
+' CellValue still gives back exactly what the code set.
+'
+' Test hooks: Application.Instances (every Application created), Application.ClearInstances,
+' Worksheet.CellValue,
 ' Worksheet.CellFormat, Worksheet.CellText, Worksheet.LastRow, Worksheet.LastColumn and
 ' Worksheet.ViewWindow.
 
@@ -502,10 +507,12 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
 
-        ''' <summary>Test hook: the window that shows this sheet, or Nothing while it is not shown.</summary>
+        ''' <summary>Test hook: the window that shows this sheet (its grid brought up to date), or Nothing.</summary>
         Public ReadOnly Property ViewWindow As Form
             Get
-                Return _view
+                Dim v = _view
+                If v IsNot Nothing AndAlso Not v.InvokeRequired Then v.FlushPending()
+                Return v
             End Get
         End Property
 
@@ -593,10 +600,6 @@ Namespace Microsoft.Office.Interop.Excel
             Dim v = _view
             If v IsNot Nothing Then v.OnUi(Sub() v.CellsChanged(New Area(row, column, row, column)))
         End Sub
-
-        Friend Function GetCellValue(row As Integer, column As Integer) As Object
-            Return CellValue(row, column)
-        End Function
 
         ''' <summary>Sets every cell of the area to the value, or spreads a 2-D array over it.</summary>
         Friend Sub SetAreaValue(a As Area, value As Object)
@@ -844,6 +847,7 @@ Namespace Microsoft.Office.Interop.Excel
             End If
             ApplyWindowState()
             _view.Show()
+            _view.FlushPending()
         End Sub
 
         Friend Sub HideView()
@@ -1451,6 +1455,9 @@ Namespace Microsoft.Office.Interop.Excel
         Private ReadOnly _sheet As Worksheet
         Private ReadOnly _grid As DataGridView
         Private _userTouched As Boolean
+        Private ReadOnly _pending As New List(Of Area)()
+        Private _flushPosted As Boolean
+        Private ReadOnly _styles As New Dictionary(Of String, DataGridViewCellStyle)()
         Private ReadOnly _sincePaint As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew()
 
         Friend Sub New(sheet As Worksheet)
@@ -1475,6 +1482,8 @@ Namespace Microsoft.Office.Interop.Excel
             _grid.ColumnHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
             _grid.RowHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
             _grid.RowTemplate.Height = 20
+            ' Excel wraps nothing by default; a long text runs on in one line.
+            _grid.DefaultCellStyle.WrapMode = DataGridViewTriState.False
             AddHandler _grid.CellPainting, AddressOf PaintMergedCell
             AddHandler _grid.Enter, AddressOf GridEnter
             AddHandler _grid.MouseDown, AddressOf GridTouched
@@ -1515,6 +1524,7 @@ Namespace Microsoft.Office.Interop.Excel
 
         ''' <summary>Lays out every cell of the sheet afresh.</summary>
         Friend Sub Rebuild()
+            _pending.Clear()
             _grid.Rows.Clear()
             _grid.Columns.Clear()
             EnsureExtent()
@@ -1523,36 +1533,68 @@ Namespace Microsoft.Office.Interop.Excel
             Next
         End Sub
 
-        ''' <summary>Shows the new state of the cells in the area (and any new rows or columns).</summary>
+        ''' <summary>
+        ''' Notes that the cells of the area changed. The grid is brought up to date when the
+        ''' program's thread is next idle, and meanwhile every quarter second, so rows can be seen
+        ''' coming in while the program writes them in a loop, as in Excel.
+        ''' </summary>
         Friend Sub CellsChanged(a As Area)
             If IsDisposed Then Return
-            EnsureExtent()
-            Dim r2 = Math.Min(a.R2, _grid.RowCount)
-            Dim c2 = Math.Min(a.C2, _grid.ColumnCount)
-            For r = a.R1 To r2
-                For c = a.C1 To c2
-                    Render(r, c)
+            If _pending.Count >= 4096 Then
+                ' Many scattered changes: keep one rectangle around them all.
+                Dim all = a
+                For Each p In _pending
+                    all = all.Union(p)
                 Next
-            Next
-            ' A merged area is painted as one; repaint all of its rows when any of it changes.
-            For r = a.R1 To r2
-                Dim m As Area? = Nothing
-                For c = a.C1 To c2
-                    m = _sheet.MergedAreaOf(r, c)
-                    If m.HasValue Then Exit For
-                Next
-                If m.HasValue Then
-                    For mr = m.Value.R1 To Math.Min(m.Value.R2, _grid.RowCount)
-                        _grid.InvalidateRow(mr - 1)
-                    Next
-                End If
-            Next
-            ' The program writes cells in a loop on its own thread; paint now and then so the
-            ' rows can be seen coming in, as in Excel.
+                _pending.Clear()
+                a = all
+            End If
+            _pending.Add(a)
+            If Not _flushPosted AndAlso IsHandleCreated Then
+                _flushPosted = True
+                BeginInvoke(New Action(AddressOf FlushPosted))
+            End If
             If Visible AndAlso _sincePaint.ElapsedMilliseconds > 250 Then
+                FlushPending()
                 _grid.Update()
                 _sincePaint.Restart()
             End If
+        End Sub
+
+        Private Sub FlushPosted()
+            _flushPosted = False
+            FlushPending()
+        End Sub
+
+        ''' <summary>Lays out the changes noted so far.</summary>
+        Friend Sub FlushPending()
+            If IsDisposed Then Return
+            EnsureExtent()
+            If _pending.Count = 0 Then Return
+            Dim areas = _pending.ToArray()
+            _pending.Clear()
+            For Each a In areas
+                Dim r2 = Math.Min(a.R2, _grid.RowCount)
+                Dim c2 = Math.Min(a.C2, _grid.ColumnCount)
+                For r = a.R1 To r2
+                    For c = a.C1 To c2
+                        Render(r, c)
+                    Next
+                Next
+                ' A merged area is painted as one; repaint all of its rows when any of it changes.
+                For r = a.R1 To r2
+                    Dim m As Area? = Nothing
+                    For c = a.C1 To c2
+                        m = _sheet.MergedAreaOf(r, c)
+                        If m.HasValue Then Exit For
+                    Next
+                    If m.HasValue Then
+                        For mr = m.Value.R1 To Math.Min(m.Value.R2, _grid.RowCount)
+                            _grid.InvalidateRow(mr - 1)
+                        Next
+                    End If
+                Next
+            Next
         End Sub
 
         Private Sub EnsureExtent()
@@ -1592,49 +1634,59 @@ Namespace Microsoft.Office.Interop.Excel
             Dim cell = _grid.Rows(row - 1).Cells(column - 1)
             Dim text = _sheet.DisplayText(row, column)
             If Not Object.Equals(cell.Value, text) Then cell.Value = text
-            cell.Style = BuildStyle(row, column)
+            Dim style = BuildStyle(row, column)
+            If cell.HasStyle OrElse style IsNot Nothing Then
+                If cell.Style IsNot style Then cell.Style = style
+            End If
         End Sub
 
+        ' Cells that look alike share one style object; none is made for a plain text cell.
         Private Function BuildStyle(row As Integer, column As Integer) As DataGridViewCellStyle
-            Dim style As New DataGridViewCellStyle()
+            Dim alignment As DataGridViewContentAlignment
             Dim align = _sheet.ExplicitProp(row, column, Worksheet.PropHAlign)
             Dim alignValue = If(TypeOf align Is Integer, CInt(align), CInt(XlHAlign.xlHAlignGeneral))
             Select Case alignValue
                 Case XlHAlign.xlHAlignCenter, XlHAlign.xlHAlignCenterAcrossSelection
-                    style.Alignment = DataGridViewContentAlignment.MiddleCenter
+                    alignment = DataGridViewContentAlignment.MiddleCenter
                 Case XlHAlign.xlHAlignRight
-                    style.Alignment = DataGridViewContentAlignment.MiddleRight
+                    alignment = DataGridViewContentAlignment.MiddleRight
                 Case XlHAlign.xlHAlignLeft, XlHAlign.xlHAlignFill, XlHAlign.xlHAlignJustify, XlHAlign.xlHAlignDistributed
-                    style.Alignment = DataGridViewContentAlignment.MiddleLeft
+                    alignment = DataGridViewContentAlignment.MiddleLeft
                 Case Else
+                    ' Excel's General alignment: numbers and dates right, TRUE/FALSE centred, text left.
                     If _sheet.HoldsNumber(row, column) Then
-                        style.Alignment = DataGridViewContentAlignment.MiddleRight
+                        alignment = DataGridViewContentAlignment.MiddleRight
                     ElseIf _sheet.HoldsBoolean(row, column) Then
-                        style.Alignment = DataGridViewContentAlignment.MiddleCenter
+                        alignment = DataGridViewContentAlignment.MiddleCenter
                     Else
-                        style.Alignment = DataGridViewContentAlignment.MiddleLeft
+                        alignment = DataGridViewContentAlignment.MiddleLeft
                     End If
             End Select
-            ' Excel wraps nothing by default; a long title runs on in one line.
-            style.WrapMode = DataGridViewTriState.False
 
             Dim colorIndex = Util.PaletteIndex(_sheet.ExplicitProp(row, column, Worksheet.PropColorIndex))
-            Dim pattern = _sheet.GetCellProp(row, column, Worksheet.PropPattern)
-            If colorIndex > 0 AndAlso Not Object.Equals(pattern, Worksheet.XlNone) Then
-                style.BackColor = Util.PaletteColor(colorIndex)
-                style.SelectionBackColor = System.Drawing.SystemColors.Highlight
-            End If
+            If colorIndex > 0 AndAlso Object.Equals(_sheet.GetCellProp(row, column, Worksheet.PropPattern), Worksheet.XlNone) Then colorIndex = 0
 
             Dim fontName = TryCast(_sheet.ExplicitProp(row, column, Worksheet.PropFontName), String)
             Dim fontSize = _sheet.ExplicitProp(row, column, Worksheet.PropFontSize)
             Dim fontBold = _sheet.ExplicitProp(row, column, Worksheet.PropFontBold)
+            Dim font As System.Drawing.Font = Nothing
             If fontName IsNot Nothing OrElse TypeOf fontSize Is Double OrElse TypeOf fontBold Is Boolean Then
-                Dim baseFont = _grid.DefaultCellStyle.Font
-                If baseFont Is Nothing Then baseFont = _grid.Font
+                Dim baseFont = _grid.Font
                 Dim name = If(String.IsNullOrEmpty(fontName), baseFont.FontFamily.Name, fontName)
                 Dim size = If(TypeOf fontSize Is Double AndAlso CDbl(fontSize) > 0, CSng(CDbl(fontSize)), baseFont.Size)
                 Dim bold = TypeOf fontBold Is Boolean AndAlso CBool(fontBold)
-                style.Font = GetFont(name, size, bold)
+                font = GetFont(name, size, bold)
+            End If
+
+            If alignment = DataGridViewContentAlignment.MiddleLeft AndAlso colorIndex = 0 AndAlso font Is Nothing Then Return Nothing
+            Dim k = CInt(alignment).ToString(CultureInfo.InvariantCulture) & "|" & colorIndex.ToString(CultureInfo.InvariantCulture) & "|" &
+                If(font Is Nothing, "", font.Name & "|" & font.Size.ToString(CultureInfo.InvariantCulture) & "|" & font.Bold.ToString())
+            Dim style As DataGridViewCellStyle = Nothing
+            If Not _styles.TryGetValue(k, style) Then
+                style = New DataGridViewCellStyle() With {.Alignment = alignment}
+                If colorIndex > 0 Then style.BackColor = Util.PaletteColor(colorIndex)
+                If font IsNot Nothing Then style.Font = font
+                _styles.Add(k, style)
             End If
             Return style
         End Function
@@ -1704,6 +1756,7 @@ Namespace Microsoft.Office.Interop.Excel
         ''' <summary>Sizes the columns to their longest text, as Excel's AutoFit (merged cells are skipped).</summary>
         Friend Sub AutoFitColumns(c1 As Integer, c2 As Integer)
             If IsDisposed Then Return
+            FlushPending()
             Dim last = Math.Min(c2, _grid.ColumnCount)
             For c = c1 To last
                 ' Measure only the longest few texts; that is enough to find the widest.
