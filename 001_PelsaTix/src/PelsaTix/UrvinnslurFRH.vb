@@ -100,7 +100,7 @@ Public Class UrvinnslurFRH
     Dim xlBook As Microsoft.Office.Interop.Excel.Workbook
     Dim xlRange As Microsoft.Office.Interop.Excel.Range
     Dim xlSheet As Microsoft.Office.Interop.Excel.Worksheet
-    <DateTimeTypeAttribute2(2, 0, 0)> Public wklukkudagur As DateTime
+    <DateTimeTypeAttribute2(2, 0, 0)> Public wklukkudagur As System.DateTime
     <CharType(8)> Dim Wklukka As String = "        "
     <FixedDecimalType2(8, 0, FixedDecimalType2Attribute.DecimalKind.Packed)> Dim wDagur As Decimal
     Dim NumRecs As Integer
@@ -458,9 +458,9 @@ Public Class UrvinnslurFRH
                 Me.Text = "Íbúasýn - Úrvinnslur - Nafnalisti fyrir öll hverfi m.v. við ákveðinn aldur"
                 dataGridView.Columns(0).Visible = False
                 ' Unlike reports 4 to 7, this branch does not clear test. The check therefore
-                ' repeats for every record, and any record with IVKTAL zero makes columns 6 to 11
-                ' visible.
-                If IVKTAL = 0D AndAlso HelperFunctions.CompareStrings(test, "1") = 0 Then
+                ' repeats for every record, and any name record (IVKTAL not zero) hides Fjöldi and
+                ' makes columns 6 to 11 visible.
+                If IVKTAL <> 0D AndAlso HelperFunctions.CompareStrings(test, "1") = 0 Then
                     dataGridView.Columns(5).Visible = False
                     dataGridView.Columns(6).Visible = True
                     dataGridView.Columns(7).Visible = True
@@ -606,7 +606,7 @@ Public Class UrvinnslurFRH
         xlSheet = TryCast(xlBook.Sheets(1), excel.Worksheet)
         xlSheet.Name = "Utlistun"
         wDagur = 0D
-        wklukkudagur = DateTime.Now
+        wklukkudagur = System.DateTime.Now
         Dim wLina As Decimal
         Dim wFra As String = Nothing, wTil As String = Nothing
         Dim wDalkur, wExDalkur, wStgrDalkur As Decimal
@@ -817,7 +817,7 @@ Public Class UrvinnslurFRH
         timer1.Enabled = True
     End Sub
 
-    Private Sub timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles timer1.Tick
         Close()
     End Sub
 

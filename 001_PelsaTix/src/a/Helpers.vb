@@ -1,6 +1,6 @@
 Imports ASNA.DataGate.Common
 
-Namespace a
+Namespace DiskBuffers
 
 ''' <summary>
 ''' This is the typed dataset for the single format IV0001P1 (cFormats is 1), keyed by IVSTGR then
@@ -14,7 +14,7 @@ Public Class UrvinnslurFRH_IV0001P
 	''' <summary>
 	''' This stays Nothing until Initialize or InitializeFormats has run.
 	''' </summary>
-	Public IV0001P1Data As IV0001P1
+	Public RecIV0001P1 As IV0001P1
  
   'Constructors for data set
   '-------------------------
@@ -41,7 +41,7 @@ Public Class UrvinnslurFRH_IV0001P
 	Public Overrides Sub InitializeFormats()
 		' The table name must equal the element name IV0001P1 in xmlStr; if the names differ,
 		' Nothing is passed to the constructor.
-		IV0001P1Data = New IV0001P1( Tables("IV0001P1"), Me )
+		RecIV0001P1 = New IV0001P1( Tables("IV0001P1"), Me )
 
 	End Sub
  
@@ -312,7 +312,7 @@ Public Class UrvinnslurFRH_IH0000P
 	''' <summary>
 	''' This stays Nothing until Initialize or InitializeFormats has run.
 	''' </summary>
-	Public IH0000P1Data As IH0000P1
+	Public RecIH0000P1 As IH0000P1
  
   'Constructors for data set
   '-------------------------
@@ -337,7 +337,7 @@ Public Class UrvinnslurFRH_IH0000P
   '-----------------------------------------------------------------
 	Public Overrides Sub InitializeFormats()
 		' This must equal the element name IH0000P1 in xmlStr.
-		IH0000P1Data = New IH0000P1( Tables("IH0000P1"), Me )
+		RecIH0000P1 = New IH0000P1( Tables("IH0000P1"), Me )
 	End Sub
  
   ' The following read in the XML schema from the embedded string xmlStr

@@ -7,7 +7,7 @@ Imports ASNA.DataGate.Common
 Imports System.Data
 Imports System.Runtime.Serialization
 
-Namespace a
+Namespace DiskBuffers
 
 <Serializable(), ToolboxItem(False)>
 Public Class UrvinnslurFRH_IK0000P
@@ -27,7 +27,7 @@ Public Class UrvinnslurFRH_IK0000P
 
    Public Overrides Sub InitializeFormats()
       ' The table name must match the record element name in xmlStr, or Tables returns Nothing.
-      atq = New IK0000P1(Tables("IK0000P1"), Me) 
+      RecIK0000P1 = New IK0000P1(Tables("IK0000P1"), Me) 
    End Sub
 
    Public Overrides Sub Initialize()
@@ -65,7 +65,7 @@ Public Class UrvinnslurFRH_IK0000P
 "  </xs:element>" & vbCrLf & _
 "</xs:schema>"
 
-   Public atq As IK0000P1
+   Public RecIK0000P1 As IK0000P1
 
    <Serializable()>
    Public class IK0000P1 

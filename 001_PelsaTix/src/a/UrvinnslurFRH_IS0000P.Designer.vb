@@ -5,7 +5,7 @@ Imports System.Runtime.Serialization
 Imports ASNA.DataGate.Client
 Imports ASNA.DataGate.Common
 
-Namespace a
+Namespace DiskBuffers
 
   <Serializable(), System.ComponentModel.ToolboxItem(False)> _
   Public Class UrvinnslurFRH_IS0000P
@@ -20,7 +20,7 @@ Namespace a
       End Sub
 
       Public Overrides Sub InitializeFormats()
-          Me.FormatIS0000P1 = New IS0000P1(Me.Tables("IS0000P1"), Me)
+          Me.RecIS0000P1 = New IS0000P1(Me.Tables("IS0000P1"), Me)
       End Sub
 
       Public Overrides Sub Initialize()
@@ -28,7 +28,7 @@ Namespace a
           InitializeFormats()
       End Sub
 
-      Public FormatIS0000P1 As IS0000P1
+      Public RecIS0000P1 As IS0000P1
 
 #Region "Table Class"
       <Serializable()> _

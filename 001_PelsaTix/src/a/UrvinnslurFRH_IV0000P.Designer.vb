@@ -1,4 +1,4 @@
-Namespace a
+Namespace DiskBuffers
 
     <Serializable()> _
     <System.ComponentModel.ToolboxItem(False)> _
@@ -100,7 +100,7 @@ Namespace a
             "  </xs:element>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
             "</xs:schema>"
 
-        Public atk As UrvinnslurFRH_IV0000P.IV0000P1
+        Public RecIV0000P1 As UrvinnslurFRH_IV0000P.IV0000P1
 
         Public Sub New()
             MyBase.New("UrvinnslurFRH_IV0000P")
@@ -111,7 +111,7 @@ Namespace a
         End Sub
 
         Public Overrides Sub InitializeFormats()
-            Me.atk = New UrvinnslurFRH_IV0000P.IV0000P1(MyBase.Tables("IV0000P1"), Me)
+            Me.RecIV0000P1 = New UrvinnslurFRH_IV0000P.IV0000P1(MyBase.Tables("IV0000P1"), Me)
         End Sub
 
         Public Overrides Sub Initialize()

@@ -2,7 +2,7 @@ Option Strict Off
 
 Imports ASNA.DataGate.Client
 
-Namespace b
+Namespace MemBuffers
 ''' <summary>
 ''' The designer toolbox never shows this type. It is serializable, so deserialization also needs
 ''' the protected constructor below.
@@ -139,7 +139,7 @@ Public Class UrvinnslurFRH_MemFileUrvFrh
    ''' This stays Nothing until InitializeFormats runs. Any use of it before Initialize fails with a
    ''' null reference.
    ''' </summary>
-   Public Fmt1 As MemFileFmt1
+   Public RecMemFileFmt1 As MemFileFmt1
 
    Public Sub New()
       MyBase.New("UrvinnslurFRH_MemFileUrvFrh")
@@ -160,12 +160,12 @@ Public Class UrvinnslurFRH_MemFileUrvFrh
    ''' xmlStr, because a name that is not found makes the Tables lookup return Nothing.
    ''' </summary>
    Public Overrides Sub InitializeFormats()
-      Me.Fmt1 = New MemFileFmt1(Me.Tables("MemFileFmt1"), Me)
+      Me.RecMemFileFmt1 = New MemFileFmt1(Me.Tables("MemFileFmt1"), Me)
    End Sub
 
    Public Overrides Sub Initialize()
       ' The schema must be read first, since InitializeFormats looks up the table it creates.
-      ' Swapping these two lines leaves Fmt1 wrapping no table.
+      ' Swapping these two lines leaves RecMemFileFmt1 wrapping no table.
       Me.ReadXmlSchema(New System.IO.StringReader(xmlStr))
       InitializeFormats()
    End Sub
