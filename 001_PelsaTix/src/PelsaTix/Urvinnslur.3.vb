@@ -15,7 +15,7 @@ Partial Public Class Urvinnslur
         ' entry twice.
         CboListi.Items.Add("*Allt")
         Dim xdb As DBFile
-        Dim xs2 As IL0000P_f.IL0000P1.Key
+        Dim xs2 As a.Urvinnslur_IL0000P.IL0000P1.Key
 
         xdb = IL0000P
         xs2 = CType(xdb, IL0000P_f).KeyIL0000P1
@@ -30,7 +30,7 @@ Partial Public Class Urvinnslur
         ' the "%eof" slot while ekkitil is "0", so a leftover "1" would stop the loop whatever the
         ' read returned.
         ekkitil = "0"c
-        IL0000P.ReadSeq("*FILE", True, False, Indicators(99))
+        IL0000P.ReadSeq("*FILE", True, False, aqm(99))
         ' Becomes "1" once the read reports end of file through the "%eof" thread slot. If the
         ' file is empty, the list holds only "*Allt".
         ekkitil = If(If(ekkitil = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
@@ -53,7 +53,7 @@ Partial Public Class Urvinnslur
             ' the name.
             CboListi.Items.Add(xhverf & " " & ILHVEH)
             ekkitil = "0"c
-            IL0000P.ReadSeq("*FILE", True, False, Indicators(99))
+            IL0000P.ReadSeq("*FILE", True, False, aqm(99))
             ekkitil = If(If(ekkitil = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
         End While
         CboListi.Text = "*Allt"
@@ -76,7 +76,7 @@ Partial Public Class Urvinnslur
 
         CboListi.Items.Add("*Allt")
         Dim xdb As DBFile
-        Dim xs2 As IQ0000P_f.IQ0000P1.Key
+        Dim xs2 As a.Urvinnslur_IQ0000P.IQ0000P1.Key
 
         xdb = IQ0000P
         xs2 = CType(xdb, IQ0000P_f).KeyIQ0000P1
@@ -86,7 +86,7 @@ Partial Public Class Urvinnslur
         End With
         xdb.Seek("*FILE", CType(IQ0000P, IQ0000P_f).KeyIQ0000P1, 47)
         ekkitil = "0"c
-        IQ0000P.ReadSeq("*FILE", True, False, Indicators(99))
+        IQ0000P.ReadSeq("*FILE", True, False, aqm(99))
         ekkitil = If(If(ekkitil = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
         While ekkitil = "0"c
             xhverf = MemUnit.MergeRight(MemUnit.DecimalToMemUnits(IQHVER, 4, 0), xhverf)
@@ -100,7 +100,7 @@ Partial Public Class Urvinnslur
             End If
             CboListi.Items.Add(xhverf & " " & IQHVEH)
             ekkitil = "0"c
-            IQ0000P.ReadSeq("*FILE", True, False, Indicators(99))
+            IQ0000P.ReadSeq("*FILE", True, False, aqm(99))
             ekkitil = If(If(ekkitil = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
         End While
 
@@ -121,7 +121,7 @@ Partial Public Class Urvinnslur
 
         CboListi.Items.Add("*Allt")
         Dim xdb As DBFile
-        Dim xs2 As IS0000P_f.IS0000P1.Key
+        Dim xs2 As a.Urvinnslur_IS0000P.IS0000P1.Key
 
         xdb = IS0000P
         xs2 = CType(xdb, IS0000P_f).KeyIS0000P1
@@ -131,7 +131,7 @@ Partial Public Class Urvinnslur
         End With
         xdb.Seek("*FILE", CType(IS0000P, IS0000P_f).KeyIS0000P1, 47)
         ekkitil = "0"c
-        IS0000P.ReadSeq("*FILE", True, False, Indicators(99))
+        IS0000P.ReadSeq("*FILE", True, False, aqm(99))
         ekkitil = If(If(ekkitil = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
         While ekkitil = "0"c
             xhverf = MemUnit.MergeRight(MemUnit.DecimalToMemUnits(ISHVER, 4, 0), xhverf)
@@ -145,7 +145,7 @@ Partial Public Class Urvinnslur
             End If
             CboListi.Items.Add(xhverf & " " & ISHVEH)
             ekkitil = "0"c
-            IS0000P.ReadSeq("*FILE", True, False, Indicators(99))
+            IS0000P.ReadSeq("*FILE", True, False, aqm(99))
             ekkitil = If(If(ekkitil = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
         End While
         CboListi.Text = "*Allt"
@@ -169,7 +169,7 @@ Partial Public Class Urvinnslur
         CboListi.Text = "*Allt"
 
         Dim xdb As DBFile
-        Dim xs2 As IK0000P_f.IK0000P1.Key
+        Dim xs2 As a.Urvinnslur_IK0000P.IK0000P1.Key
 
         xdb = IK0000P
         xs2 = CType(xdb, IK0000P_f).KeyIK0000P1
@@ -179,7 +179,7 @@ Partial Public Class Urvinnslur
         End With
         xdb.Seek("*FILE", CType(IK0000P, IK0000P_f).KeyIK0000P1, 47)
         ekkitil = "0"c
-        IK0000P.ReadSeq("*FILE", True, False, Indicators(99))
+        IK0000P.ReadSeq("*FILE", True, False, aqm(99))
         ekkitil = If(If(ekkitil = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
         While ekkitil = "0"c
             xhverf = MemUnit.MergeRight(MemUnit.DecimalToMemUnits(IKKJOR, 4, 0), xhverf)
@@ -194,7 +194,7 @@ Partial Public Class Urvinnslur
             End If
             CboListi.Items.Add(xhverf & " " & IKKJOH)
             ekkitil = "0"c
-            IK0000P.ReadSeq("*FILE", True, False, Indicators(99))
+            IK0000P.ReadSeq("*FILE", True, False, aqm(99))
             ekkitil = If(If(ekkitil = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
         End While
         chkGotur.Enabled = False
@@ -216,7 +216,7 @@ Partial Public Class Urvinnslur
         ' The names compared here carry trailing blanks to a width of seven. If xglburvinnslur
         ' matches none of them, only "*Allt" is added.
         If HelperFunctions.CompareStrings(Globals.xglburvinnslur, "Hverfi ") = 0 Then
-            Dim xs5 As IG0002L_f.IG0000P1.Key
+            Dim xs5 As a.Urvinnslur_IG0002L.IG0000P1.Key
             xdb = IG0002L
             xs5 = CType(xdb, IG0002L_f).KeyIG0000P1
             With xs5
@@ -225,16 +225,16 @@ Partial Public Class Urvinnslur
             End With
             xdb.Seek("*FILE", CType(IG0002L, IG0002L_f).KeyIG0000P1, 47)
             ekkitil = "0"c
-            IG0002L.ReadSeq("*FILE", True, False, Indicators(99))
+            IG0002L.ReadSeq("*FILE", True, False, aqm(99))
             ekkitil = If(If(ekkitil = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
             While ekkitil = "0"c
                 CboGotur.Items.Add(IGGATA)
                 ekkitil = "0"c
-                IG0002L.ReadSeq("*FILE", True, False, Indicators(99))
+                IG0002L.ReadSeq("*FILE", True, False, aqm(99))
                 ekkitil = If(If(ekkitil = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
             End While
         ElseIf HelperFunctions.CompareStrings(Globals.xglburvinnslur, "Gaggo  ") = 0 Then
-            Dim xs5 As IG0010L_f.IG0000P1.Key
+            Dim xs5 As DataBuffers.Urvinnslur_IG0010L.IG0000P1.Key
             xdb = IG0010L
             xs5 = CType(xdb, IG0010L_f).KeyIG0000P1
             With xs5
@@ -244,16 +244,16 @@ Partial Public Class Urvinnslur
             End With
             xdb.Seek("*FILE", CType(IG0010L, IG0010L_f).KeyIG0000P1, 47)
             ekkitil = "0"c
-            IG0010L.ReadSeq("*FILE", True, False, Indicators(99))
+            IG0010L.ReadSeq("*FILE", True, False, aqm(99))
             ekkitil = If(If(ekkitil = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
             While ekkitil = "0"c
                 CboGotur.Items.Add(IGGATA)
                 ekkitil = "0"c
-                IG0010L.ReadSeq("*FILE", True, False, Indicators(99))
+                IG0010L.ReadSeq("*FILE", True, False, aqm(99))
                 ekkitil = If(If(ekkitil = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
             End While
         ElseIf HelperFunctions.CompareStrings(Globals.xglburvinnslur, "Skoli  ") = 0 Then
-            Dim xs5 As IG0003L_f.IG0000P1.Key
+            Dim xs5 As a.Urvinnslur_IG0003L.IG0000P1.Key
             xdb = IG0003L
             xs5 = CType(xdb, IG0003L_f).KeyIG0000P1
             With xs5
@@ -262,16 +262,16 @@ Partial Public Class Urvinnslur
             End With
             xdb.Seek("*FILE", CType(IG0003L, IG0003L_f).KeyIG0000P1, 47)
             ekkitil = "0"c
-            IG0003L.ReadSeq("*FILE", True, False, Indicators(99))
+            IG0003L.ReadSeq("*FILE", True, False, aqm(99))
             ekkitil = If(If(ekkitil = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
             While ekkitil = "0"c
                 CboGotur.Items.Add(IGGATA)
                 ekkitil = "0"c
-                IG0003L.ReadSeq("*FILE", True, False, Indicators(99))
+                IG0003L.ReadSeq("*FILE", True, False, aqm(99))
                 ekkitil = If(If(ekkitil = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
             End While
         ElseIf HelperFunctions.CompareStrings(Globals.xglburvinnslur, "Leiksk ") = 0 Then
-            Dim xs5 As IG0004L_f.IG0000P1.Key
+            Dim xs5 As a.Urvinnslur_IG0004L.IG0000P1.Key
             xdb = IG0004L
             xs5 = CType(xdb, IG0004L_f).KeyIG0000P1
             With xs5
@@ -280,16 +280,16 @@ Partial Public Class Urvinnslur
             End With
             xdb.Seek("*FILE", CType(IG0004L, IG0004L_f).KeyIG0000P1, 47)
             ekkitil = "0"c
-            IG0004L.ReadSeq("*FILE", True, False, Indicators(99))
+            IG0004L.ReadSeq("*FILE", True, False, aqm(99))
             ekkitil = If(If(ekkitil = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
             While ekkitil = "0"c
                 CboGotur.Items.Add(IGGATA)
                 ekkitil = "0"c
-                IG0004L.ReadSeq("*FILE", True, False, Indicators(99))
+                IG0004L.ReadSeq("*FILE", True, False, aqm(99))
                 ekkitil = If(If(ekkitil = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
             End While
         ElseIf HelperFunctions.CompareStrings(Globals.xglburvinnslur, "Kjord  ") = 0 Then
-            Dim xs5 As IG0005L_f.IG0000P1.Key
+            Dim xs5 As a.Urvinnslur_IG0005L.IG0000P1.Key
             xdb = IG0005L
             xs5 = CType(xdb, IG0005L_f).KeyIG0000P1
             With xs5
@@ -298,12 +298,12 @@ Partial Public Class Urvinnslur
             End With
             xdb.Seek("*FILE", CType(IG0005L, IG0005L_f).KeyIG0000P1, 47)
             ekkitil = "0"c
-            IG0005L.ReadSeq("*FILE", True, False, Indicators(99))
+            IG0005L.ReadSeq("*FILE", True, False, aqm(99))
             ekkitil = If(If(ekkitil = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
             While ekkitil = "0"c
                 CboGotur.Items.Add(IGGATA)
                 ekkitil = "0"c
-                IG0005L.ReadSeq("*FILE", True, False, Indicators(99))
+                IG0005L.ReadSeq("*FILE", True, False, aqm(99))
                 ekkitil = If(If(ekkitil = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
             End While
         End If
@@ -355,12 +355,12 @@ Partial Public Class Urvinnslur
     '**************************************************************************************
     '***************************************************************************************
     ' Þessi subrutina lokar glugganum
-    Private Sub btnExit_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click
         Me.Close()
     End Sub
 
     '****************************************************************************************
-    Private Sub CboListi_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CboListi_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboListi.SelectedValueChanged
         Dim xtic As System.Boolean
         xtic = True
         Dim xhverfi As System.Decimal
@@ -386,7 +386,7 @@ Partial Public Class Urvinnslur
             xhverfi = MemUnit.MemUnitsToDecimal(MemUnit.MergeRight(MemUnit.CharToMemUnitsSigned(HelperFunctions.DoBuiltInSubSt(CboListi.Text, 1, 4)), MemUnit.DecimalToMemUnitsSigned(xhverfi, 4, 0)), 4, 0)
             If HelperFunctions.CompareStrings(Globals.xglburvinnslur, "Hverfi ") = 0 Then
                 Dim xdb As DBFile
-                Dim xs6 As IG0002L_f.IG0000P1.Key
+                Dim xs6 As a.Urvinnslur_IG0002L.IG0000P1.Key
                 xdb = IG0002L
                 xs6 = CType(xdb, IG0002L_f).KeyIG0000P1
                 With xs6
@@ -398,16 +398,16 @@ Partial Public Class Urvinnslur
                 ' record of another district.
                 xdb.Seek("*FILE", CType(IG0002L, IG0002L_f).KeyIG0000P1, 47)
                 ekkitil = "0"c
-                IG0002L.ReadSeq("*FILE", True, False, Indicators(99))
+                IG0002L.ReadSeq("*FILE", True, False, aqm(99))
                 ekkitil = If(If(ekkitil = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
                 While (ekkitil = "0"c) AndAlso (IGHVER = xhverfi)
                     CboGotur.Items.Add(IGGATA)
                     ekkitil = "0"c
-                    IG0002L.ReadSeq("*FILE", True, False, Indicators(99))
+                    IG0002L.ReadSeq("*FILE", True, False, aqm(99))
                     ekkitil = If(If(ekkitil = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
                 End While
             ElseIf HelperFunctions.CompareStrings(Globals.xglburvinnslur, "Gaggo  ") = 0 Then
-                Dim xs5 As IG0010L_f.IG0000P1.Key
+                Dim xs5 As DataBuffers.Urvinnslur_IG0010L.IG0000P1.Key
                 Dim xdb As DBFile
 
                 xdb = IG0010L
@@ -419,17 +419,17 @@ Partial Public Class Urvinnslur
                 End With
                 xdb.Seek("*FILE", CType(IG0010L, IG0010L_f).KeyIG0000P1, 47)
                 ekkitil = "0"c
-                IG0010L.ReadSeq("*FILE", True, False, Indicators(99))
+                IG0010L.ReadSeq("*FILE", True, False, aqm(99))
                 ekkitil = If(If(ekkitil = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
-                While (ekkitil = "0"c) AndAlso (IGSKOL = xhverfi)
+                While (ekkitil = "0"c) AndAlso (IGKOD1 = xhverfi)
                     CboGotur.Items.Add(IGGATA)
                     ekkitil = "0"c
-                    IG0010L.ReadSeq("*FILE", True, False, Indicators(99))
+                    IG0010L.ReadSeq("*FILE", True, False, aqm(99))
                     ekkitil = If(If(ekkitil = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
                 End While
             ElseIf HelperFunctions.CompareStrings(Globals.xglburvinnslur, "Skoli  ") = 0 Then
                 Dim xdb As DBFile
-                Dim xs5 As IG0003L_f.IG0000P1.Key
+                Dim xs5 As a.Urvinnslur_IG0003L.IG0000P1.Key
                 xdb = IG0003L
                 xs5 = CType(xdb, IG0003L_f).KeyIG0000P1
                 With xs5
@@ -438,17 +438,17 @@ Partial Public Class Urvinnslur
                 End With
                 xdb.Seek("*FILE", CType(IG0003L, IG0003L_f).KeyIG0000P1, 47)
                 ekkitil = "0"c
-                IG0003L.ReadSeq("*FILE", True, False, Indicators(99))
+                IG0003L.ReadSeq("*FILE", True, False, aqm(99))
                 ekkitil = If(If(ekkitil = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
                 While (ekkitil = "0"c) AndAlso (IGSKOL = xhverfi)
                     CboGotur.Items.Add(IGGATA)
                     ekkitil = "0"c
-                    IG0003L.ReadSeq("*FILE", True, False, Indicators(99))
+                    IG0003L.ReadSeq("*FILE", True, False, aqm(99))
                     ekkitil = If(If(ekkitil = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
                 End While
             ElseIf HelperFunctions.CompareStrings(Globals.xglburvinnslur, "Leiksk ") = 0 Then
                 Dim xdb As DBFile
-                Dim xs5 As IG0004L_f.IG0000P1.Key
+                Dim xs5 As a.Urvinnslur_IG0004L.IG0000P1.Key
                 xdb = IG0004L
                 xs5 = CType(xdb, IG0004L_f).KeyIG0000P1
                 With xs5
@@ -457,17 +457,17 @@ Partial Public Class Urvinnslur
                 End With
                 xdb.Seek("*FILE", CType(IG0004L, IG0004L_f).KeyIG0000P1, 47)
                 ekkitil = "0"c
-                IG0004L.ReadSeq("*FILE", True, False, Indicators(99))
+                IG0004L.ReadSeq("*FILE", True, False, aqm(99))
                 ekkitil = If(If(ekkitil = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
                 While (ekkitil = "0"c) AndAlso (IGLEIK = xhverfi)
                     CboGotur.Items.Add(IGGATA)
                     ekkitil = "0"c
-                    IG0004L.ReadSeq("*FILE", True, False, Indicators(99))
+                    IG0004L.ReadSeq("*FILE", True, False, aqm(99))
                     ekkitil = If(If(ekkitil = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
                 End While
             ElseIf HelperFunctions.CompareStrings(Globals.xglburvinnslur, "Kjord  ") = 0 Then
                 Dim xdb As DBFile
-                Dim xs5 As IG0005L_f.IG0000P1.Key
+                Dim xs5 As a.Urvinnslur_IG0005L.IG0000P1.Key
                 xdb = IG0005L
                 xs5 = CType(xdb, IG0005L_f).KeyIG0000P1
                 With xs5
@@ -476,12 +476,12 @@ Partial Public Class Urvinnslur
                 End With
                 xdb.Seek("*FILE", CType(IG0005L, IG0005L_f).KeyIG0000P1, 47)
                 ekkitil = "0"c
-                IG0005L.ReadSeq("*FILE", True, False, Indicators(99))
+                IG0005L.ReadSeq("*FILE", True, False, aqm(99))
                 ekkitil = If(If(ekkitil = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
                 While (ekkitil = "0"c) AndAlso (IGKJOR = xhverfi)
                     CboGotur.Items.Add(IGGATA)
                     ekkitil = "0"c
-                    IG0005L.ReadSeq("*FILE", True, False, Indicators(99))
+                    IG0005L.ReadSeq("*FILE", True, False, aqm(99))
                     ekkitil = If(If(ekkitil = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
                 End While
             End If
@@ -495,7 +495,7 @@ Partial Public Class Urvinnslur
 
 
     '**************************************************************************************
-    Private Sub chkAldur_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkAldur_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAldur.CheckedChanged
         Dim xtic As System.Boolean
         xtic = True
         Dim xann As String

@@ -4,7 +4,7 @@ Namespace PelsaTix
 Partial Public Class Urvinnslur
     Inherits System.Windows.Forms.Form
 
-    Private Sub chkHverfi_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkHverfi_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkHverfi.CheckedChanged
 
 
         Dim fstr As String
@@ -55,7 +55,7 @@ Partial Public Class Urvinnslur
 
     End Sub
 
-    Private Sub CboFarTil_SelectedValueChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CboFarTil_SelectedValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CboFarTil.SelectedValueChanged
         Dim ok As Boolean = True
 
 
@@ -81,7 +81,7 @@ Partial Public Class Urvinnslur
 
     End Sub
 
-    Private Sub cboFarFra_SelectedValueChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cboFarFra_SelectedValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cboFarFra.SelectedValueChanged
         Dim ok As Boolean = True
 
         ' This is the same rule as CboFarTil_SelectedValueChanged; keep the two identical.
@@ -152,13 +152,13 @@ Partial Public Class Urvinnslur
         timer1.Enabled = True
     End Sub
 
-    Private Sub timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timer1.Tick
         ' The first tick after the last restart closes the form, so the timer acts as an
         ' inactivity timeout.
         Me.Close()
     End Sub
 
-    Private Sub Urvinnslur_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Urvinnslur_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
         ' The form's MouseMove fires only while the pointer is over the form surface itself.
         ' Movement over child controls does not restart the countdown through this handler.
         UpDateTimer()
@@ -278,7 +278,7 @@ Partial Public Class Urvinnslur
             initFields()
         End Sub
 
-        Public Sub initFields()
+        Public Sub initFields() Implements IDS2.initFields
             athktaldag = "  "
             athktalman = "  "
             athktalar = "  "
@@ -459,7 +459,7 @@ Partial Public Class Urvinnslur
             initFields()
         End Sub
 
-        Public Sub initFields()
+        Public Sub initFields() Implements IDS2.initFields
             athktalman1 = "  "
             athktaldag1 = "  "
         End Sub
@@ -613,7 +613,7 @@ Partial Public Class Urvinnslur
             initFields()
         End Sub
 
-        Public Sub initFields()
+        Public Sub initFields() Implements IDS2.initFields
             dagman = "  "
             dagdag = "  "
         End Sub
@@ -790,7 +790,7 @@ Partial Public Class Urvinnslur
             initFields()
         End Sub
 
-        Public Sub initFields()
+        Public Sub initFields() Implements IDS2.initFields
             stgrsvf = "    "
             stgrsta = "    "
             stgrhus = "    "

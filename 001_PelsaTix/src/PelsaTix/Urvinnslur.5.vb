@@ -19,9 +19,6 @@ Partial Public Class Urvinnslur
 #Region " stadgr / stadgr_DS "
 	Partial Public NotInheritable Class stadgr_DS
         Implements ASNA.VisualRPG.Runtime.IDS2
-        <Global.ASNA.VisualRPG.Runtime.CharTypeAttribute(4)> Public stgrsvf As String
-        <Global.ASNA.VisualRPG.Runtime.CharTypeAttribute(4)> Public stgrsta As String
-        <Global.ASNA.VisualRPG.Runtime.CharTypeAttribute(4)> Public stgrhus As String
 
         ''' <summary>
         ''' Splits a 12-character buffer into three 4-character fields at offsets 0, 4 and 8. For
@@ -125,9 +122,9 @@ Partial Public Class Urvinnslur
     ''' </summary>
     Private Class AM0001P_f : Inherits ASNA.VisualRPG.Runtime.DBFile
 
-		Private buffer As a.Urvinnslur_AM0001P
+		Private buffer As a.AM0101L
 		Private parent As Urvinnslur
-		Public KeyAM0001P1, KezAM0001P1 As a.Urvinnslur_AM0001P.AM0001P1.Key
+		Public KeyAM0001P1, KezAM0001P1 As a.AM0101L.AM0001P1.Key
 
         ''' <summary>
         ''' The file name is fixed here, while the record format, open mode, locking and commit
@@ -143,9 +140,9 @@ Partial Public Class Urvinnslur
         ''' earlier key is not the one this file now holds.
         ''' </summary>
         Protected Overrides Function allocateBuffer() As ASNA.DataGate.Client.AdgDataSet
-            Me.buffer = New a.Urvinnslur_AM0001P()
-            KeyAM0001P1 = New a.Urvinnslur_AM0001P.AM0001P1.Key
-            KezAM0001P1 = New a.Urvinnslur_AM0001P.AM0001P1.Key
+            Me.buffer = New a.AM0101L()
+            KeyAM0001P1 = New a.AM0101L.AM0001P1.Key
+            KezAM0001P1 = New a.AM0101L.AM0001P1.Key
             Return buffer
         End Function
 
@@ -154,7 +151,7 @@ Partial Public Class Urvinnslur
 		''' passed.
 		''' </summary>
 		Protected Overrides Sub populateBuffer(ByVal recordFormat As String)
-            Dim _b As a.Urvinnslur_AM0001P.AM0001P1 = Me.buffer.arp
+            Dim _b As a.AM0101L.AM0001P1 = Me.buffer.RecordAM0001P1
             With parent
                 _b.ATEINK = .ATEINK
                 _b.ATKENN = .ATKENN
@@ -204,7 +201,7 @@ Partial Public Class Urvinnslur
 		''' upper-cased first, and a name listed twice just copies the same field twice.
 		''' </summary>
 		Protected Overrides Sub populateBufferWithFields(ByVal recordFormat As String, ByVal fieldnames() As String)
-            Dim _b As a.Urvinnslur_AM0001P.AM0001P1 = Me.buffer.arp
+            Dim _b As a.AM0101L.AM0001P1 = Me.buffer.RecordAM0001P1
             With parent
                 Dim i As Integer = 0
                 ' The body runs before the test, so an empty fieldnames array throws
@@ -340,7 +337,7 @@ Partial Public Class Urvinnslur
 		''' values not yet written are lost.
 		''' </summary>
 		Protected Overrides Sub populateFields()
-            Dim _b As a.Urvinnslur_AM0001P.AM0001P1 = Me.buffer.arp
+            Dim _b As a.AM0101L.AM0001P1 = Me.buffer.RecordAM0001P1
             With parent
                 .ATEINK = _b.ATEINK
                 .ATKENN = _b.ATKENN
@@ -389,7 +386,7 @@ Partial Public Class Urvinnslur
         ''' fixed length, not empty strings, and numbers become 0D. The blankIndicators branches
         ''' hold no statements, so that flag changes nothing here.
         ''' </summary>
-        Friend Overrides Sub ClearAM0001P1(zeroIndicators As Boolean, blankIndicators As Boolean)
+        Friend Sub ClearAM0001P1(zeroIndicators As Boolean, blankIndicators As Boolean)
             Dim prnt As Urvinnslur = Me.parent
             ' ATKENN is the only field that survives a clear with zeroIndicators True. With False
             ' it is zeroed along with everything else.
@@ -449,9 +446,9 @@ Partial Public Class Urvinnslur
     ''' </summary>
     Private Class AM0106L_f : Inherits ASNA.VisualRPG.Runtime.DBFile
 
-		Private buffer As a.Urvinnslur_AM0106L
+		Private buffer As a.AM0106L
 		Private parent As Urvinnslur
-		Public KeyAM0001P1, KezAM0001P1 As a.Urvinnslur_AM0106L.AM0001P1.Key
+		Public KeyAM0001P1, KezAM0001P1 As a.AM0106L.AM0001P1.Key
 
         Public Sub New(ByVal prnt As Urvinnslur, ByVal _recordFormat As String, ByVal _name As String, ByVal _recLen As Integer, ByVal _origName As String, ByVal _open As Boolean, ByVal _mode As Integer, ByVal _blockMode As String, ByVal _lockType As String, ByVal _commit As String, ByVal _trim As Boolean, ByVal _autoGen As Boolean, ByVal _onOpen As System.Action)
             MyBase.New("AM0106L", _recordFormat, _name, _recLen, _origName, _open, _mode, _blockMode, _lockType, _commit, _trim, _autoGen, _onOpen)
@@ -459,14 +456,14 @@ Partial Public Class Urvinnslur
         End Sub
 
         Protected Overrides Function allocateBuffer() As ASNA.DataGate.Client.AdgDataSet
-            Me.buffer = New a.Urvinnslur_AM0106L()
-            KeyAM0001P1 = New a.Urvinnslur_AM0106L.AM0001P1.Key
-            KezAM0001P1 = New a.Urvinnslur_AM0106L.AM0001P1.Key
+            Me.buffer = New a.AM0106L()
+            KeyAM0001P1 = New a.AM0106L.AM0001P1.Key
+            KezAM0001P1 = New a.AM0106L.AM0001P1.Key
             Return buffer
         End Function
 
 		Protected Overrides Sub populateBuffer(ByVal recordFormat As String)
-            Dim _b As a.Urvinnslur_AM0106L.AM0001P1 = Me.buffer.arq
+            Dim _b As a.AM0106L.AM0001P1 = Me.buffer.RecordAM0001P1
             With parent
                 _b.ATEINK = .ATEINK
                 _b.ATKENN = .ATKENN
@@ -516,7 +513,7 @@ Partial Public Class Urvinnslur
 		''' array is upper-cased in place.
 		''' </summary>
 		Protected Overrides Sub populateBufferWithFields(ByVal recordFormat As String, ByVal fieldnames() As String)
-            Dim _b As a.Urvinnslur_AM0106L.AM0001P1 = Me.buffer.arq
+            Dim _b As a.AM0106L.AM0001P1 = Me.buffer.RecordAM0001P1
             With parent
                 Dim i As Integer = 0
                 Do
@@ -644,7 +641,7 @@ Partial Public Class Urvinnslur
         End Sub
 
 		Protected Overrides Sub populateFields()
-            Dim _b As a.Urvinnslur_AM0106L.AM0001P1 = Me.buffer.arq
+            Dim _b As a.AM0106L.AM0001P1 = Me.buffer.RecordAM0001P1
             With parent
                 .ATEINK = _b.ATEINK
                 .ATKENN = _b.ATKENN
@@ -693,7 +690,7 @@ Partial Public Class Urvinnslur
         ''' differ. Here ATBTIL, ATFJSK and ATFART survive while ATKENN is always zeroed, so the
         ''' form's state after a clear depends on which file's clear ran.
         ''' </summary>
-        Friend Overrides Sub ClearAM0001P1(zeroIndicators As Boolean, blankIndicators As Boolean)
+        Friend Sub ClearAM0001P1(zeroIndicators As Boolean, blankIndicators As Boolean)
             Dim prnt As Urvinnslur = Me.parent
             ' Only with zeroIndicators False are these three fields reset. They are not repeated
             ' in the unconditional list below.
@@ -809,7 +806,7 @@ Partial Public Class Urvinnslur
         ''' <summary>
         ''' ILHVER is kept when zeroIndicators is True. ILHVEH is always reset to blanks.
         ''' </summary>
-        Friend Overrides Sub ClearIL0000P1(zeroIndicators As Boolean, blankIndicators As Boolean)
+        Friend Sub ClearIL0000P1(zeroIndicators As Boolean, blankIndicators As Boolean)
             Dim prnt As Urvinnslur = Me.parent
             If Not zeroIndicators Then
                 If blankIndicators Then

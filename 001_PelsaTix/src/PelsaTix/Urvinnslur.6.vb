@@ -75,7 +75,7 @@ Partial Public Class Urvinnslur
         ''' Resets the screen variables for this file to blank or zero. The flag for the first field
         ''' decides whether that field is reset at all.
         ''' </summary>
-        Friend Overrides Sub ClearIS0000P1(
+        Friend Sub ClearIS0000P1(
                     ISHVERSetNull As Boolean,
                     ISHVEHSetNull As Boolean)
 
@@ -171,7 +171,7 @@ Partial Public Class Urvinnslur
             End With
         End Sub
 
-        Friend Overrides Sub ClearIQ0000P1(
+        Friend Sub ClearIQ0000P1(
                     IQHVERSetNull As Boolean,
                     IQHVEHSetNull As Boolean)
 
@@ -257,7 +257,7 @@ Partial Public Class Urvinnslur
             End With
         End Sub
 
-        Friend Overrides Sub ClearIK0000P1(
+        Friend Sub ClearIK0000P1(
                     IKKJORSetNull As Boolean,
                     IKKJOHSetNull As Boolean)
 
@@ -342,7 +342,7 @@ Partial Public Class Urvinnslur
             End With
         End Sub
 
-        Friend Overrides Sub ClearIH0000P1(
+        Friend Sub ClearIH0000P1(
                     IHHVERSetNull As Boolean,
                     IHHVEHSetNull As Boolean)
 
@@ -509,7 +509,7 @@ Partial Public Class Urvinnslur
             End With
         End Sub
 
-        Friend Overrides Sub ClearIG0000P1(
+        Friend Sub ClearIG0000P1(
                     IGHVERSetNull As Boolean,
                     IGGATASetNull As Boolean)
 
@@ -684,7 +684,7 @@ Partial Public Class Urvinnslur
             End With
         End Sub
 
-        Friend Overrides Sub ClearIG0000P1(
+        Friend Sub ClearIG0000P1(
                     IGSKOLSetNull As Boolean,
                     IGGATASetNull As Boolean)
 
@@ -855,7 +855,7 @@ Partial Public Class Urvinnslur
             End With
         End Sub
 
-        Friend Overrides Sub ClearIG0000P1(
+        Friend Sub ClearIG0000P1(
                     IGLEIKSetNull As Boolean,
                     IGGATASetNull As Boolean)
 

@@ -12,7 +12,7 @@ Partial Public Class Urvinnslur
         ''' replaced.
         ''' </summary>
         Protected Overrides Sub populateFields()
-            With buffer.IG0000P1Record
+            With buffer.arz
                 parent.IGGATA = .IGGATA
                 parent.IGGATS = .IGGATS
                 parent.IGNUMF = .IGNUMF
@@ -36,7 +36,7 @@ Partial Public Class Urvinnslur
         ''' kept when True. IGGATA and the rest are reset on every call. The buffer record is not
         ''' touched.
         ''' </summary>
-        Friend Overrides Sub ClearIG0000P1(ByVal bClearKeys As Boolean, ByVal bOnlyUseDefaults As Boolean)
+        Friend Sub ClearIG0000P1(ByVal bClearKeys As Boolean, ByVal bOnlyUseDefaults As Boolean)
             With parent
                 If bClearKeys = False Then
                     If bOnlyUseDefaults Then
@@ -219,7 +219,7 @@ Partial Public Class Urvinnslur
         ''' fields change. The buffer keeps the last record, so a populateFields call afterwards
         ''' would bring that record back.
         ''' </summary>
-        Friend Overrides Sub ClearIG0000P1(ByVal bClearKeys As Boolean, ByVal bOnlyUseDefaults As Boolean)
+        Friend Sub ClearIG0000P1(ByVal bClearKeys As Boolean, ByVal bOnlyUseDefaults As Boolean)
             With parent
                 ' The fields in this block are the only ones whose reset depends on bClearKeys.
                 If bClearKeys = False Then
@@ -380,7 +380,7 @@ Partial Public Class Urvinnslur
         ''' For this view, IGSKOL and IGGATA are reset only when bClearKeys is False; every other
         ''' field is reset on each call. Only the form's fields change, not the buffer.
         ''' </summary>
-        Friend Overrides Sub ClearIG0000P1(ByVal bClearKeys As Boolean, ByVal bOnlyUseDefaults As Boolean)
+        Friend Sub ClearIG0000P1(ByVal bClearKeys As Boolean, ByVal bOnlyUseDefaults As Boolean)
             With parent
                 If bClearKeys = False Then
                     If bOnlyUseDefaults Then
@@ -540,7 +540,7 @@ Partial Public Class Urvinnslur
         ''' For this view, IGLEIK and IGGATA are reset only when bClearKeys is False; every other
         ''' field is reset on each call. Only the form's fields change, not the buffer.
         ''' </summary>
-        Friend Overrides Sub ClearIG0000P1(ByVal bClearKeys As Boolean, ByVal bOnlyUseDefaults As Boolean)
+        Friend Sub ClearIG0000P1(ByVal bClearKeys As Boolean, ByVal bOnlyUseDefaults As Boolean)
             With parent
                 If bClearKeys = False Then
                     If bOnlyUseDefaults Then
@@ -700,7 +700,7 @@ Partial Public Class Urvinnslur
         ''' For this view, IGKJOR and IGGATA are reset only when bClearKeys is False; every other
         ''' field is reset on each call. Only the form's fields change, not the buffer.
         ''' </summary>
-        Friend Overrides Sub ClearIG0000P1(ByVal bClearKeys As Boolean, ByVal bOnlyUseDefaults As Boolean)
+        Friend Sub ClearIG0000P1(ByVal bClearKeys As Boolean, ByVal bOnlyUseDefaults As Boolean)
             With parent
                 If bClearKeys = False Then
                     If bOnlyUseDefaults Then
@@ -861,7 +861,7 @@ Partial Public Class Urvinnslur
         ''' field, including IGKOD2 to IGKOD4, is reset on each call. Only the form's fields change,
         ''' not the buffer.
         ''' </summary>
-        Friend Overrides Sub ClearIG0000P1(ByVal bClearKeys As Boolean, ByVal bOnlyUseDefaults As Boolean)
+        Friend Sub ClearIG0000P1(ByVal bClearKeys As Boolean, ByVal bOnlyUseDefaults As Boolean)
             With parent
                 If bClearKeys = False Then
                     If bOnlyUseDefaults Then
@@ -895,10 +895,10 @@ Partial Public Class Urvinnslur
         ''' The buffer and keys in this class belong to record format IV0000P1, not IG0000P1, so the
         ''' IG field copies do not apply here.
         ''' </summary>
-        Dim buffer As DataBuffers.Urvinnslur_IV0000P
+        Dim buffer As a.Urvinnslur_IV0000P
         Dim parent As Urvinnslur
-        Public KeyIV0000P1 As DataBuffers.Urvinnslur_IV0000P.IV0000P1.Key
-        Public KezIV0000P1 As DataBuffers.Urvinnslur_IV0000P.IV0000P1.Key
+        Public KeyIV0000P1 As a.Urvinnslur_IV0000P.IV0000P1.Key
+        Public KezIV0000P1 As a.Urvinnslur_IV0000P.IV0000P1.Key
 
     End Class
 

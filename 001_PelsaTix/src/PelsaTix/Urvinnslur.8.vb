@@ -133,7 +133,7 @@ Partial Public Class Urvinnslur
         ''' spaces, not to an empty string, for example three for IVADG and four for IVSTGR.
         ''' isClearAll has no effect on the result.
         ''' </summary>
-        Friend Overrides Sub ClearIV0000P1(ByVal isClearLike As Boolean, ByVal isClearAll As Boolean)
+        Friend Sub ClearIV0000P1(ByVal isClearLike As Boolean, ByVal isClearAll As Boolean)
 
 
             With parent
@@ -288,7 +288,7 @@ Partial Public Class Urvinnslur
         ''' Resets the screen fields for IV0001P. A string field becomes a run of spaces and a
         ''' number becomes 0D.
         ''' </summary>
-        Friend Overrides Sub ClearIV0001P1(ByVal isClearLike As Boolean, ByVal isClearAll As Boolean)
+        Friend Sub ClearIV0001P1(ByVal isClearLike As Boolean, ByVal isClearAll As Boolean)
 
 
             With parent

@@ -5,7 +5,7 @@ Option Infer Off
 Imports ASNA.DataGate.Common
 Imports ASNA.DataGate.Client
 
-Namespace a
+Namespace DataBuffers
 <Global.System.Serializable(), System.ComponentModel.ToolboxItem(False)> _
 Partial Public Class Urvinnslur_IG0006L
    Inherits AdgDataSet
@@ -99,7 +99,7 @@ Partial Public Class Urvinnslur_IG0006L
      "  </xs:element>" & ControlChars.CrLf & _
      "</xs:schema>"
 
-   Public asa As IG0000P1
+   Public IG0000P1Record As IG0000P1
 
    Public Sub New()
       MyBase.New("Urvinnslur_IG0006L")
@@ -110,7 +110,7 @@ Partial Public Class Urvinnslur_IG0006L
    End Sub
 
    Public Overrides Sub InitializeFormats()
-      asa = New IG0000P1(Tables("IG0000P1"), Me)
+      IG0000P1Record = New IG0000P1(Tables("IG0000P1"), Me)
    End Sub
 
    Public Overrides Sub Initialize()

@@ -7,7 +7,7 @@ Imports System.Runtime.Serialization
 Imports ASNA.DataGate.Client
 Imports ASNA.DataGate.Common
 
-Namespace a
+Namespace DataBuffers
 <Serializable()> _
 <System.ComponentModel.ToolboxItem(False)>
 Public Class Urvinnslur_IG0007L
@@ -112,7 +112,7 @@ Public Class Urvinnslur_IG0007L
     End Sub
 
     Public Overrides Sub InitializeFormats()
-        asb = New IG0000P1(MyBase.Tables("IG0000P1"), Me)
+        IG0000P1Record = New IG0000P1(MyBase.Tables("IG0000P1"), Me)
     End Sub
 
     Public Overrides Sub Initialize()
@@ -362,7 +362,7 @@ Public Class Urvinnslur_IG0007L
 
     End Class
 
-    Public asb As IG0000P1
+    Public IG0000P1Record As IG0000P1
 
 End Class
 End Namespace

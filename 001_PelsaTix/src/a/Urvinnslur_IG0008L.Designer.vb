@@ -9,7 +9,7 @@ Imports System.Runtime.Serialization
 Imports System.IO
 Imports System.ComponentModel
 
-Namespace a
+Namespace DataBuffers
 <Serializable(), _
   ToolboxItem(False)> _
 Public Class Urvinnslur_IG0008L
@@ -92,7 +92,7 @@ Public Class Urvinnslur_IG0008L
         MyBase.New(e, i)
     End Sub
     Public Overrides Sub InitializeFormats()
-        asc = New IG0000P1(Me.Tables("IG0000P1"), Me)
+        IG0000P1Record = New IG0000P1(Me.Tables("IG0000P1"), Me)
 
     End Sub
     Public Overrides Sub Initialize()
@@ -100,7 +100,7 @@ Public Class Urvinnslur_IG0008L
         InitializeFormats()
     End Sub
 
-    Public asc As IG0000P1
+    Public IG0000P1Record As IG0000P1
 #Region "Sub-DataSets"
 
     <Serializable()> _

@@ -6,7 +6,7 @@ Imports System.IO
 Imports ASNA.DataGate.Client
 Imports ASNA.DataGate.Common
 
-Namespace a
+Namespace DataBuffers
 ''' <summary>
 ''' Typed dataset for the street register record format IG0000P1. All columns and their order come
 ''' from the schema in xmlStr, not from the property declarations.
@@ -27,7 +27,7 @@ Public Class Urvinnslur_IG0009L
   ''' <summary>
   ''' Stays Nothing until InitializeFormats runs, so it cannot be used straight after construction.
   ''' </summary>
-  Public asd As Urvinnslur_IG0009L.IG0000P1
+  Public IG0000P1Record As Urvinnslur_IG0009L.IG0000P1
 
   Public Sub New()
     ' The name passed here becomes the dataset name handed to the base class.
@@ -45,7 +45,7 @@ Public Class Urvinnslur_IG0009L
   Public Overrides Sub InitializeFormats()
     ' Tables("IG0000P1") exists only after ReadXmlSchema has loaded the schema. Called earlier, it
     ' passes Nothing to the table wrapper.
-    asd = New IG0000P1(Me.Tables("IG0000P1"), Me)
+    IG0000P1Record = New IG0000P1(Me.Tables("IG0000P1"), Me)
   End Sub
 
   Public Overrides Sub Initialize()

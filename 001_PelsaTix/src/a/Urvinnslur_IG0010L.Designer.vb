@@ -3,7 +3,7 @@ Imports System.ComponentModel
 Imports ASNA.DataGate.Common
 Imports ASNA.DataGate.Client
 
-Namespace a
+Namespace DataBuffers
 <Serializable()> _
 <ToolboxItem(False)> _
 Public Class Urvinnslur_IG0010L
@@ -98,7 +98,7 @@ Inherits ASNA.DataGate.Client.AdgDataSet
 
 #Region " IG0000P1 Format "
 
-   Public ase As IG0000P1
+   Public IG0000P1Record As IG0000P1
 
    Public Sub New()
       MyBase.New("Urvinnslur_IG0010L")
@@ -109,7 +109,7 @@ Inherits ASNA.DataGate.Client.AdgDataSet
    End Sub
 
    Public Overrides Sub InitializeFormats()
-      ase = New IG0000P1(Tables("IG0000P1"), Me)
+      IG0000P1Record = New IG0000P1(Tables("IG0000P1"), Me)
    End Sub
 
    Public Overrides Sub Initialize()
