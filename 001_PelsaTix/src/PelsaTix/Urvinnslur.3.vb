@@ -523,5 +523,157 @@ Partial Public Class Urvinnslur
         End If
     End Sub
 
+    '***************************************************************************************
+    'Útlistun: les íbúa gatnanna í valinni skrá, skrifar niðurstöðuna í member IV-skránna og
+    'birtir hana í UrvinnslurFRH.
+    Private Sub BtnUtlistun_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnUtlistun.Click
+        villuleit()
+        If HelperFunctions.CompareStrings(villa, "ja") = 0 Then
+            Return
+        End If
+        ' Report number as UrvinnslurFRH reads it: 1 no districts; 2/3 all districts without/with
+        ' ages; 8 name list of all districts; 4/5 all streets of one district; 6/7 one street.
+        Dim nr As String
+        If Not chkHverfi.Checked Then
+            nr = "1"
+        ElseIf HelperFunctions.CompareStrings(CboListi.Text, "*Allt") = 0 Then
+            nr = If(chkGotur.Checked, "8", If(chkAldur.Checked, "3", "2"))
+        ElseIf HelperFunctions.CompareStrings(CboGotur.Text, "*Allt") = 0 Then
+            nr = If(chkAldur.Checked, "5", "4")
+        Else
+            nr = If(chkAldur.Checked, "7", "6")
+        End If
+        Dim nafnalisti As Boolean = chkGotur.Checked
+        Dim aldursbil As Boolean = chkAldur.Checked AndAlso HelperFunctions.CompareStrings(cboFarFra.Text, "*Allt") <> 0 AndAlso HelperFunctions.CompareStrings(CboFarTil.Text, "*Allt") <> 0
+        If HelperFunctions.CompareStrings(CboListi.Text, "*Allt") <> 0 Then
+            xhverfi = MemUnit.MemUnitsToDecimal(MemUnit.MergeRight(MemUnit.CharToMemUnitsSigned(HelperFunctions.DoBuiltInSubSt(CboListi.Text, 1, 4)), MemUnit.DecimalToMemUnitsSigned(xhverfi, 4, 0)), 4, 0)
+        End If
+        dagsidag.LoadFromBuffer(System.DateTime.Today.ToString("MMdd"))
+
+        ' The member is new for each run and is made in both files, as UrvinnslurFRH opens both.
+        MemberName = "U" & System.DateTime.Now.ToString("HHmmssfff")
+        IV0000P.MemberName = MemberName
+        IV0001P.MemberName = MemberName
+        IV0000P.Open(Globals.ValneroDB, ASNA.DataGate.Common.AccessMode.RWCD, False, False, ASNA.DataGate.Common.ServerCursors.Unspecified)
+        IV0001P.Open(Globals.ValneroDB, ASNA.DataGate.Common.AccessMode.RWCD, False, False, ASNA.DataGate.Common.ServerCursors.Unspecified)
+        AM0001P.Open(Globals.ValneroDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Unspecified)
+        AM0106L.Open(Globals.ValneroDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Unspecified)
+        Dim gotur As DBFile = IG0006L
+        If adgerd = "G" Then gotur = IG0010L
+        If adgerd = "S" Then gotur = IG0007L
+        If adgerd = "L" Then gotur = IG0008L
+        If adgerd = "K" Then gotur = IG0009L
+        gotur.Open(Globals.ValneroDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Unspecified)
+
+        Me.Cursor = Cursors.WaitCursor
+        teljari = 0
+        Dim fjoldi As New SortedDictionary(Of String, Decimal)
+        ' The municipality is taken from the first resident, as in Kynjaskipting.
+        AM0001P.Seek("*FILE", CType(AM0001P, AM0001P_f).KeyAM0001P1, 5)
+        ekkitil = "0"c
+        AM0001P.ReadSeq("*FILE", True, False, aqm(99))
+        Dim svf As String = ATSVFE
+        gotur.Seek("*FILE", Nothing, 5)
+        ekkitil = "0"c
+        gotur.ReadSeq("*FILE", True, False, aqm(99))
+        ekkitil = If(If(ekkitil = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
+        While ekkitil = "0"c
+            hverfi = IGHVER
+            If adgerd = "G" Then hverfi = IGKOD1
+            If adgerd = "S" Then hverfi = IGSKOL
+            If adgerd = "L" Then hverfi = IGLEIK
+            If adgerd = "K" Then hverfi = IGKJOR
+            If (HelperFunctions.CompareStrings(CboListi.Text, "*Allt") = 0 OrElse hverfi = xhverfi) AndAlso (HelperFunctions.CompareStrings(CboGotur.Text, "*Allt") = 0 OrElse HelperFunctions.CompareStrings(CboGotur.Text, IGGATA) = 0) Then
+                With CType(AM0106L, AM0106L_f).KeyAM0001P1
+                    .ATBTIL = FixedString.AdjustRightLength(svf & IGSTGR & "0000", 31)
+                    .KeyPartCount = 1
+                End With
+                AM0106L.Seek("*FILE", CType(AM0106L, AM0106L_f).KeyAM0001P1, 47)
+                ekkitil2 = "0"c
+                AM0106L.ReadSeq("*FILE", True, False, aqm(99))
+                ekkitil2 = If(If(ekkitil2 = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
+                stadgr.LoadFromBuffer(MemUnit.MergeLeft(ATBTIL, stadgr.DumpToBuffer()))
+                While ekkitil2 = "0"c AndAlso HelperFunctions.CompareStrings(stgrsta, IGSTGR) = 0
+                    ' House numbers as the street's IGFLOK says: 1 all, 2 from-to, 3 odd, 4 even.
+                    skrifaokey = "1"
+                    If HelperFunctions.CompareStrings(IGFLOK, "1") <> 0 AndAlso (HelperFunctions.CompareStrings(stgrhus, IGNUMF) < 0 OrElse HelperFunctions.CompareStrings(stgrhus, IGNUMT) > 0) Then skrifaokey = "0"
+                    If HelperFunctions.CompareStrings(IGFLOK, "3") = 0 OrElse HelperFunctions.CompareStrings(IGFLOK, "4") = 0 Then
+                        tala = MemUnit.MemUnitsToDecimal(MemUnit.MergeRight(MemUnit.CharToMemUnitsSigned(stgrslettodda), MemUnit.DecimalToMemUnitsSigned(tala, 4, 0)), 4, 0)
+                        If (tala Mod 2 = 0) = (HelperFunctions.CompareStrings(IGFLOK, "3") = 0) Then skrifaokey = "0"
+                    End If
+                    If HelperFunctions.CompareStrings(ATAFDR, "    ") <> 0 OrElse HelperFunctions.CompareStrings(ATHEIT, "UG") = 0 Then skrifaokey = "0"
+                    If adgerd = "K" Then
+                        athaldur18()
+                        If aldur18 <> "OK" Then skrifaokey = "0"
+                    ElseIf aldursbil AndAlso (ATFART < Globals.xglbffra OrElse ATFART > Globals.xglbftil) Then
+                        skrifaokey = "0"
+                    End If
+                    If skrifaokey = "1" Then
+                        teljari = teljari + 1
+                        IVADG = adgerd & nr & " "
+                        IVHVER = If(nr = "1", 0D, hverfi)
+                        IVSTGR = If(nr < "4", "    ", IGSTGR)
+                        IVGATA = If(nr < "4", " ", IGGATA)
+                        IVFART = If(nr = "2" OrElse ((nr = "4" OrElse nr = "6") AndAlso Not nafnalisti), 0D, ATFART)
+                        If nafnalisti Then
+                            IVKTAL = ATKENN
+                            IVNAFN = ATNAFN
+                            IVHEIM = ATHEIM
+                            IVKYN = ATKYN
+                            IVFJOLSK = ATFJSK
+                            IVFJOL = 0
+                            skrifaIV(nr)
+                        Else
+                            Dim lykill As String = IVHVER.ToString("0000") & FixedString.AdjustRightLength(IVSTGR, 4) & IVFART.ToString("0000") & IVGATA
+                            fjoldi(lykill) = If(fjoldi.ContainsKey(lykill), fjoldi(lykill), 0D) + 1D
+                        End If
+                    End If
+                    ekkitil2 = "0"c
+                    AM0106L.ReadSeq("*FILE", True, False, aqm(99))
+                    ekkitil2 = If(If(ekkitil2 = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
+                    stadgr.LoadFromBuffer(MemUnit.MergeLeft(ATBTIL, stadgr.DumpToBuffer()))
+                End While
+            End If
+            ekkitil = "0"c
+            gotur.ReadSeq("*FILE", True, False, aqm(99))
+            ekkitil = If(If(ekkitil = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
+        End While
+        ' The counts: one row per district, street and year the report keeps.
+        For Each lykill As String In fjoldi.Keys
+            IVADG = adgerd & nr & " "
+            IVHVER = CDec(lykill.Substring(0, 4))
+            IVSTGR = lykill.Substring(4, 4)
+            IVFART = CDec(lykill.Substring(8, 4))
+            IVGATA = lykill.Substring(12)
+            IVFJOL = fjoldi(lykill)
+            IVKTAL = 0
+            IVNAFN = " "
+            IVHEIM = " "
+            IVKYN = " "
+            IVFJOLSK = 0
+            skrifaIV(nr)
+        Next
+        gotur.Close()
+        AM0106L.Close()
+        AM0001P.Close()
+        IV0000P.Close()
+        IV0001P.Close()
+        Me.Cursor = Cursors.Default
+
+        Globals.xglbMember = FixedString.AdjustRightLength(MemberName, 20)
+        Globals.xglUtlistun = nr
+        Dim frh As New UrvinnslurFRH()
+        frh.ShowDialog()
+    End Sub
+
+    ' Reports 5, 7 and 8 go to IV0001P, the others to IV0000P.
+    Private Sub skrifaIV(ByVal nr As String)
+        If nr = "5" OrElse nr = "7" OrElse nr = "8" Then
+            IV0001P.Write("IV0001P1", aqm)
+        Else
+            IV0000P.Write("IV0000P1", aqm)
+        End If
+    End Sub
+
 End Class
 End Namespace
