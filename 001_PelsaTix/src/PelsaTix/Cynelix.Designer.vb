@@ -7,6 +7,11 @@ Partial Class Cynelix
     Friend WithEvents mnuSkrar As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHverfaskra As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuListar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUrvHverfi As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUrvGaggo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUrvSkoli As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUrvLeiksk As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUrvKjord As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHaetta As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents lblSveitarfelag As System.Windows.Forms.Label
     Friend WithEvents lblFjoldi As System.Windows.Forms.Label
@@ -16,6 +21,11 @@ Partial Class Cynelix
         Me.mnuSkrar = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHverfaskra = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuListar = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuUrvHverfi = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuUrvGaggo = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuUrvSkoli = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuUrvLeiksk = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuUrvKjord = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHaetta = New System.Windows.Forms.ToolStripMenuItem()
         Me.lblSveitarfelag = New System.Windows.Forms.Label()
         Me.lblFjoldi = New System.Windows.Forms.Label()
@@ -42,8 +52,24 @@ Partial Class Cynelix
         '
         'mnuListar
         '
+        Me.mnuListar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuUrvHverfi, Me.mnuUrvGaggo, Me.mnuUrvSkoli, Me.mnuUrvLeiksk, Me.mnuUrvKjord})
         Me.mnuListar.Name = "mnuListar"
         Me.mnuListar.Text = "Listar"
+        Me.mnuUrvHverfi.Name = "mnuUrvHverfi"
+        Me.mnuUrvHverfi.Tag = "Hverfi "
+        Me.mnuUrvHverfi.Text = "Útlistun úr hverfaskrá"
+        Me.mnuUrvGaggo.Name = "mnuUrvGaggo"
+        Me.mnuUrvGaggo.Tag = "Gaggo  "
+        Me.mnuUrvGaggo.Text = "Útlistun úr gagnfr.skólaskrá"
+        Me.mnuUrvSkoli.Name = "mnuUrvSkoli"
+        Me.mnuUrvSkoli.Tag = "Skoli  "
+        Me.mnuUrvSkoli.Text = "Útlistun úr skólahverfaskrá"
+        Me.mnuUrvLeiksk.Name = "mnuUrvLeiksk"
+        Me.mnuUrvLeiksk.Tag = "Leiksk "
+        Me.mnuUrvLeiksk.Text = "Útlistun úr leikskólahverfaskrá"
+        Me.mnuUrvKjord.Name = "mnuUrvKjord"
+        Me.mnuUrvKjord.Tag = "Kjord  "
+        Me.mnuUrvKjord.Text = "Útlistun úr kjördeildaskrá"
         '
         'mnuHaetta
         '

@@ -84,6 +84,12 @@ Partial Public Class Cynelix
         Opna(New Hverfaskra())
     End Sub
 
+    ''' <summary>The five listings of Urvinnslur; the entry's Tag is the 7-character list code the screen reads.</summary>
+    Private Sub mnuUrvinnslur_Click(sender As Object, e As EventArgs) Handles mnuUrvHverfi.Click, mnuUrvGaggo.Click, mnuUrvSkoli.Click, mnuUrvLeiksk.Click, mnuUrvKjord.Click
+        Globals.xglburvinnslur = CStr(DirectCast(sender, ToolStripMenuItem).Tag)
+        Opna(New Urvinnslur())
+    End Sub
+
     Private Sub mnuHaetta_Click(sender As Object, e As EventArgs) Handles mnuHaetta.Click
         Close()
     End Sub
