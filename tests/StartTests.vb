@@ -4,58 +4,69 @@ Imports PelsaTix
 Public Class StartTests
 
     ''' <summary>
-    ''' Runs Globals.Main on a thread of its own, since its Application.Exit ends that thread's message
-    ''' loops, answering its dialogs: Grunnar gets the server given, the main window is closed at once.
+    ''' Runs Globals.Main in an application domain of its own, since its Application.Exit ends the
+    ''' message loops of the domain it runs in, answering its dialogs: Grunnar gets the server given,
+    ''' the main window is closed at once. Returns the modal forms opened and the message texts.
     ''' </summary>
-    Private Shared Function Start(server As String, opened As List(Of String)) As Dialogs
-        Dim d As Dialogs = Nothing
-        Dim t As New Threading.Thread(Sub()
-                                          d = Answering(server, opened)
-                                          Globals.Main(Nothing)
-                                          d.Dispose()
-                                      End Sub)
-        t.SetApartmentState(Threading.ApartmentState.STA)
-        t.Start()
-        t.Join()
-        Return d
+    Private Shared Function Start(server As String) As Starter.Result
+        Dim setup As New AppDomainSetup() With {.ApplicationBase = IO.Path.GetDirectoryName(GetType(Starter).Assembly.Location)}
+        Dim domain As AppDomain = AppDomain.CreateDomain("start", Nothing, setup)
+        Try
+            Dim s = DirectCast(domain.CreateInstanceAndUnwrap(GetType(Starter).Assembly.FullName, GetType(Starter).FullName), Starter)
+            Return s.Run(server)
+        Finally
+            AppDomain.Unload(domain)
+        End Try
     End Function
 
-    Private Shared Function Answering(server As String, opened As List(Of String)) As Dialogs
-        Return New Dialogs("OK", Sub(f)
-                                       opened.Add(f.GetType().Name)
-                                       If TypeOf f Is Grunnar Then
-                                           Member(Of TextBox)(f, "txtServer").Text = server
-                                           Member(Of Button)(f, "btnOK").PerformClick()
-                                       Else
-                                           f.Close()
-                                       End If
-                                   End Sub)
-    End Function
+    Public Class Starter
+        Inherits MarshalByRefObject
+
+        <Serializable()> Public Class Result
+            Public Opened As New List(Of String)
+            Public Texts As String
+        End Class
+
+        Public Function Run(server As String) As Result
+            Dim r As New Result()
+            Globals.xgblTimerTimi2 = 1800000
+            Using d As New Dialogs("OK", Sub(f)
+                                             r.Opened.Add(f.GetType().Name)
+                                             If TypeOf f Is Grunnar Then
+                                                 Member(Of TextBox)(f, "txtServer").Text = server
+                                                 Member(Of Button)(f, "btnOK").PerformClick()
+                                             Else
+                                                 f.Close()
+                                             End If
+                                         End Sub)
+                Globals.Main(Nothing)
+                r.Texts = d.AllText()
+            End Using
+            Return r
+        End Function
+    End Class
 
     <Fact>
     Public Sub FirstStartAsksForTheServerAndTheNextGoesStraightToTheMainWindow()
         Dim home = NewStore()
         IO.File.Delete(IO.Path.Combine(home, "names.xml"))
-        Dim opened As New List(Of String)
-        Dim d = Start("localhost", opened)
-        Assert.Contains("Ekki fannst gagnagrunnstenging", d.AllText())
-        Assert.Equal({"Grunnar", "Cynelix"}, opened)
+        Dim r = Start("localhost")
+        Assert.Contains("Ekki fannst gagnagrunnstenging", r.Texts)
+        Assert.Equal({"Grunnar", "Cynelix"}, r.Opened)
         Assert.Equal({"*PUBLIC/VALNERO-WinServer"}, ASNA.DataGate.Providers.DatabaseName.GetNames(True))
 
-        opened.Clear()
-        d = Start("", opened)
-        Assert.Empty(d.Texts)
-        Assert.Equal({"Cynelix"}, opened)
+        r = Start("")
+        Assert.Equal("", r.Texts)
+        Assert.Equal({"Cynelix"}, r.Opened)
     End Sub
 
     <Fact>
     Public Sub AStoredServerElsewhereIsFixedThroughGrunnar()
         NewStore()
         ASNA.DataGate.Providers.DatabaseName.Add("VALNERO-WinServer", "gagnathjonn.example")
-        Dim opened As New List(Of String)
-        Dim d = Start("localhost", opened)
-        Assert.Contains("Ekki tókst að tengjast grunninum", d.AllText())
-        Assert.Equal({"Grunnar", "Cynelix"}, opened)
+        Dim r = Start("localhost")
+        Assert.Contains("Ekki tókst að tengjast grunninum", r.Texts)
+        Assert.Equal({"Grunnar", "Cynelix"}, r.Opened)
         Assert.Equal("localhost", ASNA.DataGate.Providers.DatabaseName.GetServer("VALNERO-WinServer"))
     End Sub
 
