@@ -611,7 +611,7 @@ Partial Public Class AllirIGotuskra
     ''' <summary>
     ''' When this handler runs, the form closes. FormClosing then closes the files.
     ''' </summary>
-    Private Sub timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timer1.Tick
         Close()
     End Sub
 
@@ -893,7 +893,7 @@ Partial Public Class AllirIGotuskra
             Ardmy = FixedString.SetChars(Ardmy, _values, 6, 4)
         End Sub
 
-        Public Sub Clear()
+        Public Sub Clear() Implements IDS2.Clear
             Dagdmy = "  "
             Strik1dmy = " "
             Mandmy = "  "
@@ -992,7 +992,7 @@ Partial Public Class AllirIGotuskra
             stgrhus = FixedString.SetChars(stgrhus, _values, 8, 4)
         End Sub
 
-        Public Sub Clear()
+        Public Sub Clear() Implements IDS2.Clear
             Sveitarfel = "    "
             Gata = "    "
             stgrhus = "    "
@@ -1023,10 +1023,10 @@ Partial Public Class AllirIGotuskra
     Private Class am0108l_f
         Inherits DBFile
 
-        Private buffer As FileDataSets.AllirIGotuskra_am0108l
+        Private buffer As a.AM0108L
         Private parent As AllirIGotuskra
-        Public KeyAM0001P1 As FileDataSets.AllirIGotuskra_am0108l.AM0001P1.Key
-        Public KezAM0001P1 As FileDataSets.AllirIGotuskra_am0108l.AM0001P1.Key
+        Public KeyAM0001P1 As a.AM0108L.AM0001P1.Key
+        Public KezAM0001P1 As a.AM0108L.AM0001P1.Key
 
         Public Sub New(ByVal parentForm As AllirIGotuskra, ByVal fileName As String, ByVal memberName As String, ByVal waitRecord As Integer, ByVal formatName As String, ByVal netFormat As Boolean, ByVal blockFactor As Integer, ByVal commitLevel As String, ByVal accessPath As String, ByVal nameType As String, ByVal addRecords As Boolean, ByVal reuse As Boolean, ByVal onOpen As System.Action)
             MyBase.New("am0108l", fileName, memberName, waitRecord, formatName, netFormat, blockFactor, commitLevel, accessPath, nameType, addRecords, reuse, onOpen)
@@ -1034,11 +1034,11 @@ Partial Public Class AllirIGotuskra
         End Sub
 
         Protected Overrides Function allocateBuffer() As AdgDataSet
-            buffer = New FileDataSets.AllirIGotuskra_am0108l()
+            buffer = New a.AM0108L()
             ' The key objects are created together with the buffer, so they exist only after
             ' allocateBuffer has run.
-            KeyAM0001P1 = New FileDataSets.AllirIGotuskra_am0108l.AM0001P1.Key()
-            KezAM0001P1 = New FileDataSets.AllirIGotuskra_am0108l.AM0001P1.Key()
+            KeyAM0001P1 = New a.AM0108L.AM0001P1.Key()
+            KezAM0001P1 = New a.AM0108L.AM0001P1.Key()
             Return buffer
         End Function
 
@@ -1047,7 +1047,7 @@ Partial Public Class AllirIGotuskra
         ''' after each read.
         ''' </summary>
         Protected Overrides Sub populateBuffer(ByVal formatName As String)
-            Dim record As FileDataSets.AllirIGotuskra_am0108l.AM0001P1 = buffer.RecordAM0001P1
+            Dim record As a.AM0108L.AM0001P1 = buffer.RecordAM0001P1
             Dim owner As AllirIGotuskra = parent
             record.ATEINK = owner.ATEINK
             record.ATKENN = owner.ATKENN
@@ -1091,7 +1091,7 @@ Partial Public Class AllirIGotuskra
         End Sub
 
         Protected Overrides Sub populateBufferWithFields(ByVal formatName As String, ByVal fieldNames As String())
-            Dim record As FileDataSets.AllirIGotuskra_am0108l.AM0001P1 = buffer.RecordAM0001P1
+            Dim record As a.AM0108L.AM0001P1 = buffer.RecordAM0001P1
             Dim owner As AllirIGotuskra = parent
             Dim index As Integer = 0
             ' The body runs before the test, so fieldNames must hold at least one name. The names
@@ -1142,7 +1142,7 @@ Partial Public Class AllirIGotuskra
         End Sub
 
         Protected Overrides Sub populateFields()
-            Dim record As FileDataSets.AllirIGotuskra_am0108l.AM0001P1 = buffer.RecordAM0001P1
+            Dim record As a.AM0108L.AM0001P1 = buffer.RecordAM0001P1
             Dim owner As AllirIGotuskra = parent
             owner.ATEINK = record.ATEINK
             owner.ATKENN = record.ATKENN

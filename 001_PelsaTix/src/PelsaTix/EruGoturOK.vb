@@ -154,7 +154,7 @@ Partial Public Class EruGoturOK
     <IndicatorType>
     Private ekkitil As Char
     <DateTimeTypeAttribute2(2, 0, 0)>
-    Public wklukkudagur As DateTime
+    Public wklukkudagur As System.DateTime
     <CharType(8)>
     Private Wklukka As String
     <FixedDecimalType2(8, 0, CType(2, FixedDecimalType2Attribute.DecimalKind))>
@@ -353,7 +353,7 @@ Partial Public Class EruGoturOK
         ' The file is positioned on the first key part only (KeyPartCount = 1, the ATBTIL part).
         ' The ReadSeq calls that follow therefore walk the file in ATBTIL order.
         Dim setllFile As DBFile = am0106l
-        Dim setllKey As a.EruGoturOK_am0106l.AM0001P1.Key = TryCast(setllFile, am0106l_f).KeyAM0001P1
+        Dim setllKey As a.AM0106L.AM0001P1.Key = TryCast(setllFile, am0106l_f).KeyAM0001P1
         setllKey.ATBTIL = "".PadLeft(31, ChrW(0))
         setllKey.KeyPartCount = 1
         setllFile.Seek("*FILE", CType(TryCast(am0106l, am0106l_f).KeyAM0001P1, AdgKeyTable), 47)
@@ -538,7 +538,7 @@ Partial Public Class EruGoturOK
         xlSheet.Name = "Gotuskra"
 
         wDagur = 0D
-        wklukkudagur = DateTime.Now
+        wklukkudagur = System.DateTime.Now
 
         ' Day, month and year are joined with dots, without zero padding, and padded to 35
         ' characters. The padding is trimmed off again when the text is written to the sheet.
@@ -701,7 +701,7 @@ Partial Public Class EruGoturOK
     ''' <summary>
     ''' Closing the form runs FormClosing, which closes both database files.
     ''' </summary>
-    Private Sub timer1_Tick(sender As Object, e As EventArgs)
+    Private Sub timer1_Tick(sender As Object, e As EventArgs) Handles timer1.Tick
 
         Close()
 
@@ -1266,11 +1266,11 @@ Partial Public Class EruGoturOK
     Private Class am0106l_f
         Inherits DBFile
 
-        Private buffer As a.EruGoturOK_am0106l
+        Private buffer As a.AM0106L
         Private parent As EruGoturOK
 
-        Public KeyAM0001P1 As a.EruGoturOK_am0106l.AM0001P1.Key
-        Public KezAM0001P1 As a.EruGoturOK_am0106l.AM0001P1.Key
+        Public KeyAM0001P1 As a.AM0106L.AM0001P1.Key
+        Public KezAM0001P1 As a.AM0106L.AM0001P1.Key
 
         Public Sub New(ByVal pgm As EruGoturOK, ByVal razName As String, ByVal recordFormat As String, _
                        ByVal waitTime As Integer, ByVal overrideFile As String, ByVal isUpdatable As Boolean, _
@@ -1283,9 +1283,9 @@ Partial Public Class EruGoturOK
         End Sub
 
         Protected Overrides Function allocateBuffer() As AdgDataSet
-            buffer = New a.EruGoturOK_am0106l()
-            KeyAM0001P1 = New a.EruGoturOK_am0106l.AM0001P1.Key()
-            KezAM0001P1 = New a.EruGoturOK_am0106l.AM0001P1.Key()
+            buffer = New a.AM0106L()
+            KeyAM0001P1 = New a.AM0106L.AM0001P1.Key()
+            KezAM0001P1 = New a.AM0106L.AM0001P1.Key()
             Return buffer
         End Function
 
@@ -1293,7 +1293,7 @@ Partial Public Class EruGoturOK
         ''' This copies the form's AT* fields into the record before it goes to the file.
         ''' </summary>
         Protected Overrides Sub populateBuffer(ByVal recFmt As String)
-            Dim record As a.EruGoturOK_am0106l.AM0001P1 = buffer.RecordAM0001P1
+            Dim record As a.AM0106L.AM0001P1 = buffer.RecordAM0001P1
             Dim owner As EruGoturOK = parent
             record.ATEINK = owner.ATEINK
             record.ATKENN = owner.ATKENN
@@ -1337,7 +1337,7 @@ Partial Public Class EruGoturOK
         End Sub
 
         Protected Overrides Sub populateBufferWithFields(ByVal recFmt As String, ByVal fieldList As String())
-            Dim record As a.EruGoturOK_am0106l.AM0001P1 = buffer.RecordAM0001P1
+            Dim record As a.AM0106L.AM0001P1 = buffer.RecordAM0001P1
             Dim owner As EruGoturOK = parent
 
             ' The names are upper-cased inside the caller's own array, so matching ignores case
@@ -1472,7 +1472,7 @@ Partial Public Class EruGoturOK
         ''' ATBTIL, ATHEIT, ATAFDR and ATHEIM from there.
         ''' </summary>
         Protected Overrides Sub populateFields()
-            Dim record As a.EruGoturOK_am0106l.AM0001P1 = buffer.RecordAM0001P1
+            Dim record As a.AM0106L.AM0001P1 = buffer.RecordAM0001P1
             Dim owner As EruGoturOK = parent
             owner.ATEINK = record.ATEINK
             owner.ATKENN = record.ATKENN

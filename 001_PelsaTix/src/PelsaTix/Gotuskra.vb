@@ -71,7 +71,7 @@ Partial Public Class Gotuskra
     Private ekkitil As Char = "0"c
     Private x As Decimal
     Private villa As String = "  "
-    Public wklukkudagur As DateTime
+    Public wklukkudagur As System.DateTime
     Private Wklukka As String = Space(8)
     Private wDagur As Decimal
     Private wVarGertExcel As Char = "0"c
@@ -651,13 +651,13 @@ Partial Public Class Gotuskra
     Private Sub btnExit_Click(sender As System.Object, e As System.EventArgs) Handles btnExit.Click
         Me.Close()
     End Sub
-    Private Sub dataGridView_CellMouseClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs)
+    Private Sub dataGridView_CellMouseClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dataGridView.CellMouseClick
 
         wlina = dataGridView.CurrentRow.Index
         LoadData()
 
     End Sub
-    Private Sub dataGridView_MouseClick(sender As System.Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub dataGridView_MouseClick(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles dataGridView.MouseClick
 
         groupbox1.Visible = False
 
@@ -755,7 +755,7 @@ Partial Public Class Gotuskra
         btnDelete.Visible = True
     End Sub
 
-    Private Sub tbxGata_GotFocus(sender As System.Object, e As System.EventArgs)
+    Private Sub tbxGata_GotFocus(sender As System.Object, e As System.EventArgs) Handles tbxGata.GotFocus
         groupbox1.Visible = False
         Msg.Text = "Hægri smella/Tvísmella á línu = Valmynd"
     End Sub
@@ -1407,7 +1407,7 @@ Partial Public Class Gotuskra
     ''' <summary>
     ''' Closes the form once the idle interval has passed without UpDateTimer restarting it.
     ''' </summary>
-    Private Sub timer1_Tick(sender As System.Object, e As System.EventArgs)
+    Private Sub timer1_Tick(sender As System.Object, e As System.EventArgs) Handles timer1.Tick
         '*---------------------------------------------------------------------
         '* Hætta forritinu
         '*--------------------------------------------------------------------- 
@@ -1811,10 +1811,10 @@ Partial Public Class Gotuskra
     Private Class IQ0000P_f
         Inherits DBFile
 
-        Private buffer As FileData.Gotuskra_IQ0000P
+        Private buffer As DiskFileData.Kynjaskipting_IQ0000P
         Private parent As Gotuskra
-        Public KeyIQ0000P1 As FileData.Gotuskra_IQ0000P.IQ0000P1.Key
-        Public KezIQ0000P1 As FileData.Gotuskra_IQ0000P.IQ0000P1.Key
+        Public KeyIQ0000P1 As DiskFileData.Kynjaskipting_IQ0000P.IQ0000P1.Key
+        Public KezIQ0000P1 As DiskFileData.Kynjaskipting_IQ0000P.IQ0000P1.Key
 
         Public Sub New(owner As Gotuskra, filePath As String, memberName As String, waitRecord As Integer, recordFormat As String, importOpen As Boolean, netBlockFactor As Integer, commitControl As String, shareOption As String, fileNameKind As String, addRecords As Boolean, updateRecords As Boolean, openCallback As System.Action)
             MyBase.New("IQ0000P", filePath, memberName, waitRecord, recordFormat, importOpen, netBlockFactor, commitControl, shareOption, fileNameKind, addRecords, updateRecords, openCallback)
@@ -1822,9 +1822,9 @@ Partial Public Class Gotuskra
         End Sub
 
         Protected Overrides Function allocateBuffer() As ASNA.DataGate.Client.AdgDataSet
-            buffer = New FileData.Gotuskra_IQ0000P()
-            KeyIQ0000P1 = New FileData.Gotuskra_IQ0000P.IQ0000P1.Key()
-            KezIQ0000P1 = New FileData.Gotuskra_IQ0000P.IQ0000P1.Key()
+            buffer = New DiskFileData.Kynjaskipting_IQ0000P()
+            KeyIQ0000P1 = New DiskFileData.Kynjaskipting_IQ0000P.IQ0000P1.Key()
+            KezIQ0000P1 = New DiskFileData.Kynjaskipting_IQ0000P.IQ0000P1.Key()
             Return buffer
         End Function
 

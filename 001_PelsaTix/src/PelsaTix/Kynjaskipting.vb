@@ -113,7 +113,7 @@ Namespace PelsaTix
 
     Private ekkitil As Char = "0"c
     Private ekkitil2 As Char = "0"c
-    Public wklukkudagur As DateTime
+    Public wklukkudagur As System.DateTime
     '******************************************
     Private Wklukka As String = "        "
     Private wDagur As Decimal
@@ -941,7 +941,7 @@ Namespace PelsaTix
     End Sub
 
     ' Loka forriti eftir hvíld
-    Private Sub timer1_Tick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub timer1_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles timer1.Tick
         Me.Close()
     End Sub
 
@@ -1025,7 +1025,7 @@ Namespace PelsaTix
             initFields()
         End Sub
 
-        Public Sub initFields()
+        Public Sub initFields() Implements IDS2.initFields
             stgrsvf = "    "
             stgrsta = "    "
             stgrhus = "    "
@@ -1042,7 +1042,7 @@ Namespace PelsaTix
             Return New String(buf)
         End Function
 
-        Public Overrides Function ToString() As String
+        Public Overrides Function ToString() As String Implements IDS2.ToString
             Return Dump()
         End Function
 
@@ -1116,10 +1116,10 @@ Namespace PelsaTix
     Private Class AM0001P_f
         Inherits DBFile
 
-        Private buffer As DiskFileData.Kynjaskipting_AM0001P
+        Private buffer As a.AM0101L
         Private parent As Kynjaskipting
-        Public KeyAM0001P1 As DiskFileData.Kynjaskipting_AM0001P.AM0001P1.Key
-        Public KezAM0001P1 As DiskFileData.Kynjaskipting_AM0001P.AM0001P1.Key
+        Public KeyAM0001P1 As a.AM0101L.AM0001P1.Key
+        Public KezAM0001P1 As a.AM0101L.AM0001P1.Key
 
         Public Sub New(owner As Kynjaskipting, fileName As String, memberName As String, blockingFactor As Integer, formatName As String, impOpen As Boolean, waitTime As Integer, share As String, commitLock As String, fieldNaming As String, netBlock As Boolean, autoOpen As Boolean, onOpen As System.Action)
             MyBase.New("AM0001P", fileName, memberName, blockingFactor, formatName, impOpen, waitTime, share, commitLock, fieldNaming, netBlock, autoOpen, onOpen)
@@ -1127,9 +1127,9 @@ Namespace PelsaTix
         End Sub
 
         Protected Overrides Function allocateBuffer() As ASNA.DataGate.Client.AdgDataSet
-            buffer = New DiskFileData.Kynjaskipting_AM0001P()
-            KeyAM0001P1 = New DiskFileData.Kynjaskipting_AM0001P.AM0001P1.Key()
-            KezAM0001P1 = New DiskFileData.Kynjaskipting_AM0001P.AM0001P1.Key()
+            buffer = New a.AM0101L()
+            KeyAM0001P1 = New a.AM0101L.AM0001P1.Key()
+            KezAM0001P1 = New a.AM0101L.AM0001P1.Key()
             Return buffer
         End Function
 
@@ -1137,7 +1137,7 @@ Namespace PelsaTix
         ''' Copies the form's AT* fields into the record buffer.
         ''' </summary>
         Protected Overrides Sub populateBuffer(formatName As String)
-            Dim rec As DiskFileData.Kynjaskipting_AM0001P.AM0001P1 = buffer.Record
+            Dim rec As a.AM0101L.AM0001P1 = buffer.RecordAM0001P1
             Dim owner As Kynjaskipting = parent
             rec.ATEINK = owner.ATEINK
             rec.ATKENN = owner.ATKENN
@@ -1181,7 +1181,7 @@ Namespace PelsaTix
         End Sub
 
         Protected Overrides Sub populateBufferWithFields(formatName As String, fieldNames As String())
-            Dim rec As DiskFileData.Kynjaskipting_AM0001P.AM0001P1 = buffer.Record
+            Dim rec As a.AM0101L.AM0001P1 = buffer.RecordAM0001P1
             Dim owner As Kynjaskipting = parent
             Dim idx As Integer = 0
             ' The body runs before the length test, so an empty fieldNames throws. Names are
@@ -1235,7 +1235,7 @@ Namespace PelsaTix
         ''' Copies a read record into the form's fields, replacing whatever AM0106l last put there.
         ''' </summary>
         Protected Overrides Sub populateFields()
-            Dim rec As DiskFileData.Kynjaskipting_AM0001P.AM0001P1 = buffer.Record
+            Dim rec As a.AM0101L.AM0001P1 = buffer.RecordAM0001P1
             Dim owner As Kynjaskipting = parent
             owner.ATEINK = rec.ATEINK
             owner.ATKENN = rec.ATKENN
@@ -1334,10 +1334,10 @@ Namespace PelsaTix
     Private Class AM0106l_f
         Inherits DBFile
 
-        Private buffer As DiskFileData.Kynjaskipting_AM0106l
+        Private buffer As a.AM0106L
         Private parent As Kynjaskipting
-        Public KeyAM0001P1 As DiskFileData.Kynjaskipting_AM0106l.AM0001P1.Key
-        Public KezAM0001P1 As DiskFileData.Kynjaskipting_AM0106l.AM0001P1.Key
+        Public KeyAM0001P1 As a.AM0106L.AM0001P1.Key
+        Public KezAM0001P1 As a.AM0106L.AM0001P1.Key
 
         Public Sub New(owner As Kynjaskipting, fileName As String, memberName As String, blockingFactor As Integer, formatName As String, impOpen As Boolean, waitTime As Integer, share As String, commitLock As String, fieldNaming As String, netBlock As Boolean, autoOpen As Boolean, onOpen As System.Action)
             MyBase.New("AM0106l", fileName, memberName, blockingFactor, formatName, impOpen, waitTime, share, commitLock, fieldNaming, netBlock, autoOpen, onOpen)
@@ -1345,14 +1345,14 @@ Namespace PelsaTix
         End Sub
 
         Protected Overrides Function allocateBuffer() As ASNA.DataGate.Client.AdgDataSet
-            buffer = New DiskFileData.Kynjaskipting_AM0106l()
-            KeyAM0001P1 = New DiskFileData.Kynjaskipting_AM0106l.AM0001P1.Key()
-            KezAM0001P1 = New DiskFileData.Kynjaskipting_AM0106l.AM0001P1.Key()
+            buffer = New a.AM0106L()
+            KeyAM0001P1 = New a.AM0106L.AM0001P1.Key()
+            KezAM0001P1 = New a.AM0106L.AM0001P1.Key()
             Return buffer
         End Function
 
         Protected Overrides Sub populateBuffer(formatName As String)
-            Dim rec As DiskFileData.Kynjaskipting_AM0106l.AM0001P1 = buffer.Record
+            Dim rec As a.AM0106L.AM0001P1 = buffer.RecordAM0001P1
             Dim owner As Kynjaskipting = parent
             rec.ATEINK = owner.ATEINK
             rec.ATKENN = owner.ATKENN
@@ -1396,7 +1396,7 @@ Namespace PelsaTix
         End Sub
 
         Protected Overrides Sub populateBufferWithFields(formatName As String, fieldNames As String())
-            Dim rec As DiskFileData.Kynjaskipting_AM0106l.AM0001P1 = buffer.Record
+            Dim rec As a.AM0106L.AM0001P1 = buffer.RecordAM0001P1
             Dim owner As Kynjaskipting = parent
             Dim idx As Integer = 0
             Do
@@ -1448,7 +1448,7 @@ Namespace PelsaTix
         ''' Each read overwrites ATSVFE and every other AT* field taken from AM0001P.
         ''' </summary>
         Protected Overrides Sub populateFields()
-            Dim rec As DiskFileData.Kynjaskipting_AM0106l.AM0001P1 = buffer.Record
+            Dim rec As a.AM0106L.AM0001P1 = buffer.RecordAM0001P1
             Dim owner As Kynjaskipting = parent
             owner.ATEINK = rec.ATEINK
             owner.ATKENN = rec.ATKENN

@@ -5,7 +5,7 @@ Imports System.Data
 Imports System.Runtime.Serialization
 
 
-Namespace a
+Namespace FileDataSets
   <Serializable(), System.ComponentModel.ToolboxItem(False)>
   Public Class AllirIGotuskra_IG0001L
     Inherits ASNA.DataGate.Client.AdgDataSet
@@ -21,7 +21,7 @@ Namespace a
     End Sub
 
     Public Overrides Sub InitializeFormats()
-      bv = New IG0000P1(Me.Tables("IG0000P1"), Me)
+      RecordIG0000P1 = New IG0000P1(Me.Tables("IG0000P1"), Me)
 
 
     End Sub
@@ -343,7 +343,7 @@ Namespace a
 
     End Class
 
-    Public bv As IG0000P1
+    Public RecordIG0000P1 As IG0000P1
 
   End Class
 

@@ -1,6 +1,6 @@
 Option Strict Off
 
-Namespace a
+Namespace FileData
     
     <System.ComponentModel.ToolboxItem(false),  _
      System.Serializable()>  _
@@ -31,7 +31,7 @@ Namespace a
             "  </xs:element>"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)& _
             "</xs:schema>"
         
-        Public IK0000P1Format As Gotuskra_IK0000P.IK0000P1
+        Public Record As Gotuskra_IK0000P.IK0000P1
         
         Public Sub New()
             MyBase.New("Gotuskra_IK0000P")
@@ -42,7 +42,7 @@ Namespace a
         End Sub
         
         Public Overrides Sub InitializeFormats()
-            IK0000P1Format = New IK0000P1(MyBase.Tables("IK0000P1"), Me)
+            Record = New IK0000P1(MyBase.Tables("IK0000P1"), Me)
         End Sub
         
         Public Overrides Sub Initialize()
@@ -157,7 +157,7 @@ Namespace a
             "  </xs:element>"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)& _
             "</xs:schema>"
         
-        Public IL0000P1Format As Gotuskra_IL0000P.IL0000P1
+        Public Record As Gotuskra_IL0000P.IL0000P1
         
         Public Sub New()
             MyBase.New("Gotuskra_IL0000P")
@@ -168,7 +168,7 @@ Namespace a
         End Sub
         
         Public Overrides Sub InitializeFormats()
-            IL0000P1Format = New IL0000P1(MyBase.Tables("IL0000P1"), Me)
+            Record = New IL0000P1(MyBase.Tables("IL0000P1"), Me)
         End Sub
         
         Public Overrides Sub Initialize()
@@ -283,7 +283,7 @@ Namespace a
             "  </xs:element>"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)& _
             "</xs:schema>"
         
-        Public IS0000P1Format As Gotuskra_IS0000P.IS0000P1
+        Public Record As Gotuskra_IS0000P.IS0000P1
         
         Public Sub New()
             MyBase.New("Gotuskra_IS0000P")
@@ -294,7 +294,7 @@ Namespace a
         End Sub
         
         Public Overrides Sub InitializeFormats()
-            IS0000P1Format = New IS0000P1(MyBase.Tables("IS0000P1"), Me)
+            Record = New IS0000P1(MyBase.Tables("IS0000P1"), Me)
         End Sub
         
         Public Overrides Sub Initialize()

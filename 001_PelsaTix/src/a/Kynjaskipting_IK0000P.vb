@@ -1,7 +1,7 @@
 Imports System.ComponentModel
 Imports ASNA.DataGate.Client
 
-Namespace a
+Namespace DiskFileData
 ''' <summary>
 ''' Keeps the class out of the Windows Forms designer toolbox.
 ''' </summary>
@@ -49,7 +49,7 @@ Public Class Kynjaskipting_IK0000P
     End Sub
 
     Public Overrides Sub InitializeFormats()
-        ik0000p1Format = New IK0000P1(Me.Tables("IK0000P1"), Me)
+        Record = New IK0000P1(Me.Tables("IK0000P1"), Me)
     End Sub
 
     Public Overrides Sub Initialize()
@@ -62,7 +62,7 @@ Public Class Kynjaskipting_IK0000P
     ''' <summary>
     ''' This stays Nothing until InitializeFormats has run.
     ''' </summary>
-    Public ik0000p1Format As IK0000P1
+    Public Record As IK0000P1
 
     <Serializable>
     Public Class IK0000P1

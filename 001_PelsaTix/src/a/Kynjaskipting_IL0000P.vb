@@ -1,7 +1,7 @@
 Imports System.ComponentModel
 Imports ASNA.DataGate.Client
 
-Namespace a
+Namespace DiskFileData
 ''' <summary>
 ''' Hides the class from the Windows Forms designer toolbox.
 ''' </summary>
@@ -49,7 +49,7 @@ Public Class Kynjaskipting_IL0000P
     End Sub
 
     Public Overrides Sub InitializeFormats()
-        il0000p1Format = New IL0000P1(Me.Tables("IL0000P1"), Me)
+        Record = New IL0000P1(Me.Tables("IL0000P1"), Me)
     End Sub
 
     Public Overrides Sub Initialize()
@@ -62,7 +62,7 @@ Public Class Kynjaskipting_IL0000P
     ''' <summary>
     ''' This remains Nothing until InitializeFormats has run.
     ''' </summary>
-    Public il0000p1Format As IL0000P1
+    Public Record As IL0000P1
 
     <Serializable>
     Public Class IL0000P1

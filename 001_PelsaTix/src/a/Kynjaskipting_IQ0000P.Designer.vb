@@ -4,7 +4,7 @@ Imports System.ComponentModel
 Imports System.Runtime.Serialization
 
 
-Namespace a
+Namespace DiskFileData
 <ToolboxItem(False)> _
 <Serializable()> _
 Public Class Kynjaskipting_IQ0000P
@@ -48,7 +48,7 @@ Public Class Kynjaskipting_IQ0000P
    End Sub
 
    Public Overrides Sub InitializeFormats()
-      Me.agm = New IQ0000P1(Me.Tables("IQ0000P1"), Me)
+      Me.Record = New IQ0000P1(Me.Tables("IQ0000P1"), Me)
 
 
    End Sub
@@ -58,7 +58,7 @@ Public Class Kynjaskipting_IQ0000P
       InitializeFormats()
    End Sub
 
-   Public agm As IQ0000P1
+   Public Record As IQ0000P1
 
    <Serializable()> _
    Public Class IQ0000P1

@@ -1,7 +1,7 @@
 Imports System.ComponentModel
 Imports ASNA.DataGate.Client
 
-Namespace a
+Namespace DiskFileData
 <ToolboxItem(False)>
 <Serializable>
 Public Class Kynjaskipting_IS0000P
@@ -46,7 +46,7 @@ Public Class Kynjaskipting_IS0000P
     End Sub
 
     Public Overrides Sub InitializeFormats()
-        is0000p1Format = New IS0000P1(Me.Tables("IS0000P1"), Me)
+        Record = New IS0000P1(Me.Tables("IS0000P1"), Me)
     End Sub
 
     Public Overrides Sub Initialize()
@@ -59,7 +59,7 @@ Public Class Kynjaskipting_IS0000P
     ''' <summary>
     ''' This is Nothing until InitializeFormats has run.
     ''' </summary>
-    Public is0000p1Format As IS0000P1
+    Public Record As IS0000P1
 
     <Serializable>
     Public Class IS0000P1

@@ -1,4 +1,4 @@
-Namespace b
+Namespace MemoryDataSets
 
 <Serializable(), System.ComponentModel.ToolboxItem(False)> _
 Public Class AllirIGotuskra_MemFileAllir
@@ -56,10 +56,10 @@ Public Class AllirIGotuskra_MemFileAllir
         MyBase.New(EInfo, EContext)
     End Sub 'New 
 
-    Public avf As MemFileFmt1
+    Public RecordMemFileFmt1 As MemFileFmt1
 
     Public Overrides Sub InitializeFormats()
-        avf = New MemFileFmt1(MyBase.Tables("MemFileFmt1"), Me)
+        RecordMemFileFmt1 = New MemFileFmt1(MyBase.Tables("MemFileFmt1"), Me)
     End Sub
 
     Public Overrides Sub Initialize()

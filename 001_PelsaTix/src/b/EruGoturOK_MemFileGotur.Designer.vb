@@ -49,10 +49,10 @@ Public Class EruGoturOK_MemFileGotur
         MyBase.New(EInfo, EContext)
     End Sub 'New 
 
-    Public avg As MemFileFmt1
+    Public RecordMemFileFmt1 As MemFileFmt1
 
     Public Overrides Sub InitializeFormats()
-        avg = New MemFileFmt1(MyBase.Tables("MemFileFmt1"), Me)
+        RecordMemFileFmt1 = New MemFileFmt1(MyBase.Tables("MemFileFmt1"), Me)
     End Sub
 
     Public Overrides Sub Initialize()

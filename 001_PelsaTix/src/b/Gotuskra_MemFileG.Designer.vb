@@ -1,4 +1,4 @@
-Namespace b
+Namespace MemoryData
 '''<summary>
 '''Represents a strongly typed in-memory cache of data.
 '''</summary>
@@ -7,7 +7,7 @@ Namespace b
 Public Class Gotuskra_MemFileG
     Inherits ASNA.DataGate.Client.AdgDataSet
     
-    Public tableMemFileGFmt As MemFileGFmt
+    Public Record As MemFileGFmt
     
     Public Shared ReadOnly xmlStr As String
     
@@ -91,7 +91,7 @@ Public Class Gotuskra_MemFileG
     End Sub
     
     Public Overrides Sub InitializeFormats()
-        Me.tableMemFileGFmt = New MemFileGFmt(Me.Tables("MemFileGFmt"), Me)
+        Me.Record = New MemFileGFmt(Me.Tables("MemFileGFmt"), Me)
     End Sub
     
     Public Overloads Overrides Sub Initialize()

@@ -1,4 +1,4 @@
-Namespace b
+Namespace MemoryData
 '''<summary>
 '''Represents a strongly typed in-memory cache of data.
 '''</summary>
@@ -7,7 +7,7 @@ Namespace b
 Public Class Gotuskra_MemFileG2
     Inherits ASNA.DataGate.Client.AdgDataSet
 
-    Public tableMemFileGFmt2 As MemFileGFmt2
+    Public Record As MemFileGFmt2
 
     Public Shared ReadOnly xmlStr As String
 
@@ -91,7 +91,7 @@ Public Class Gotuskra_MemFileG2
     End Sub
 
     Public Overrides Sub InitializeFormats()
-        Me.tableMemFileGFmt2 = New MemFileGFmt2(Me.Tables.Item("MemFileGFmt2"), Me)
+        Me.Record = New MemFileGFmt2(Me.Tables.Item("MemFileGFmt2"), Me)
     End Sub
 
     Public Overloads Overrides Sub Initialize()

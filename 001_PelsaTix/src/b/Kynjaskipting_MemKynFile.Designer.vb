@@ -5,7 +5,7 @@ Imports System.IO
 Imports ASNA.DataGate.Client
 Imports ASNA.DataGate.Common
 
-Namespace b
+Namespace MemoryFileData
 <ToolBoxItem(False)> _
 <Serializable()> _
 Public Class Kynjaskipting_MemKynFile
@@ -101,7 +101,7 @@ Public Class Kynjaskipting_MemKynFile
     End Sub
 
     Overrides Sub InitializeFormats()
-        MemFileFmtTable = New MemFileFmt(Tables("MemFileFmt"), Me)
+        Record = New MemFileFmt(Tables("MemFileFmt"), Me)
     End Sub
 
     Overrides Sub Initialize()
@@ -271,7 +271,7 @@ Public Class Kynjaskipting_MemKynFile
     End Class
 #End Region
 
-    Public MemFileFmtTable As MemFileFmt
+    Public Record As MemFileFmt
 
 End Class
 End Namespace
