@@ -562,8 +562,10 @@ Partial Public Class AllirIGotuskra
             .HorizontalAlignment = Excel.XlHAlign.xlHAlignCenter
             .Font.Name = "Arial"
             .Font.Size = 9
-            .NumberFormat = "0000"  '* Setja .numberformat í kennitölu dálki til að halda tölum í dálki á sama sniði og setja sama á allar frumur svo að excel túlki allt eins og lásum vitlaust eins og kennitölum.
+            .NumberFormat = "0000"  '* "0000" keeps the leading zeros of the four-digit staðgreinir in column B.
         End With
+        ' The kennitala column A is ten digits wide, so a leading zero is kept too.
+        xlSheet.Range(wEndir, "A" + FixedDecimal.ConvertToString(gLine, 4, 0, False)).NumberFormat = "0000000000"
         ' AutoFit runs after all values are in place, so column widths match the longest entry.
         xlRange = xlSheet.Columns
         xlRange.AutoFit()

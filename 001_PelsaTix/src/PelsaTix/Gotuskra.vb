@@ -270,8 +270,12 @@ Partial Public Class Gotuskra
 
             ' Needs a selected row. Its hidden wRRN1 cell gives the memory-file row number, which
             ' ChainRRN reads back into the mG* fields.
+            ' ChainRRN also reloads mRRN1 with the row's stored number, so the row count that
+            ' bounds the Excel export is kept and put back.
+            Dim fjoldi As Decimal = mRRN1
             cRRN1 = FixedDecimal.Truncate(AVRConvert.ToDecimal(dataGridView.SelectedRows(0).Cells("wRRN1").Value.ToString), 5, 0, False)
             MemFileG.ChainRRN("*FILE", AVRConvert.ToInt32(cRRN1), False)
+            mRRN1 = fjoldi
 
             txtGata.Text = mGGATA
             txtStutt.Text = mGGATS.Trim
@@ -546,10 +550,11 @@ Partial Public Class Gotuskra
             Dim skra As DBFile = IG0000P
             Dim lykill = TryCast(skra, IG0000P_f).KeyIG0000P1
             lykill.IGGATA = IGGATA
-            lykill.KeyPartCount = 1
+            lykill.IGNUMF = mGNUMF
+            lykill.KeyPartCount = 2
             Dim visir As Char = "0"c
-            ' The key is the street name alone, so this reads the first record with that name.
-            ' txtGata is disabled in change mode, so the name is the one loaded from the grid row.
+            ' The key is the street name and the stored "from" number of the row that LoadData
+            ' read (mGNUMF), so this reads the selected record. txtGata is disabled in change mode.
             skra.ChainKey("*FILE", lykill, False, visir)
             Thread.SetData(Thread.GetNamedDataSlot("%error"), Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%error"))) OrElse visir <> "0"c)
 
@@ -629,10 +634,11 @@ Partial Public Class Gotuskra
         Dim skra As DBFile = IG0000P
         Dim lykill = TryCast(skra, IG0000P_f).KeyIG0000P1
         lykill.IGGATA = IGGATA
-        lykill.KeyPartCount = 1
+        lykill.IGNUMF = mGNUMF
+        lykill.KeyPartCount = 2
         Dim visir As Char = "0"c
-        ' Deletes by street name alone. IGGATA comes from the disabled txtGata that LoadData
-        ' filled, so the record removed is the first one with the name shown on screen.
+        ' Deletes by street name and "from" number of the row that LoadData read, so the record
+        ' removed is the one shown on screen.
         skra.DeleteByKey("IG0000P1", lykill, visir)
         Thread.SetData(Thread.GetNamedDataSlot("%error"), Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%error"))) OrElse visir <> "0"c)
 

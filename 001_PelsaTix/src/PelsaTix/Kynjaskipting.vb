@@ -861,20 +861,20 @@ Namespace PelsaTix
         Next
 
         ' Límir inn samtölu í Excel
-        xlApp.Cells(minustadgr, 5) = "Samtals:"
-        xlApp.Cells(minustadgr, 6) = Totfjoldikyn1 ' karlar
-        xlApp.Cells(minustadgr, 7) = Totfjoldikyn2 ' konur
-        xlApp.Cells(minustadgr, 8) = Totfjoldikyn3 ' drengir
-        xlApp.Cells(minustadgr, 9) = Totfjoldikyn4 ' stúlkur
-        xlApp.Cells(minustadgr, 10) = Totfjoldikyn7 ' kynsegin 18 og eldri
-        xlApp.Cells(minustadgr, 11) = Totfjoldikyn8 ' kynsegin barn
+        xlApp.Cells(minustadgr, 6) = "Samtals:"
+        xlApp.Cells(minustadgr, 7) = Totfjoldikyn1 ' karlar
+        xlApp.Cells(minustadgr, 8) = Totfjoldikyn2 ' konur
+        xlApp.Cells(minustadgr, 9) = Totfjoldikyn3 ' drengir
+        xlApp.Cells(minustadgr, 10) = Totfjoldikyn4 ' stúlkur
+        xlApp.Cells(minustadgr, 11) = Totfjoldikyn7 ' kynsegin 18 og eldri
+        xlApp.Cells(minustadgr, 12) = Totfjoldikyn8 ' kynsegin barn
 
         ' Style samtalan
         Dim minustadgr1 As String
         Dim minustadgr2 As String
-        ' A1-style addresses for the totals row, columns E through K.
-        minustadgr1 = "E" + FixedDecimal.ConvertToString(minustadgr, 4, 0, False)
-        minustadgr2 = "K" + FixedDecimal.ConvertToString(minustadgr, 4, 0, False)
+        ' A1-style addresses for the totals row, columns F through L.
+        minustadgr1 = "F" + FixedDecimal.ConvertToString(minustadgr, 4, 0, False)
+        minustadgr2 = "L" + FixedDecimal.ConvertToString(minustadgr, 4, 0, False)
         xlRange = xlSheet.Range(minustadgr1, minustadgr2)
         With xlRange
             .HorizontalAlignment = Excel.XlHAlign.xlHAlignCenter
@@ -889,7 +889,7 @@ Namespace PelsaTix
 
         ' Data cells from F7 down to the totals row.
         minustadgr1 = "F" + FixedDecimal.ConvertToString(7D, 1, 0, False)
-        minustadgr2 = "K" + FixedDecimal.ConvertToString(minustadgr, 4, 0, False)
+        minustadgr2 = "L" + FixedDecimal.ConvertToString(minustadgr, 4, 0, False)
 
         xlRange = xlSheet.Range(minustadgr1, minustadgr2)
         With xlRange
@@ -899,8 +899,9 @@ Namespace PelsaTix
             .NumberFormat = "@"
         End With
 
-        minustadgr1 = "L" + FixedDecimal.ConvertToString(7D, 1, 0, False)
-        minustadgr2 = "L" + FixedDecimal.ConvertToString(minustadgr, 4, 0, False)
+        ' Staðgreinir, column M, keeps its leading zeros.
+        minustadgr1 = "M" + FixedDecimal.ConvertToString(7D, 1, 0, False)
+        minustadgr2 = "M" + FixedDecimal.ConvertToString(minustadgr, 4, 0, False)
 
         xlRange = xlSheet.Range(minustadgr1, minustadgr2)
         With xlRange
