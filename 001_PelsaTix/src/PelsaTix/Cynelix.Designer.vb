@@ -6,7 +6,11 @@ Partial Class Cynelix
     Friend WithEvents menuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents mnuSkrar As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHverfaskra As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGotuskra As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuListar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAllirIGotuskra As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEruGoturOK As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuKynjaskipting As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHaetta As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents lblSveitarfelag As System.Windows.Forms.Label
     Friend WithEvents lblFjoldi As System.Windows.Forms.Label
@@ -15,7 +19,11 @@ Partial Class Cynelix
         Me.menuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.mnuSkrar = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHverfaskra = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuGotuskra = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuListar = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuAllirIGotuskra = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuEruGoturOK = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuKynjaskipting = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHaetta = New System.Windows.Forms.ToolStripMenuItem()
         Me.lblSveitarfelag = New System.Windows.Forms.Label()
         Me.lblFjoldi = New System.Windows.Forms.Label()
@@ -31,7 +39,7 @@ Partial Class Cynelix
         '
         'mnuSkrar
         '
-        Me.mnuSkrar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHverfaskra})
+        Me.mnuSkrar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHverfaskra, Me.mnuGotuskra})
         Me.mnuSkrar.Name = "mnuSkrar"
         Me.mnuSkrar.Text = "Skrár"
         '
@@ -40,10 +48,31 @@ Partial Class Cynelix
         Me.mnuHverfaskra.Name = "mnuHverfaskra"
         Me.mnuHverfaskra.Text = "Hverfaskrá"
         '
+        'mnuGotuskra
+        '
+        Me.mnuGotuskra.Name = "mnuGotuskra"
+        Me.mnuGotuskra.Text = "Götuskrá"
+        '
         'mnuListar
         '
+        Me.mnuListar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuAllirIGotuskra, Me.mnuEruGoturOK, Me.mnuKynjaskipting})
         Me.mnuListar.Name = "mnuListar"
         Me.mnuListar.Text = "Listar"
+        '
+        'mnuAllirIGotuskra
+        '
+        Me.mnuAllirIGotuskra.Name = "mnuAllirIGotuskra"
+        Me.mnuAllirIGotuskra.Text = "Afstemming við þjóðskrá"
+        '
+        'mnuEruGoturOK
+        '
+        Me.mnuEruGoturOK.Name = "mnuEruGoturOK"
+        Me.mnuEruGoturOK.Text = "Eru götur rétt skráðar"
+        '
+        'mnuKynjaskipting
+        '
+        Me.mnuKynjaskipting.Name = "mnuKynjaskipting"
+        Me.mnuKynjaskipting.Text = "Kynjaskipting í götum"
         '
         'mnuHaetta
         '

@@ -84,6 +84,23 @@ Partial Public Class Cynelix
         Opna(New Hverfaskra())
     End Sub
 
+    ' Gotuskra reads xglbsvnr, AllirIGotuskra and EruGoturOK xglbFjoldiIbua: LesaSveitarfelag sets both.
+    Private Sub mnuGotuskra_Click(sender As Object, e As EventArgs) Handles mnuGotuskra.Click
+        Opna(New Gotuskra())
+    End Sub
+
+    Private Sub mnuAllirIGotuskra_Click(sender As Object, e As EventArgs) Handles mnuAllirIGotuskra.Click
+        Opna(New AllirIGotuskra())
+    End Sub
+
+    Private Sub mnuEruGoturOK_Click(sender As Object, e As EventArgs) Handles mnuEruGoturOK.Click
+        Opna(New EruGoturOK())
+    End Sub
+
+    Private Sub mnuKynjaskipting_Click(sender As Object, e As EventArgs) Handles mnuKynjaskipting.Click
+        Opna(New Kynjaskipting())
+    End Sub
+
     Private Sub mnuHaetta_Click(sender As Object, e As EventArgs) Handles mnuHaetta.Click
         Close()
     End Sub
