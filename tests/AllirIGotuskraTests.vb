@@ -32,6 +32,17 @@ Friend Module Ibuaskra
         Return DirectCast(Excel.Application.Instances.Last().Workbooks(1).Sheets(1), Excel.Worksheet)
     End Function
 
+    ''' <summary>Closes the window of every sheet the exports showed.</summary>
+    Public Sub CloseExcel()
+        For Each app In Excel.Application.Instances
+            For Each book As Excel.Workbook In app.Workbooks
+                For Each ws As Excel.Worksheet In book.Sheets
+                    ws.ViewWindow?.Close()
+                Next
+            Next
+        Next
+    End Sub
+
 End Module
 
 ''' <summary>Residents whose address no street entry covers, or two cover.</summary>
@@ -54,7 +65,7 @@ Public Class AllirIGotuskraTests
 
             Member(Of Button)(f, "btnExcel1").PerformClick()
             Assert.Equal({"0508907789", "0110", "Bakkabraut 21", "Ekki til"}, {1, 2, 3, 4}.Select(Function(c) Sheet().CellText(9, c).Trim()))
-            Sheet().ViewWindow?.Close()
+            CloseExcel()
 
             grid.SelectAll()
             Member(Of Button)(f, "btnClip").PerformClick()

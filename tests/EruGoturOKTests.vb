@@ -18,7 +18,7 @@ Public Class EruGoturOKTests
 
             Member(Of Button)(f, "btnExcel1").PerformClick()
             Assert.Equal({"0130", "0010", "Hlíðarvegur 1"}, {1, 2, 3}.Select(Function(c) Sheet().CellText(6, c).Trim()))
-            Sheet().ViewWindow?.Close()
+            CloseExcel()
 
             grid.SelectAll()
             Member(Of Button)(f, "btnClip").PerformClick()

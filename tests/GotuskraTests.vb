@@ -123,7 +123,7 @@ Public Class GotuskraTests
             Assert.Equal({"Aðalgata", "0100", "1-Miðbær", "2-Lundur", "3-Grunnskóli", "4-Gaggó", "5-Ráðhús"},
                          {1, 7, 8, 9, 10, 11, 12}.Select(Function(c) sheet.CellText(7, c).Trim()))
             Assert.Equal("9 Ekki til", sheet.CellText(10, 8).Trim())
-            sheet.ViewWindow?.Close()
+            CloseExcel()
         End Using
     End Sub
 
