@@ -71,7 +71,7 @@ Partial Public Class Gotuskra
     Private ekkitil As Char = "0"c
     Private x As Decimal
     Private villa As String = "  "
-    Public wklukkudagur As DateTime
+    Public wklukkudagur As System.DateTime
     Private Wklukka As String = Space(8)
     Private wDagur As Decimal
     Private wVarGertExcel As Char = "0"c
@@ -270,8 +270,12 @@ Partial Public Class Gotuskra
 
             ' Needs a selected row. Its hidden wRRN1 cell gives the memory-file row number, which
             ' ChainRRN reads back into the mG* fields.
+            ' ChainRRN also reloads mRRN1 with the row's stored number, so the row count that
+            ' bounds the Excel export is kept and put back.
+            Dim fjoldi As Decimal = mRRN1
             cRRN1 = FixedDecimal.Truncate(AVRConvert.ToDecimal(dataGridView.SelectedRows(0).Cells("wRRN1").Value.ToString), 5, 0, False)
             MemFileG.ChainRRN("*FILE", AVRConvert.ToInt32(cRRN1), False)
+            mRRN1 = fjoldi
 
             txtGata.Text = mGGATA
             txtStutt.Text = mGGATS.Trim
@@ -546,10 +550,11 @@ Partial Public Class Gotuskra
             Dim skra As DBFile = IG0000P
             Dim lykill = TryCast(skra, IG0000P_f).KeyIG0000P1
             lykill.IGGATA = IGGATA
-            lykill.KeyPartCount = 1
+            lykill.IGNUMF = mGNUMF
+            lykill.KeyPartCount = 2
             Dim visir As Char = "0"c
-            ' The key is the street name alone, so this reads the first record with that name.
-            ' txtGata is disabled in change mode, so the name is the one loaded from the grid row.
+            ' The key is the street name and the stored "from" number of the row that LoadData
+            ' read (mGNUMF), so this reads the selected record. txtGata is disabled in change mode.
             skra.ChainKey("*FILE", lykill, False, visir)
             Thread.SetData(Thread.GetNamedDataSlot("%error"), Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%error"))) OrElse visir <> "0"c)
 
@@ -629,10 +634,11 @@ Partial Public Class Gotuskra
         Dim skra As DBFile = IG0000P
         Dim lykill = TryCast(skra, IG0000P_f).KeyIG0000P1
         lykill.IGGATA = IGGATA
-        lykill.KeyPartCount = 1
+        lykill.IGNUMF = mGNUMF
+        lykill.KeyPartCount = 2
         Dim visir As Char = "0"c
-        ' Deletes by street name alone. IGGATA comes from the disabled txtGata that LoadData
-        ' filled, so the record removed is the first one with the name shown on screen.
+        ' Deletes by street name and "from" number of the row that LoadData read, so the record
+        ' removed is the one shown on screen.
         skra.DeleteByKey("IG0000P1", lykill, visir)
         Thread.SetData(Thread.GetNamedDataSlot("%error"), Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%error"))) OrElse visir <> "0"c)
 
@@ -651,13 +657,13 @@ Partial Public Class Gotuskra
     Private Sub btnExit_Click(sender As System.Object, e As System.EventArgs) Handles btnExit.Click
         Me.Close()
     End Sub
-    Private Sub dataGridView_CellMouseClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs)
+    Private Sub dataGridView_CellMouseClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dataGridView.CellMouseClick
 
         wlina = dataGridView.CurrentRow.Index
         LoadData()
 
     End Sub
-    Private Sub dataGridView_MouseClick(sender As System.Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub dataGridView_MouseClick(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles dataGridView.MouseClick
 
         groupbox1.Visible = False
 
@@ -755,7 +761,7 @@ Partial Public Class Gotuskra
         btnDelete.Visible = True
     End Sub
 
-    Private Sub tbxGata_GotFocus(sender As System.Object, e As System.EventArgs)
+    Private Sub tbxGata_GotFocus(sender As System.Object, e As System.EventArgs) Handles tbxGata.GotFocus
         groupbox1.Visible = False
         Msg.Text = "Hægri smella/Tvísmella á línu = Valmynd"
     End Sub
@@ -1407,7 +1413,7 @@ Partial Public Class Gotuskra
     ''' <summary>
     ''' Closes the form once the idle interval has passed without UpDateTimer restarting it.
     ''' </summary>
-    Private Sub timer1_Tick(sender As System.Object, e As System.EventArgs)
+    Private Sub timer1_Tick(sender As System.Object, e As System.EventArgs) Handles timer1.Tick
         '*---------------------------------------------------------------------
         '* Hætta forritinu
         '*--------------------------------------------------------------------- 
@@ -1811,10 +1817,10 @@ Partial Public Class Gotuskra
     Private Class IQ0000P_f
         Inherits DBFile
 
-        Private buffer As FileData.Gotuskra_IQ0000P
+        Private buffer As DiskFileData.Kynjaskipting_IQ0000P
         Private parent As Gotuskra
-        Public KeyIQ0000P1 As FileData.Gotuskra_IQ0000P.IQ0000P1.Key
-        Public KezIQ0000P1 As FileData.Gotuskra_IQ0000P.IQ0000P1.Key
+        Public KeyIQ0000P1 As DiskFileData.Kynjaskipting_IQ0000P.IQ0000P1.Key
+        Public KezIQ0000P1 As DiskFileData.Kynjaskipting_IQ0000P.IQ0000P1.Key
 
         Public Sub New(owner As Gotuskra, filePath As String, memberName As String, waitRecord As Integer, recordFormat As String, importOpen As Boolean, netBlockFactor As Integer, commitControl As String, shareOption As String, fileNameKind As String, addRecords As Boolean, updateRecords As Boolean, openCallback As System.Action)
             MyBase.New("IQ0000P", filePath, memberName, waitRecord, recordFormat, importOpen, netBlockFactor, commitControl, shareOption, fileNameKind, addRecords, updateRecords, openCallback)
@@ -1822,9 +1828,9 @@ Partial Public Class Gotuskra
         End Sub
 
         Protected Overrides Function allocateBuffer() As ASNA.DataGate.Client.AdgDataSet
-            buffer = New FileData.Gotuskra_IQ0000P()
-            KeyIQ0000P1 = New FileData.Gotuskra_IQ0000P.IQ0000P1.Key()
-            KezIQ0000P1 = New FileData.Gotuskra_IQ0000P.IQ0000P1.Key()
+            buffer = New DiskFileData.Kynjaskipting_IQ0000P()
+            KeyIQ0000P1 = New DiskFileData.Kynjaskipting_IQ0000P.IQ0000P1.Key()
+            KezIQ0000P1 = New DiskFileData.Kynjaskipting_IQ0000P.IQ0000P1.Key()
             Return buffer
         End Function
 
