@@ -87,4 +87,25 @@ Public Class UrvinnslurTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub VilluleitStopsOnABadYearRange()
+        Registers()
+        Globals.xglburvinnslur = "Hverfi "
+        Dim opened As New List(Of String)
+        Using f = Shown(New Urvinnslur()), d As New Dialogs("OK", Sub(s)
+                                                                  opened.Add(s.GetType().Name)
+                                                                  s.Close()
+                                                              End Sub)
+            Member(Of CheckBox)(f, "chkAldur").Checked = True
+            Member(Of ComboBox)(f, "cboFarFra").SelectedIndex = 1
+            Member(Of ComboBox)(f, "CboFarTil").SelectedIndex = 10
+            Member(Of Button)(f, "BtnUtlistun").PerformClick()
+            Assert.Equal("Fæðingarár frá verður að vera minna en fæðingarár til!", Member(Of Label)(f, "Msg").Text)
+            Member(Of ComboBox)(f, "cboFarFra").SelectedIndex = 0
+            Member(Of Button)(f, "BtnUtlistun").PerformClick()
+            Assert.Equal("Ef velja á *Allt þarf að vera *Allt bæði í frá og til!", Member(Of Label)(f, "Msg").Text)
+            Assert.Empty(opened)
+        End Using
+    End Sub
+
 End Class
