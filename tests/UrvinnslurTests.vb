@@ -65,6 +65,22 @@ Public Class UrvinnslurTests
         If kind = 8 Then Assert.StartsWith(expected, String.Join(";", rows)) : Assert.Equal(4, rows.Count) Else Assert.Equal(expected, String.Join(";", rows))
     End Sub
 
+    <Fact>
+    Public Sub ANameListKeepsResidentsOfOneStreetAndYear()
+        Dim rows = Listing("Hverfi ", Sub(f)
+                                          Dim more = ReadData("AMFIL", "AM0001P", "ATKENN", "ATNAFN", "ATHEIM", "ATFART", "ATKYN", "ATSVFE", "ATBTIL")
+                                          more.Add("ATKENN=0707902879|ATNAFN=Gunnar|ATHEIM=Aðalgata 7|ATFART=1990|ATKYN=1|ATSVFE=1000|ATBTIL=10000100007 ")
+                                          WriteData("AMFIL", "AM0001P", "AM0001P1", more.ToArray())
+                                          Member(Of CheckBox)(f, "chkHverfi").Checked = True
+                                          Member(Of CheckBox)(f, "chkAldur").Checked = True
+                                          Member(Of ComboBox)(f, "cboFarFra").SelectedIndex = 100
+                                          Member(Of ComboBox)(f, "CboFarTil").SelectedIndex = 10
+                                          Member(Of CheckBox)(f, "chkGotur").Checked = True
+                                      End Sub)
+        Assert.Contains(rows, Function(r) r.StartsWith("Austur|0100|Aðalgata|1990|0101902219|Anna|"))
+        Assert.Contains(rows, Function(r) r.StartsWith("Austur|0100|Aðalgata|1990|0707902879|Gunnar|"))
+    End Sub
+
     Private Shared Function Items(c As ComboBox) As String()
         Return c.Items.Cast(Of Object)().Select(Function(o) CStr(o).TrimEnd()).ToArray()
     End Function

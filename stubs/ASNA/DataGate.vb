@@ -416,7 +416,7 @@ Namespace ASNA.VisualRPG.Runtime
         Private mOpen As Boolean
         Private mMode As AccessMode
         Private mKeyFields As String()
-        Private mPhysical As Boolean
+        Private mUniqueKey As Boolean
         Private mStore As Store
         Private mOrder As List(Of DataRow)
         Private mOrderVersion As Integer = -1
@@ -468,7 +468,9 @@ Namespace ASNA.VisualRPG.Runtime
             Dim member As String = If(String.IsNullOrEmpty(mMember) OrElse mMember.Trim().ToUpperInvariant() = "*FIRST", "", "." & mMember.Trim().ToUpperInvariant())
             mStore = Store.Get(Path.Combine(ASNA.DataGate.Providers.DatabaseName.Home, "data", mLibrary, physical & member & ".xml"), f.Table)
             mKeyFields = KeyFields(f.Table)
-            mPhysical = (physical = mFile)
+            ' Only the first member keeps its keys unique: a member the program adds is a work
+            ' list, such as a listing, where several records may share a key.
+            mUniqueKey = (physical = mFile) AndAlso member = ""
             mMode = mode
             mOpen = True
             Position = 0
@@ -635,7 +637,7 @@ Namespace ASNA.VisualRPG.Runtime
             Dim t As DataTable = mStore.Table
             Dim r As DataRow = t.NewRow()
             CopyInto(format, r)
-            If mPhysical AndAlso mKeyFields.Length > 0 Then
+            If mUniqueKey AndAlso mKeyFields.Length > 0 Then
                 For Each other As DataRow In Rows()
                     If CompareKeys(other, r, mKeyFields.Length) = 0 Then Return False
                 Next
