@@ -1,4 +1,4 @@
-Namespace DataSets
+Namespace FileBuffers
 <Serializable(), _
     System.ComponentModel.ToolboxItem(False)> _
 Public Class Uppfaerslusaga_IT0000P
@@ -42,7 +42,7 @@ Public Class Uppfaerslusaga_IT0000P
         MyBase.New(info, context)
     End Sub
     Public Overrides Sub InitializeFormats()
-        Me.IT0000P1Table = New IT0000P1(Me.Tables("IT0000P1"), Me)
+        Me.RecIT0000P1 = New IT0000P1(Me.Tables("IT0000P1"), Me)
     End Sub
     Public Overrides Sub Initialize()
         Dim strReader As System.IO.StringReader
@@ -50,7 +50,7 @@ Public Class Uppfaerslusaga_IT0000P
         ReadXmlSchema(strReader)
         InitializeFormats()
     End Sub
-    Public IT0000P1Table As IT0000P1
+    Public RecIT0000P1 As IT0000P1
 
     <Serializable()> _
     Public Class IT0000P1

@@ -213,12 +213,12 @@ Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.Event
 	Close()
 End Sub 'Uppeyðuhnappur
 
-Private Sub dataGridView_CellMouseClick(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs)
+Private Sub dataGridView_CellMouseClick(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs) Handles dataGridView.CellMouseClick
 	wlina = FixedDecimal.Truncate(AVRConvert.ToDecimal(dataGridView.CurrentRow.Index), 5, 0, False)
     LoadData()
 End Sub 
 
-Private Sub dataGridView_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs)
+Private Sub dataGridView_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles dataGridView.MouseClick
 	groupbox1.Visible = False
 	Msg.Text = "Hægri smella á valda línu = Valmynd"
 End Sub ' Mouse
@@ -237,7 +237,7 @@ Private Sub toolStripMnuBreyta_Click(ByVal sender As Object, ByVal e As System.E
 End Sub
 
 ' Check for double click
-Private Sub dataGridView_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+Private Sub dataGridView_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dataGridView.DoubleClick
 End Sub 'Double click af grid 
 
 Private Sub PoppuppMenu()
@@ -271,7 +271,7 @@ Private Sub toolStripMnyEyda_Click(ByVal sender As Object, ByVal e As System.Eve
 	btnDelete.Visible = True
 End Sub 
 
-Private Sub dataGridView_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs)
+Private Sub dataGridView_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles dataGridView.CellFormatting
 	If HelperFunctions.CompareStrings(dataGridView.Columns(e.ColumnIndex).Name, "wNumer") = 0 Then
 		' Empty cells keep their current style.
 		If e.Value Is Nothing Then Return
@@ -300,7 +300,7 @@ Private Sub UpDateTimer()
 	timer1.Enabled = True
 End Sub 'UpDateTimer
 
-Private Sub timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+Private Sub timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles timer1.Tick
 	' Closing also runs MainForm_FormClosing, which closes both files.
 	Close()
 End Sub 'Timer

@@ -16,7 +16,7 @@ Partial Public Class Kjorskra
     ''' </summary>
     Private Class MemKjorFile_f
         Inherits MemoryFile
-        Private buffer As b.Kjorskra_MemKjorFile
+        Private buffer As Global.CyneLix.Leikskolar_MemLeikFile
         Private parent As Kjorskra
         Sub New(ByVal parent As Kjorskra)
             MyBase.New("MemKjorFile")
@@ -24,7 +24,7 @@ Partial Public Class Kjorskra
         End Sub
 
         Protected Overrides Function allocateBuffer() As AdgDataSet
-            Me.buffer = New b.Kjorskra_MemKjorFile
+            Me.buffer = New Global.CyneLix.Leikskolar_MemLeikFile
             Return buffer
         End Function
         Protected Overrides Sub populateBuffer(recordFormat As String)
@@ -63,7 +63,7 @@ Partial Public Class Kjorskra
                 p.mRRN1 = .mRRN1
             End With
         End Sub
-        Friend Overrides Sub ClearMemFileFmt(inDS As Boolean, inBuff As Boolean)
+        Friend Sub ClearMemFileFmt(inDS As Boolean, inBuff As Boolean)
             With parent
                 If inBuff Then
                     .mNumer = 0D
@@ -127,7 +127,7 @@ Partial Public Class Kjorskra
                 parent.IKKJOH = .IKKJOH
             End With
         End Sub
-        Friend Overrides Sub ClearIK0000P1(ByVal inDS As Boolean, ByVal inBuff As Boolean)
+        Friend Sub ClearIK0000P1(ByVal inDS As Boolean, ByVal inBuff As Boolean)
             With parent
                 ' The key field is kept when inDS is set. The description is always blanked.
                 If Not inDS Then
@@ -380,14 +380,14 @@ Partial Public Class Kjorskra
         Me.Close()
     End Sub
 
-    Private Sub dataGridView_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs)
+    Private Sub dataGridView_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dataGridView.CellMouseClick
 
         wlina = FixedDecimal.Truncate(AVRConvert.ToDecimal(dataGridView.CurrentRow.Index), 5, 0, False)
         LoadData()
 
     End Sub
 
-    Private Sub dataGridView_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub dataGridView_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dataGridView.MouseClick
 
         groupbox1.Visible = False
         Msg.Text = "Hægri smella á valda línu = Valmynd"
@@ -449,7 +449,7 @@ Partial Public Class Kjorskra
 
     End Sub
 
-    Private Sub dataGridView_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs)
+    Private Sub dataGridView_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles dataGridView.CellFormatting
 
         If HelperFunctions.CompareStrings(dataGridView.Columns(e.ColumnIndex).Name, "wNumer") = 0 AndAlso Not e.Value Is Nothing Then
             ' A row whose number is "7" gets the grey style. Every other row is set to white
@@ -498,7 +498,7 @@ Partial Public Class Kjorskra
 
     End Sub
 
-    Private Sub timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles timer1.Tick
         Me.Close()
     End Sub
 

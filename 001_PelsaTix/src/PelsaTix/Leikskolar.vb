@@ -234,12 +234,12 @@ Partial Public Class Leikskolar
         Me.Close()
     End Sub
 
-    Private Sub dataGridView_CellMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs)
+    Private Sub dataGridView_CellMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dataGridView.CellMouseClick
         wlina = FixedDecimal.Truncate(AVRConvert.ToDecimal(dataGridView.CurrentRow.Index), 5, 0, False)
         LoadData()
     End Sub
 
-    Private Sub dataGridView_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub dataGridView_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dataGridView.MouseClick
         groupbox1.Visible = False
         Msg.Text = "Hægri smella á valda línu = Valmynd"
     End Sub
@@ -258,7 +258,7 @@ Partial Public Class Leikskolar
         btnDelete.Visible = False
     End Sub
 
-    Private Sub dataGridView_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dataGridView_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dataGridView.DoubleClick
 
     End Sub
 
@@ -291,7 +291,7 @@ Partial Public Class Leikskolar
         btnDelete.Visible = True
     End Sub
 
-    Private Sub dataGridView_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs)
+    Private Sub dataGridView_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles dataGridView.CellFormatting
         If HelperFunctions.CompareStrings(dataGridView.Columns(e.ColumnIndex).Name, "wNumer") = 0 Then
             If e.Value Is Nothing Then Return
             If HelperFunctions.CompareStrings(e.Value.ToString(), "7") = 0 Then
@@ -319,7 +319,7 @@ Partial Public Class Leikskolar
         timer1.Enabled = True
     End Sub
 
-    Private Sub timer1_Tick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub timer1_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles timer1.Tick
         Me.Close()
     End Sub
 
@@ -347,18 +347,18 @@ Partial Public Class Leikskolar
     ''' </summary>
     Private Class IL0000P_f
         Inherits DBFile
-        Private buffer As CyneLix.Leikskolar_IL0000P
+        Private buffer As Global.CyneLix.Leikskolar_IL0000P
         Private parent As Leikskolar
-        Public KeyIL0000P1 As CyneLix.Leikskolar_IL0000P.IL0000P1.Key
-        Public KezIL0000P1 As CyneLix.Leikskolar_IL0000P.IL0000P1.Key
+        Public KeyIL0000P1 As Global.CyneLix.Leikskolar_IL0000P.IL0000P1.Key
+        Public KezIL0000P1 As Global.CyneLix.Leikskolar_IL0000P.IL0000P1.Key
         Public Sub New(ByVal parent As Leikskolar, ByVal fileName As String, ByVal formatName As String, ByVal recordBufferLength As Int32, ByVal openMode As String, ByVal commitmentControl As Boolean, ByVal pageByRRN As Int32, ByVal selectStatement As String, ByVal orderByStatement As String, ByVal windowType As String, ByVal useServerCursors As Boolean, ByVal generateCLS As Boolean, ByVal asyncReply As System.Action)
             MyBase.New("IL0000P", fileName, formatName, recordBufferLength, openMode, commitmentControl, pageByRRN, selectStatement, orderByStatement, windowType, useServerCursors, generateCLS, asyncReply)
             Me.parent = parent
         End Sub
         Protected Overrides Function allocateBuffer() As AdgDataSet
-            buffer = New CyneLix.Leikskolar_IL0000P()
-            KeyIL0000P1 = New CyneLix.Leikskolar_IL0000P.IL0000P1.Key()
-            KezIL0000P1 = New CyneLix.Leikskolar_IL0000P.IL0000P1.Key()
+            buffer = New Global.CyneLix.Leikskolar_IL0000P()
+            KeyIL0000P1 = New Global.CyneLix.Leikskolar_IL0000P.IL0000P1.Key()
+            KezIL0000P1 = New Global.CyneLix.Leikskolar_IL0000P.IL0000P1.Key()
             Return buffer
         End Function
         Protected Overrides Sub populateBuffer(ByVal recordFormatName As String)
@@ -390,7 +390,7 @@ Partial Public Class Leikskolar
         ''' <summary>
         ''' The number is kept when name is true, and the name is always reset to 31 spaces.
         ''' </summary>
-        Friend Overrides Sub ClearIL0000P1(ByVal name As Boolean, ByVal all As Boolean)
+        Friend Sub ClearIL0000P1(ByVal name As Boolean, ByVal all As Boolean)
             With parent
                 If Not name Then
                     .ILHVER = Decimal.Zero
@@ -405,14 +405,14 @@ Partial Public Class Leikskolar
     ''' </summary>
     Private Class MemLeikFile_f
         Inherits MemoryFile
-        Private buffer As CyneLix.Leikskolar_MemLeikFile
+        Private buffer As Global.CyneLix.Leikskolar_MemLeikFile
         Private parent As Leikskolar
         Public Sub New(ByVal parent As Leikskolar)
             MyBase.New("MemLeikFile")
             Me.parent = parent
         End Sub
         Protected Overrides Function allocateBuffer() As AdgDataSet
-            buffer = New CyneLix.Leikskolar_MemLeikFile()
+            buffer = New Global.CyneLix.Leikskolar_MemLeikFile()
             Return buffer
         End Function
         Protected Overrides Sub populateBuffer(ByVal recordFormatName As String)
@@ -445,7 +445,7 @@ Partial Public Class Leikskolar
         ''' <summary>
         ''' Fields are reset only when all is true.
         ''' </summary>
-        Friend Overrides Sub ClearMemFileFmt(ByVal name As Boolean, ByVal all As Boolean)
+        Friend Sub ClearMemFileFmt(ByVal name As Boolean, ByVal all As Boolean)
             With parent
                 If all Then
                     .mNumer = Decimal.Zero

@@ -279,7 +279,7 @@ Public Class Nafnognetfang
         ''' <summary>
         ''' When exceptKeys is True, INUSER is kept so that the key survives the clear.
         ''' </summary>
-        Friend Overrides Sub ClearIN0000P1(ByVal exceptKeys As Boolean, ByVal exceptNulls As Boolean)
+        Friend Sub ClearIN0000P1(ByVal exceptKeys As Boolean, ByVal exceptNulls As Boolean)
             With parent
                 If exceptKeys = False Then
                     .INUSER = "          " & "          " & "          "

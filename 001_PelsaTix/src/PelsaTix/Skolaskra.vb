@@ -5,7 +5,7 @@ Imports ASNA.DataGate.Client
 Imports ASNA.DataGate.Common
 
 Namespace PelsaTix
-Partial Public Class Skolaskra
+Partial Public Class Skolaskra : Inherits System.Windows.Forms.Form
 
 #Region "RVG Global variables"
 
@@ -113,7 +113,7 @@ Partial Public Class Skolaskra
             End With
         End Sub
 
-        Friend Overrides Sub ClearIS0000P1(keysOnly As Boolean, fieldsOnly As Boolean)
+        Friend Sub ClearIS0000P1(keysOnly As Boolean, fieldsOnly As Boolean)
             With parent
                 If Not (keysOnly) Then
                     If fieldsOnly Then
@@ -194,7 +194,7 @@ Partial Public Class Skolaskra
         ''' <summary>
         ''' Clears only when fieldsOnly is set; keysOnly has no effect here.
         ''' </summary>
-        Friend Overrides Sub ClearMemFileFmt(keysOnly As Boolean, fieldsOnly As Boolean)
+        Friend Sub ClearMemFileFmt(keysOnly As Boolean, fieldsOnly As Boolean)
             With parent
                 If fieldsOnly Then
                     .mNumer = 0
@@ -474,13 +474,13 @@ Partial Public Class Skolaskra
     End Sub
 
 
-    Private Sub dataGridView_CellMouseClick(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs)
+    Private Sub dataGridView_CellMouseClick(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs) Handles dataGridView.CellMouseClick
         wlina = FixedDecimal.Truncate(AVRConvert.ToDecimal(dataGridView.CurrentRow.Index), 5, 0, False)  'True line Record
         LoadData()                                 'Hleð inn víkjandi upplýsingum
     End Sub
 
 
-    Private Sub dataGridView_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs)
+    Private Sub dataGridView_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles dataGridView.MouseClick
         groupbox1.Visible = False                  ' Óvirki gluggi
         Msg.Text = "Hægri smella á valda línu = Valmynd"
     End Sub
@@ -504,7 +504,7 @@ Partial Public Class Skolaskra
 
     End Sub
 
-    Private Sub dataGridView_DoubleClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub dataGridView_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles dataGridView.DoubleClick
     End Sub
 
     Private Sub PoppuppMenu()
@@ -544,7 +544,7 @@ Partial Public Class Skolaskra
 
     End Sub
 
-    Private Sub dataGridView_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs)
+    Private Sub dataGridView_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles dataGridView.CellFormatting
     End Sub
 
     Private Sub tbxNumer_GotFocus(sender As Object, e As EventArgs) Handles tbxNumer.GotFocus
@@ -562,7 +562,7 @@ Partial Public Class Skolaskra
 
     End Sub
 
-    Private Sub timer1_Tick(sender As Object, e As EventArgs)
+    Private Sub timer1_Tick(sender As Object, e As EventArgs) Handles timer1.Tick
         Close()
     End Sub
     ''' <summary>

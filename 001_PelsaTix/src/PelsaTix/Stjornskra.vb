@@ -448,7 +448,7 @@ End Sub
 ''' <summary>
 ''' Closing raises FormClosing, which closes the three files and detaches the system event handler.
 ''' </summary>
-Private Sub timer1_Tick(sender As System.Object, e As System.EventArgs)
+Private Sub timer1_Tick(sender As System.Object, e As System.EventArgs) Handles timer1.Tick
     ' If user has been idle then this form will be closed
     Me.Close()
 
@@ -580,7 +580,7 @@ Private Class IC0000P_f
     ''' When clearInit is True, the key field ICKENN keeps its value. The other fields are reset to
     ''' zero or to blanks of full width.
     ''' </summary>
-    Friend Overrides Sub ClearIC0000P1(ByVal clearInit As Boolean, clearRecord As Boolean)
+    Friend Sub ClearIC0000P1(ByVal clearInit As Boolean, clearRecord As Boolean)
         With parent
             If Not clearInit Then
                 .ICKENN = 0
@@ -656,7 +656,7 @@ Private Class AM0005P_f
     ''' <summary>
     ''' When clearInit is True, the key field APPONR keeps its value.
     ''' </summary>
-    Friend Overrides Sub ClearAM0005P1(ByVal clearInit As Boolean, clearRecord As Boolean)
+    Friend Sub ClearAM0005P1(ByVal clearInit As Boolean, clearRecord As Boolean)
         With parent
             If Not clearInit Then
                 .APPONR = 0
@@ -730,7 +730,7 @@ Private Class AM0004P_f
     ''' <summary>
     ''' When clearInit is True, the key field ASSVNR keeps its value.
     ''' </summary>
-    Friend Overrides Sub ClearAM0004P1(ByVal clearInit As Boolean, clearRecord As Boolean)
+    Friend Sub ClearAM0004P1(ByVal clearInit As Boolean, clearRecord As Boolean)
         With parent
             If Not clearInit Then
                 .ASSVNR = "    "

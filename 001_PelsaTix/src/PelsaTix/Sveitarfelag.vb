@@ -97,7 +97,7 @@ Partial Public Class Sveitarfelag
         ' Each file operation clears the shared %error flag first, then ORs in its own error
         ' indicator. The flag therefore reflects only that operation.
         Thread.SetData(Thread.GetNamedDataSlot("%error"), False)
-        Dim key As FileFormats.Sveitarfelag_AM0004P.AM0004P1.Key = TryCast(AM0004P, AM0004P_f).KeyAM0004P1
+        Dim key As DataLinks.Cynelix_AM0004P.AM0004P1.Key = TryCast(AM0004P, AM0004P_f).KeyAM0004P1
         key.ASSVNR = ASSVNR
         key.KeyPartCount = 1
         Dim errorIndicator As Char = "0"c
@@ -177,7 +177,7 @@ Partial Public Class Sveitarfelag
         ASSVNR = FixedString.AdjustRightLength(txtwSvfe.Text, 4)
 
         Thread.SetData(Thread.GetNamedDataSlot("%error"), False)
-        Dim key As FileFormats.Sveitarfelag_AM0004P.AM0004P1.Key = TryCast(AM0004P, AM0004P_f).KeyAM0004P1
+        Dim key As DataLinks.Cynelix_AM0004P.AM0004P1.Key = TryCast(AM0004P, AM0004P_f).KeyAM0004P1
         key.ASSVNR = ASSVNR
         key.KeyPartCount = 1
         Dim errorIndicator As Char = "0"c
@@ -233,7 +233,7 @@ Partial Public Class Sveitarfelag
         LoadFields()
 
         Thread.SetData(Thread.GetNamedDataSlot("%error"), False)
-        Dim key As FileFormats.Sveitarfelag_AM0004P.AM0004P1.Key = TryCast(AM0004P, AM0004P_f).KeyAM0004P1
+        Dim key As DataLinks.Cynelix_AM0004P.AM0004P1.Key = TryCast(AM0004P, AM0004P_f).KeyAM0004P1
         key.ASSVNR = ASSVNR
         key.KeyPartCount = 1
         Dim errorIndicator As Char = "0"c
@@ -345,7 +345,7 @@ Partial Public Class Sveitarfelag
         timer1.Enabled = True
     End Sub
 
-    Private Sub timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timer1.Tick
         Me.Close()
     End Sub
 
@@ -360,11 +360,11 @@ Partial Public Class Sveitarfelag
     Private Class AM0004P_f
         Inherits DBFile
 
-        Private buffer As FileFormats.Sveitarfelag_AM0004P
+        Private buffer As DataLinks.Cynelix_AM0004P
         Private parent As Sveitarfelag
 
-        Public KeyAM0004P1 As FileFormats.Sveitarfelag_AM0004P.AM0004P1.Key
-        Public KezAM0004P1 As FileFormats.Sveitarfelag_AM0004P.AM0004P1.Key
+        Public KeyAM0004P1 As DataLinks.Cynelix_AM0004P.AM0004P1.Key
+        Public KezAM0004P1 As DataLinks.Cynelix_AM0004P.AM0004P1.Key
 
         Public Sub New _
             (ByVal parent As Sveitarfelag, _
@@ -386,9 +386,9 @@ Partial Public Class Sveitarfelag
         End Sub
 
         Protected Overrides Function allocateBuffer() As Global.ASNA.DataGate.Client.AdgDataSet
-            buffer = New FileFormats.Sveitarfelag_AM0004P()
-            KeyAM0004P1 = New FileFormats.Sveitarfelag_AM0004P.AM0004P1.Key()
-            KezAM0004P1 = New FileFormats.Sveitarfelag_AM0004P.AM0004P1.Key()
+            buffer = New DataLinks.Cynelix_AM0004P()
+            KeyAM0004P1 = New DataLinks.Cynelix_AM0004P.AM0004P1.Key()
+            KezAM0004P1 = New DataLinks.Cynelix_AM0004P.AM0004P1.Key()
             Return buffer
         End Function
 
@@ -397,7 +397,7 @@ Partial Public Class Sveitarfelag
         ''' </summary>
         Protected Overrides Sub populateBuffer(ByVal format As String)
 
-            With buffer.AM0004P1Record
+            With buffer.RecordFormat
                 .ASSVNR = parent.ASSVNR
                 .ASSVFE = parent.ASSVFE
                 .ASSVTG = parent.ASSVTG
@@ -408,7 +408,7 @@ Partial Public Class Sveitarfelag
             (ByVal format As String, _
             ByVal fieldNames As String())
 
-            With buffer.AM0004P1Record
+            With buffer.RecordFormat
 
                 ' Upper-cases the caller's array in place. The array must hold at least one name,
                 ' because the first element is read before the length is tested.
@@ -438,14 +438,14 @@ Partial Public Class Sveitarfelag
         ''' </summary>
         Protected Overrides Sub populateFields()
 
-            With buffer.AM0004P1Record
+            With buffer.RecordFormat
                 parent.ASSVNR = .ASSVNR
                 parent.ASSVFE = .ASSVFE
                 parent.ASSVTG = .ASSVTG
             End With
         End Sub
 
-        Friend Overrides Sub ClearAM0004P1(ByVal forBlank As Boolean, ByVal formatOnly As Boolean)
+        Friend Sub ClearAM0004P1(ByVal forBlank As Boolean, ByVal formatOnly As Boolean)
 
             With parent
                 ' When forBlank is set, the key field ASSVNR keeps its value.
@@ -544,7 +544,7 @@ Partial Public Class Sveitarfelag
             End With
         End Sub
 
-        Friend Overrides Sub ClearMemFileFmt(ByVal forBlank As Boolean, ByVal formatOnly As Boolean)
+        Friend Sub ClearMemFileFmt(ByVal forBlank As Boolean, ByVal formatOnly As Boolean)
 
             With parent
                 ' Fields are reset only when formatOnly is set.

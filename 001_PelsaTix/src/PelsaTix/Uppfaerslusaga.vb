@@ -743,7 +743,7 @@ End Class
 
             End With
         End Sub
-        Friend Overrides Sub ClearIT0000P1(ByVal indicatorsOnly As Boolean, ByVal formatIndicatorsOnly As Boolean)
+        Friend Sub ClearIT0000P1(ByVal indicatorsOnly As Boolean, ByVal formatIndicatorsOnly As Boolean)
             With parent
 
                 If Not (indicatorsOnly) Then
@@ -822,7 +822,7 @@ End Class
                 parent.mRRN1 = .mRRN1
             End With
         End Sub
-        Friend Overrides Sub ClearMemFileUppFmt1(ByVal indicatorsOnly As Boolean, ByVal formatIndicatorsOnly As Boolean)
+        Friend Sub ClearMemFileUppFmt1(ByVal indicatorsOnly As Boolean, ByVal formatIndicatorsOnly As Boolean)
             With parent
 
                 If formatIndicatorsOnly Then

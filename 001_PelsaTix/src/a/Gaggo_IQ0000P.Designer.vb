@@ -4,7 +4,7 @@ Imports System.Runtime.Serialization
 Imports System.ComponentModel
 Imports System.IO
 
-Namespace a
+Namespace DbFormats
 
 <Serializable(), ToolboxItem(False)>
 Public Class Gaggo_IQ0000P
@@ -34,7 +34,7 @@ Public Class Gaggo_IQ0000P
         "    </xs:complexType>" & vbCrLf & _
         "  </xs:element>" & vbCrLf & _
         "</xs:schema>"
-    Public FormatIQ0000P1 As Gaggo_IQ0000P.IQ0000P1
+    Public IQ0000P1Record As Gaggo_IQ0000P.IQ0000P1
 
     Public Sub New()
         MyBase.New("Gaggo_IQ0000P")
@@ -45,7 +45,7 @@ Public Class Gaggo_IQ0000P
     End Sub
 
     Public Overrides Sub InitializeFormats()
-        Me.FormatIQ0000P1 = New Gaggo_IQ0000P.IQ0000P1(Me.Tables("IQ0000P1"), Me)
+        Me.IQ0000P1Record = New Gaggo_IQ0000P.IQ0000P1(Me.Tables("IQ0000P1"), Me)
     End Sub
 
     Public Overrides Sub Initialize()

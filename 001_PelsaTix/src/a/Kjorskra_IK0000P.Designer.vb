@@ -7,7 +7,7 @@ Public Class Kjorskra_IK0000P
     Inherits ASNA.DataGate.Client.AdgDataSet
 
     Public Overrides Sub InitializeFormats()
-        IK0000P1Format = New IK0000P1(Me.Tables("IK0000P1"), Me)
+        IK0000P1Record = New IK0000P1(Me.Tables("IK0000P1"), Me)
     End Sub
 
     Public Overrides Sub Initialize()
@@ -114,7 +114,7 @@ Public Class Kjorskra_IK0000P
     End Class
 
 
-    Public IK0000P1Format As IK0000P1
+    Public IK0000P1Record As IK0000P1
 
     Public Shared ReadOnly xmlStr As String
 

@@ -1,4 +1,4 @@
-Namespace a
+Namespace CyneLix
 ''' <summary>
 ''' Typed record buffer for the IL0000P1 format of the version table: ILHVER is a 4-digit zoned
 ''' number with no decimals, and ILHVEH is a 31-character text field.
@@ -25,7 +25,7 @@ Public Class Leikskolar_IL0000P
     ''' therefore run after ReadXmlSchema.
     ''' </summary>
     Public Overrides Sub InitializeFormats()
-        IL0000P1Format = New IL0000P1(MyBase.Tables("IL0000P1"), Me)
+        IL0000P1Record = New IL0000P1(MyBase.Tables("IL0000P1"), Me)
     End Sub
 
     ''' <summary>
@@ -74,7 +74,7 @@ Public Class Leikskolar_IL0000P
     ''' <summary>
     ''' Stays Nothing until InitializeFormats runs.
     ''' </summary>
-    Public IL0000P1Format As IL0000P1
+    Public IL0000P1Record As IL0000P1
 
     <System.Serializable()>  _
     Public Class IL0000P1

@@ -6,7 +6,7 @@ Imports System.IO
 Imports ASNA.DataGate.Common
 Imports ASNA.DataGate.Client
 
-Namespace a
+Namespace DbFileFormats
 
 <ToolboxItem(False)> <Serializable()> _
 Public Class Skolaskra_IS0000P
@@ -14,7 +14,7 @@ Public Class Skolaskra_IS0000P
 
     Public Shared ReadOnly xmlStr As String
 
-    Public amu as IS0000P1
+    Public IS0000P1Record as IS0000P1
 
     Shared Sub New()
         xmlStr = "<?xml version=""1.0"" encoding=""utf-16""?>" & vbCrLf &
@@ -67,7 +67,7 @@ Public Class Skolaskra_IS0000P
     End Sub
 
     Public Overrides Sub InitializeFormats()
-        amu = new IS0000P1(Me.Tables("IS0000P1"), me)
+        IS0000P1Record = new IS0000P1(Me.Tables("IS0000P1"), me)
     End Sub
 
     public Overrides Sub Initialize()

@@ -1,7 +1,7 @@
 Imports ASNA.DataGate.Client
 Imports ASNA.DataGate.Common
 
-Namespace a
+Namespace RecordFormats
 
     ''' <summary>
     ''' ToolboxItem(False) keeps this dataset out of the Windows Forms designer toolbox.
@@ -12,7 +12,7 @@ Namespace a
         Inherits AdgDataSet
 
         Public Shared ReadOnly xmlStr As String
-        Public IC0000P1Format As Stjornskra_IC0000P.IC0000P1
+        Public RecordIC0000P1 As Stjornskra_IC0000P.IC0000P1
 
         ''' <summary>
         ''' Runs once per type before first use. ReadOnly lets xmlStr be assigned only here, so one
@@ -77,7 +77,7 @@ Namespace a
         Public Overrides Sub InitializeFormats()
             ' The name "IC0000P1" must match the xs:element name in xmlStr, because the table is
             ' looked up by that name.
-            IC0000P1Format = New IC0000P1(MyBase.Tables("IC0000P1"), Me)
+            RecordIC0000P1 = New IC0000P1(MyBase.Tables("IC0000P1"), Me)
         End Sub
 
         Public Overrides Sub Initialize()
@@ -246,7 +246,7 @@ Namespace a
         Inherits AdgDataSet
 
         Public Shared ReadOnly xmlStr As String
-        Public AM0005P1Format As Stjornskra_AM0005P.AM0005P1
+        Public RecordAM0005P1 As Stjornskra_AM0005P.AM0005P1
 
         Shared Sub New()
             xmlStr = "<?xml version=""1.0"" encoding=""utf-16""?>
@@ -287,7 +287,7 @@ Namespace a
         End Sub
 
         Public Overrides Sub InitializeFormats()
-            AM0005P1Format = New AM0005P1(MyBase.Tables("AM0005P1"), Me)
+            RecordAM0005P1 = New AM0005P1(MyBase.Tables("AM0005P1"), Me)
         End Sub
 
         Public Overrides Sub Initialize()
@@ -414,7 +414,7 @@ Namespace a
         Inherits AdgDataSet
 
         Public Shared ReadOnly xmlStr As String
-        Public AM0004P1Format As Stjornskra_AM0004P.AM0004P1
+        Public RecordAM0004P1 As Stjornskra_AM0004P.AM0004P1
 
         Shared Sub New()
             xmlStr = "<?xml version=""1.0"" encoding=""utf-16""?>
@@ -467,7 +467,7 @@ Namespace a
         End Sub
 
         Public Overrides Sub InitializeFormats()
-            AM0004P1Format = New AM0004P1(MyBase.Tables("AM0004P1"), Me)
+            RecordAM0004P1 = New AM0004P1(MyBase.Tables("AM0004P1"), Me)
         End Sub
 
         Public Overrides Sub Initialize()

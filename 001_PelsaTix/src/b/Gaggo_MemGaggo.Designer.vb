@@ -1,4 +1,4 @@
-Namespace b
+Namespace MemFormats
 
 <Serializable(), System.ComponentModel.ToolboxItem(False)> _
 Public Class Gaggo_MemGaggo
@@ -36,10 +36,10 @@ Public Class Gaggo_MemGaggo
         MyBase.New(EInfo, EContext)
     End Sub 'New 
 
-    Public avh As MemFileFmt
+    Public MemFileFmtRecord As MemFileFmt
 
     Public Overrides Sub InitializeFormats()
-        avh = New MemFileFmt(MyBase.Tables("MemFileFmt"), Me)
+        MemFileFmtRecord = New MemFileFmt(MyBase.Tables("MemFileFmt"), Me)
     End Sub
 
     Public Overrides Sub Initialize()

@@ -5,7 +5,7 @@ Imports System.IO
 Imports ASNA.DataGate.Client
 Imports ASNA.DataGate.Common
 
-Namespace b
+Namespace CyneLix
 <ToolBoxItem(False)> _
 <Serializable()> _
 Public Class Leikskolar_MemLeikFile
@@ -53,7 +53,7 @@ Public Class Leikskolar_MemLeikFile
     End Sub
 
     Overrides Sub InitializeFormats()
-        MemFileFmtTable = New MemFileFmt(Tables("MemFileFmt"), Me)
+        MemFileFmtRecord = New MemFileFmt(Tables("MemFileFmt"), Me)
     End Sub
 
     Overrides Sub Initialize()
@@ -103,7 +103,7 @@ Public Class Leikskolar_MemLeikFile
     End Class
 #End Region
 
-    Public MemFileFmtTable As MemFileFmt
+    Public MemFileFmtRecord As MemFileFmt
 
 End Class
 End Namespace

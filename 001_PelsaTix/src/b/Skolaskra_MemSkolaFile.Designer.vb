@@ -1,4 +1,4 @@
-Namespace b
+Namespace MemoryFileFormats
 <Serializable>
 <System.ComponentModel.ToolboxItem(False)> _
 Public Class Skolaskra_MemSkolaFile
@@ -10,9 +10,9 @@ Public Class Skolaskra_MemSkolaFile
     Protected Sub New(ByVal info As System.Runtime.Serialization.SerializationInfo, ByVal context As System.Runtime.Serialization.StreamingContext)
         MyBase.New(info, context)
     End Sub
-    Public MemFileFmtTable As MemFileFmt
+    Public MemFileFmtRecord As MemFileFmt
     Public Overrides Sub InitializeFormats()
-        MemFileFmtTable = New MemFileFmt(Me.Tables("MemFileFmt"), Me)
+        MemFileFmtRecord = New MemFileFmt(Me.Tables("MemFileFmt"), Me)
     End Sub
     Public Overrides Sub Initialize()
         Me.ReadXmlSchema(New System.IO.StringReader(xmlStr))

@@ -1,4 +1,4 @@
-Namespace b
+Namespace MemFileBuffers
 <Serializable>
 <System.ComponentModel.ToolboxItem(False)> _
 Public Class Uppfaerslusaga_MemFileUpp
@@ -10,9 +10,9 @@ Public Class Uppfaerslusaga_MemFileUpp
     Protected Sub New(ByVal info As System.Runtime.Serialization.SerializationInfo, ByVal context As System.Runtime.Serialization.StreamingContext)
         MyBase.New(info, context)
     End Sub
-    Public MemFileUppFmt1Table As MemFileUppFmt1
+    Public RecMemFileUppFmt1 As MemFileUppFmt1
     Public Overrides Sub InitializeFormats()
-        MemFileUppFmt1Table = New MemFileUppFmt1(Me.Tables("MemFileUppFmt1"), Me)
+        RecMemFileUppFmt1 = New MemFileUppFmt1(Me.Tables("MemFileUppFmt1"), Me)
     End Sub
     Public Overrides Sub Initialize()
         Me.ReadXmlSchema(New System.IO.StringReader(xmlStr))
