@@ -330,6 +330,8 @@ Partial Class Sveitarfelag
         '
         'dataGridSvfe
         '
+        ' Mono shows a ReadOnly grid's new-row line (.NET does not) and loses step with the table when it is refilled.
+        Me.dataGridSvfe.AllowUserToAddRows = False
         Me.dataGridSvfe.AllowUserToResizeColumns = False
         Me.dataGridSvfe.AllowUserToResizeRows = False
         Me.dataGridSvfe.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
