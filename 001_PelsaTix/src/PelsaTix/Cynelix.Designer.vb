@@ -7,6 +7,12 @@ Partial Class Cynelix
     Friend WithEvents mnuSkrar As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHverfaskra As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuListar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuKjorskra As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLeikskolar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGaggo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSkolaskra As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSveitarfelag As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStjornskra As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHaetta As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents lblSveitarfelag As System.Windows.Forms.Label
     Friend WithEvents lblFjoldi As System.Windows.Forms.Label
@@ -16,6 +22,12 @@ Partial Class Cynelix
         Me.mnuSkrar = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHverfaskra = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuListar = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuKjorskra = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuLeikskolar = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuGaggo = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSkolaskra = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSveitarfelag = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuStjornskra = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHaetta = New System.Windows.Forms.ToolStripMenuItem()
         Me.lblSveitarfelag = New System.Windows.Forms.Label()
         Me.lblFjoldi = New System.Windows.Forms.Label()
@@ -31,7 +43,7 @@ Partial Class Cynelix
         '
         'mnuSkrar
         '
-        Me.mnuSkrar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHverfaskra})
+        Me.mnuSkrar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHverfaskra, Me.mnuKjorskra, Me.mnuLeikskolar, Me.mnuGaggo, Me.mnuSkolaskra, Me.mnuSveitarfelag, Me.mnuStjornskra})
         Me.mnuSkrar.Name = "mnuSkrar"
         Me.mnuSkrar.Text = "Skrár"
         '
@@ -44,6 +56,36 @@ Partial Class Cynelix
         '
         Me.mnuListar.Name = "mnuListar"
         Me.mnuListar.Text = "Listar"
+        '
+        'mnuKjorskra
+        '
+        Me.mnuKjorskra.Name = "mnuKjorskra"
+        Me.mnuKjorskra.Text = "Kjördeildir"
+        '
+        'mnuLeikskolar
+        '
+        Me.mnuLeikskolar.Name = "mnuLeikskolar"
+        Me.mnuLeikskolar.Text = "Leikskolar"
+        '
+        'mnuGaggo
+        '
+        Me.mnuGaggo.Name = "mnuGaggo"
+        Me.mnuGaggo.Text = "Gagnfræðaskólar"
+        '
+        'mnuSkolaskra
+        '
+        Me.mnuSkolaskra.Name = "mnuSkolaskra"
+        Me.mnuSkolaskra.Text = "Skólahverfi"
+        '
+        'mnuSveitarfelag
+        '
+        Me.mnuSveitarfelag.Name = "mnuSveitarfelag"
+        Me.mnuSveitarfelag.Text = "Sveitarfélagaskrá"
+        '
+        'mnuStjornskra
+        '
+        Me.mnuStjornskra.Name = "mnuStjornskra"
+        Me.mnuStjornskra.Text = "Stjórnfærsla"
         '
         'mnuHaetta
         '

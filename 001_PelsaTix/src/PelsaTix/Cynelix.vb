@@ -84,6 +84,30 @@ Partial Public Class Cynelix
         Opna(New Hverfaskra())
     End Sub
 
+    Private Sub mnuKjorskra_Click(sender As Object, e As EventArgs) Handles mnuKjorskra.Click
+        Opna(New Kjorskra())
+    End Sub
+
+    Private Sub mnuLeikskolar_Click(sender As Object, e As EventArgs) Handles mnuLeikskolar.Click
+        Opna(New Leikskolar())
+    End Sub
+
+    Private Sub mnuGaggo_Click(sender As Object, e As EventArgs) Handles mnuGaggo.Click
+        Opna(New Gaggo())
+    End Sub
+
+    Private Sub mnuSkolaskra_Click(sender As Object, e As EventArgs) Handles mnuSkolaskra.Click
+        Opna(New Skolaskra())
+    End Sub
+
+    Private Sub mnuSveitarfelag_Click(sender As Object, e As EventArgs) Handles mnuSveitarfelag.Click
+        Opna(New Sveitarfelag())
+    End Sub
+
+    Private Sub mnuStjornskra_Click(sender As Object, e As EventArgs) Handles mnuStjornskra.Click
+        Opna(New Stjornskra())
+    End Sub
+
     Private Sub mnuHaetta_Click(sender As Object, e As EventArgs) Handles mnuHaetta.Click
         Close()
     End Sub
