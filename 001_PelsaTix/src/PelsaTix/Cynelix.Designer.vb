@@ -6,6 +6,7 @@ Partial Class Cynelix
     Friend WithEvents menuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents mnuSkrar As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHverfaskra As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGotuskra As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuListar As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuKjorskra As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuLeikskolar As System.Windows.Forms.ToolStripMenuItem
@@ -13,6 +14,14 @@ Partial Class Cynelix
     Friend WithEvents mnuSkolaskra As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSveitarfelag As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuStjornskra As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUrvHverfi As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUrvGaggo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUrvSkoli As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUrvLeiksk As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUrvKjord As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAllirIGotuskra As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEruGoturOK As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuKynjaskipting As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHaetta As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents lblSveitarfelag As System.Windows.Forms.Label
     Friend WithEvents lblFjoldi As System.Windows.Forms.Label
@@ -21,6 +30,7 @@ Partial Class Cynelix
         Me.menuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.mnuSkrar = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHverfaskra = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuGotuskra = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuListar = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuKjorskra = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuLeikskolar = New System.Windows.Forms.ToolStripMenuItem()
@@ -28,6 +38,14 @@ Partial Class Cynelix
         Me.mnuSkolaskra = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSveitarfelag = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuStjornskra = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuUrvHverfi = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuUrvGaggo = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuUrvSkoli = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuUrvLeiksk = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuUrvKjord = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuAllirIGotuskra = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuEruGoturOK = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuKynjaskipting = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHaetta = New System.Windows.Forms.ToolStripMenuItem()
         Me.lblSveitarfelag = New System.Windows.Forms.Label()
         Me.lblFjoldi = New System.Windows.Forms.Label()
@@ -43,7 +61,7 @@ Partial Class Cynelix
         '
         'mnuSkrar
         '
-        Me.mnuSkrar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHverfaskra, Me.mnuKjorskra, Me.mnuLeikskolar, Me.mnuGaggo, Me.mnuSkolaskra, Me.mnuSveitarfelag, Me.mnuStjornskra})
+        Me.mnuSkrar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHverfaskra, Me.mnuKjorskra, Me.mnuLeikskolar, Me.mnuGaggo, Me.mnuSkolaskra, Me.mnuSveitarfelag, Me.mnuStjornskra, Me.mnuGotuskra})
         Me.mnuSkrar.Name = "mnuSkrar"
         Me.mnuSkrar.Text = "Skrár"
         '
@@ -52,10 +70,46 @@ Partial Class Cynelix
         Me.mnuHverfaskra.Name = "mnuHverfaskra"
         Me.mnuHverfaskra.Text = "Hverfaskrá"
         '
+        'mnuGotuskra
+        '
+        Me.mnuGotuskra.Name = "mnuGotuskra"
+        Me.mnuGotuskra.Text = "Götuskrá"
+        '
         'mnuListar
         '
+        Me.mnuListar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuUrvHverfi, Me.mnuUrvGaggo, Me.mnuUrvSkoli, Me.mnuUrvLeiksk, Me.mnuUrvKjord, Me.mnuAllirIGotuskra, Me.mnuEruGoturOK, Me.mnuKynjaskipting})
         Me.mnuListar.Name = "mnuListar"
         Me.mnuListar.Text = "Listar"
+        Me.mnuUrvHverfi.Name = "mnuUrvHverfi"
+        Me.mnuUrvHverfi.Tag = "Hverfi "
+        Me.mnuUrvHverfi.Text = "Útlistun úr hverfaskrá"
+        Me.mnuUrvGaggo.Name = "mnuUrvGaggo"
+        Me.mnuUrvGaggo.Tag = "Gaggo  "
+        Me.mnuUrvGaggo.Text = "Útlistun úr gagnfr.skólaskrá"
+        Me.mnuUrvSkoli.Name = "mnuUrvSkoli"
+        Me.mnuUrvSkoli.Tag = "Skoli  "
+        Me.mnuUrvSkoli.Text = "Útlistun úr skólahverfaskrá"
+        Me.mnuUrvLeiksk.Name = "mnuUrvLeiksk"
+        Me.mnuUrvLeiksk.Tag = "Leiksk "
+        Me.mnuUrvLeiksk.Text = "Útlistun úr leikskólahverfaskrá"
+        Me.mnuUrvKjord.Name = "mnuUrvKjord"
+        Me.mnuUrvKjord.Tag = "Kjord  "
+        Me.mnuUrvKjord.Text = "Útlistun úr kjördeildaskrá"
+        '
+        'mnuAllirIGotuskra
+        '
+        Me.mnuAllirIGotuskra.Name = "mnuAllirIGotuskra"
+        Me.mnuAllirIGotuskra.Text = "Afstemming við þjóðskrá"
+        '
+        'mnuEruGoturOK
+        '
+        Me.mnuEruGoturOK.Name = "mnuEruGoturOK"
+        Me.mnuEruGoturOK.Text = "Eru götur rétt skráðar"
+        '
+        'mnuKynjaskipting
+        '
+        Me.mnuKynjaskipting.Name = "mnuKynjaskipting"
+        Me.mnuKynjaskipting.Text = "Kynjaskipting í götum"
         '
         'mnuKjorskra
         '

@@ -16,7 +16,7 @@ Partial Public Class Kjorskra
     ''' </summary>
     Private Class MemKjorFile_f
         Inherits MemoryFile
-        Private buffer As Global.CyneLix.Leikskolar_MemLeikFile
+        Private buffer As b.Leikskolar_MemLeikFile
         Private parent As Kjorskra
         Sub New(ByVal parent As Kjorskra)
             MyBase.New("MemKjorFile")
@@ -24,7 +24,7 @@ Partial Public Class Kjorskra
         End Sub
 
         Protected Overrides Function allocateBuffer() As AdgDataSet
-            Me.buffer = New Global.CyneLix.Leikskolar_MemLeikFile
+            Me.buffer = New b.Leikskolar_MemLeikFile
             Return buffer
         End Function
         Protected Overrides Sub populateBuffer(recordFormat As String)

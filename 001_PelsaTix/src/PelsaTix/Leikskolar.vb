@@ -347,18 +347,18 @@ Partial Public Class Leikskolar
     ''' </summary>
     Private Class IL0000P_f
         Inherits DBFile
-        Private buffer As Global.CyneLix.Leikskolar_IL0000P
+        Private buffer As a.Leikskolar_IL0000P
         Private parent As Leikskolar
-        Public KeyIL0000P1 As Global.CyneLix.Leikskolar_IL0000P.IL0000P1.Key
-        Public KezIL0000P1 As Global.CyneLix.Leikskolar_IL0000P.IL0000P1.Key
+        Public KeyIL0000P1 As a.Leikskolar_IL0000P.IL0000P1.Key
+        Public KezIL0000P1 As a.Leikskolar_IL0000P.IL0000P1.Key
         Public Sub New(ByVal parent As Leikskolar, ByVal fileName As String, ByVal formatName As String, ByVal recordBufferLength As Int32, ByVal openMode As String, ByVal commitmentControl As Boolean, ByVal pageByRRN As Int32, ByVal selectStatement As String, ByVal orderByStatement As String, ByVal windowType As String, ByVal useServerCursors As Boolean, ByVal generateCLS As Boolean, ByVal asyncReply As System.Action)
             MyBase.New("IL0000P", fileName, formatName, recordBufferLength, openMode, commitmentControl, pageByRRN, selectStatement, orderByStatement, windowType, useServerCursors, generateCLS, asyncReply)
             Me.parent = parent
         End Sub
         Protected Overrides Function allocateBuffer() As AdgDataSet
-            buffer = New Global.CyneLix.Leikskolar_IL0000P()
-            KeyIL0000P1 = New Global.CyneLix.Leikskolar_IL0000P.IL0000P1.Key()
-            KezIL0000P1 = New Global.CyneLix.Leikskolar_IL0000P.IL0000P1.Key()
+            buffer = New a.Leikskolar_IL0000P()
+            KeyIL0000P1 = New a.Leikskolar_IL0000P.IL0000P1.Key()
+            KezIL0000P1 = New a.Leikskolar_IL0000P.IL0000P1.Key()
             Return buffer
         End Function
         Protected Overrides Sub populateBuffer(ByVal recordFormatName As String)
@@ -405,14 +405,14 @@ Partial Public Class Leikskolar
     ''' </summary>
     Private Class MemLeikFile_f
         Inherits MemoryFile
-        Private buffer As Global.CyneLix.Leikskolar_MemLeikFile
+        Private buffer As b.Leikskolar_MemLeikFile
         Private parent As Leikskolar
         Public Sub New(ByVal parent As Leikskolar)
             MyBase.New("MemLeikFile")
             Me.parent = parent
         End Sub
         Protected Overrides Function allocateBuffer() As AdgDataSet
-            buffer = New Global.CyneLix.Leikskolar_MemLeikFile()
+            buffer = New b.Leikskolar_MemLeikFile()
             Return buffer
         End Function
         Protected Overrides Sub populateBuffer(ByVal recordFormatName As String)

@@ -1,4 +1,4 @@
-Namespace CyneLix
+Namespace a
 ''' <summary>
 ''' Typed record buffer for the IL0000P1 format of the version table: ILHVER is a 4-digit zoned
 ''' number with no decimals, and ILHVEH is a 31-character text field.

@@ -5,7 +5,7 @@ Imports System.IO
 Imports ASNA.DataGate.Client
 Imports ASNA.DataGate.Common
 
-Namespace CyneLix
+Namespace b
 <ToolBoxItem(False)> _
 <Serializable()> _
 Public Class Leikskolar_MemLeikFile
