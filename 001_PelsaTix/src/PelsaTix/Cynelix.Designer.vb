@@ -22,6 +22,7 @@ Partial Class Cynelix
     Friend WithEvents mnuAllirIGotuskra As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuEruGoturOK As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuKynjaskipting As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuNafnognetfang As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHaetta As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents lblSveitarfelag As System.Windows.Forms.Label
     Friend WithEvents lblFjoldi As System.Windows.Forms.Label
@@ -46,6 +47,7 @@ Partial Class Cynelix
         Me.mnuAllirIGotuskra = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuEruGoturOK = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuKynjaskipting = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuNafnognetfang = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHaetta = New System.Windows.Forms.ToolStripMenuItem()
         Me.lblSveitarfelag = New System.Windows.Forms.Label()
         Me.lblFjoldi = New System.Windows.Forms.Label()
@@ -61,7 +63,7 @@ Partial Class Cynelix
         '
         'mnuSkrar
         '
-        Me.mnuSkrar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHverfaskra, Me.mnuKjorskra, Me.mnuLeikskolar, Me.mnuGaggo, Me.mnuSkolaskra, Me.mnuSveitarfelag, Me.mnuStjornskra, Me.mnuGotuskra})
+        Me.mnuSkrar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHverfaskra, Me.mnuKjorskra, Me.mnuLeikskolar, Me.mnuGaggo, Me.mnuSkolaskra, Me.mnuSveitarfelag, Me.mnuStjornskra, Me.mnuGotuskra, Me.mnuNafnognetfang})
         Me.mnuSkrar.Name = "mnuSkrar"
         Me.mnuSkrar.Text = "Skrár"
         '
@@ -140,6 +142,11 @@ Partial Class Cynelix
         '
         Me.mnuStjornskra.Name = "mnuStjornskra"
         Me.mnuStjornskra.Text = "Stjórnfærsla"
+        '
+        'mnuNafnognetfang
+        '
+        Me.mnuNafnognetfang.Name = "mnuNafnognetfang"
+        Me.mnuNafnognetfang.Text = "Nafn og netfang notanda"
         '
         'mnuHaetta
         '

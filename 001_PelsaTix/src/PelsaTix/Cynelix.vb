@@ -131,6 +131,10 @@ Partial Public Class Cynelix
         Opna(New Kynjaskipting())
     End Sub
 
+    Private Sub mnuNafnognetfang_Click(sender As Object, e As EventArgs) Handles mnuNafnognetfang.Click
+        Opna(New Nafnognetfang())
+    End Sub
+
     Private Sub mnuHaetta_Click(sender As Object, e As EventArgs) Handles mnuHaetta.Click
         Close()
     End Sub

@@ -196,7 +196,7 @@ Public Class Nafnognetfang
         timer1.Enabled = True
     End Sub
 
-    Private Sub timer1_Tick(sender As Object, e As EventArgs)
+    Private Sub timer1_Tick(sender As Object, e As EventArgs) Handles timer1.Tick
         Me.Close()
     End Sub
     ''' <summary>
@@ -224,9 +224,9 @@ Public Class Nafnognetfang
 
     Private Class IN0000P_f
         Inherits ASNA.VisualRPG.Runtime.DBFile
-        Private buffer As a.Nafnognetfang_IN0000P
-        Public KeyIN0000P1 As a.Nafnognetfang_IN0000P.IN0000P1.Key
-        Public KezIN0000P1 As a.Nafnognetfang_IN0000P.IN0000P1.Key
+        Private buffer As a.IN0000P
+        Public KeyIN0000P1 As a.IN0000P.IN0000P1.Key
+        Public KezIN0000P1 As a.IN0000P.IN0000P1.Key
 
         Public Sub New(ByVal parent As Nafnognetfang, ByVal library As String, ByVal open As String, ByVal how As Integer, ByVal format As String, ByVal commit As Boolean, ByVal mode As Integer, ByVal blocking As String, ByVal nullcapable As String, ByVal fieldproc As String, ByVal update As Boolean, ByVal traditional As Boolean, ByVal handle As System.Action)
             MyBase.New("IN0000P", library, open, how, format, commit, mode, blocking, nullcapable, fieldproc, update, traditional, handle)
@@ -234,9 +234,9 @@ Public Class Nafnognetfang
         End Sub
         Private parent As Nafnognetfang
         Protected Overrides Function allocateBuffer() As ASNA.DataGate.Client.AdgDataSet
-            buffer = New a.Nafnognetfang_IN0000P()
-            KeyIN0000P1 = New a.Nafnognetfang_IN0000P.IN0000P1.Key()
-            KezIN0000P1 = New a.Nafnognetfang_IN0000P.IN0000P1.Key()
+            buffer = New a.IN0000P()
+            KeyIN0000P1 = New a.IN0000P.IN0000P1.Key()
+            KezIN0000P1 = New a.IN0000P.IN0000P1.Key()
             Return buffer
 
         End Function
