@@ -8,6 +8,12 @@ Partial Class Cynelix
     Friend WithEvents mnuHverfaskra As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuGotuskra As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuListar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuKjorskra As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLeikskolar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGaggo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSkolaskra As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSveitarfelag As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStjornskra As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuUrvHverfi As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuUrvGaggo As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuUrvSkoli As System.Windows.Forms.ToolStripMenuItem
@@ -16,6 +22,7 @@ Partial Class Cynelix
     Friend WithEvents mnuAllirIGotuskra As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuEruGoturOK As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuKynjaskipting As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuNafnognetfang As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHaetta As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents lblSveitarfelag As System.Windows.Forms.Label
     Friend WithEvents lblFjoldi As System.Windows.Forms.Label
@@ -26,6 +33,12 @@ Partial Class Cynelix
         Me.mnuHverfaskra = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuGotuskra = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuListar = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuKjorskra = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuLeikskolar = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuGaggo = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSkolaskra = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSveitarfelag = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuStjornskra = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuUrvHverfi = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuUrvGaggo = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuUrvSkoli = New System.Windows.Forms.ToolStripMenuItem()
@@ -34,6 +47,7 @@ Partial Class Cynelix
         Me.mnuAllirIGotuskra = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuEruGoturOK = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuKynjaskipting = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuNafnognetfang = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHaetta = New System.Windows.Forms.ToolStripMenuItem()
         Me.lblSveitarfelag = New System.Windows.Forms.Label()
         Me.lblFjoldi = New System.Windows.Forms.Label()
@@ -49,7 +63,7 @@ Partial Class Cynelix
         '
         'mnuSkrar
         '
-        Me.mnuSkrar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHverfaskra, Me.mnuGotuskra})
+        Me.mnuSkrar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHverfaskra, Me.mnuKjorskra, Me.mnuLeikskolar, Me.mnuGaggo, Me.mnuSkolaskra, Me.mnuSveitarfelag, Me.mnuStjornskra, Me.mnuGotuskra, Me.mnuNafnognetfang})
         Me.mnuSkrar.Name = "mnuSkrar"
         Me.mnuSkrar.Text = "Skrár"
         '
@@ -98,6 +112,41 @@ Partial Class Cynelix
         '
         Me.mnuKynjaskipting.Name = "mnuKynjaskipting"
         Me.mnuKynjaskipting.Text = "Kynjaskipting í götum"
+        '
+        'mnuKjorskra
+        '
+        Me.mnuKjorskra.Name = "mnuKjorskra"
+        Me.mnuKjorskra.Text = "Kjördeildir"
+        '
+        'mnuLeikskolar
+        '
+        Me.mnuLeikskolar.Name = "mnuLeikskolar"
+        Me.mnuLeikskolar.Text = "Leikskolar"
+        '
+        'mnuGaggo
+        '
+        Me.mnuGaggo.Name = "mnuGaggo"
+        Me.mnuGaggo.Text = "Gagnfræðaskólar"
+        '
+        'mnuSkolaskra
+        '
+        Me.mnuSkolaskra.Name = "mnuSkolaskra"
+        Me.mnuSkolaskra.Text = "Skólahverfi"
+        '
+        'mnuSveitarfelag
+        '
+        Me.mnuSveitarfelag.Name = "mnuSveitarfelag"
+        Me.mnuSveitarfelag.Text = "Sveitarfélagaskrá"
+        '
+        'mnuStjornskra
+        '
+        Me.mnuStjornskra.Name = "mnuStjornskra"
+        Me.mnuStjornskra.Text = "Stjórnfærsla"
+        '
+        'mnuNafnognetfang
+        '
+        Me.mnuNafnognetfang.Name = "mnuNafnognetfang"
+        Me.mnuNafnognetfang.Text = "Nafn og netfang notanda"
         '
         'mnuHaetta
         '
