@@ -22,6 +22,7 @@ Partial Class Cynelix
     Friend WithEvents mnuAllirIGotuskra As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuEruGoturOK As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuKynjaskipting As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUppfaerslusaga As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuNafnognetfang As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHaetta As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents lblSveitarfelag As System.Windows.Forms.Label
@@ -47,6 +48,7 @@ Partial Class Cynelix
         Me.mnuAllirIGotuskra = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuEruGoturOK = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuKynjaskipting = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuUppfaerslusaga = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuNafnognetfang = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHaetta = New System.Windows.Forms.ToolStripMenuItem()
         Me.lblSveitarfelag = New System.Windows.Forms.Label()
@@ -79,7 +81,7 @@ Partial Class Cynelix
         '
         'mnuListar
         '
-        Me.mnuListar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuUrvHverfi, Me.mnuUrvGaggo, Me.mnuUrvSkoli, Me.mnuUrvLeiksk, Me.mnuUrvKjord, Me.mnuAllirIGotuskra, Me.mnuEruGoturOK, Me.mnuKynjaskipting})
+        Me.mnuListar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuUrvHverfi, Me.mnuUrvGaggo, Me.mnuUrvSkoli, Me.mnuUrvLeiksk, Me.mnuUrvKjord, Me.mnuAllirIGotuskra, Me.mnuEruGoturOK, Me.mnuKynjaskipting, Me.mnuUppfaerslusaga})
         Me.mnuListar.Name = "mnuListar"
         Me.mnuListar.Text = "Listar"
         Me.mnuUrvHverfi.Name = "mnuUrvHverfi"
@@ -112,6 +114,11 @@ Partial Class Cynelix
         '
         Me.mnuKynjaskipting.Name = "mnuKynjaskipting"
         Me.mnuKynjaskipting.Text = "Kynjaskipting í götum"
+        '
+        'mnuUppfaerslusaga
+        '
+        Me.mnuUppfaerslusaga.Name = "mnuUppfaerslusaga"
+        Me.mnuUppfaerslusaga.Text = "Uppfærslusaga"
         '
         'mnuKjorskra
         '

@@ -135,6 +135,10 @@ Partial Public Class Cynelix
         Opna(New Nafnognetfang())
     End Sub
 
+    Private Sub mnuUppfaerslusaga_Click(sender As Object, e As EventArgs) Handles mnuUppfaerslusaga.Click
+        Opna(New Uppfaerslusaga())
+    End Sub
+
     Private Sub mnuHaetta_Click(sender As Object, e As EventArgs) Handles mnuHaetta.Click
         Close()
     End Sub

@@ -368,7 +368,7 @@ Partial Public Class Uppfaerslusaga
         timer1.Interval = AVRConvert.ToInt32(Globals.xgblTimerTimi2)
         timer1.Enabled = True
     End Sub
-    Private Sub timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles timer1.Tick
         Me.Close()
     End Sub
     Private Sub Uppfaerslusaga_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
@@ -509,7 +509,7 @@ wVarGertExcel = "0"
             FixedString.GetChars(afdrifar, result, 4, 4)
             Return New String(result)
         End Function ' Dump
-        Public Overrides Function ToString() As String
+        Public Overrides Function ToString() As String Implements IDS2.ToString
             Return Dump()
         End Function ' ToString
         Public Function DumpToBuffer() As String Implements IDS2.DumpToBuffer
@@ -592,7 +592,7 @@ wVarGertExcel = "0"
             FixedString.GetChars(athktalrest, result, 6, 4)
             Return New String(result)
         End Function ' Dump
-        Public Overrides Function ToString() As String
+        Public Overrides Function ToString() As String Implements IDS2.ToString
             Return Dump()
         End Function ' ToString
         Public Function DumpToBuffer() As String Implements IDS2.DumpToBuffer
