@@ -27,22 +27,6 @@ Friend Module Ibuaskra
             End Function).ToArray())
     End Sub
 
-    ''' <summary>The sheet of the last Excel application made.</summary>
-    Public Function Sheet() As Excel.Worksheet
-        Return DirectCast(Excel.Application.Instances.Last().Workbooks(1).Sheets(1), Excel.Worksheet)
-    End Function
-
-    ''' <summary>Closes the window of every sheet the exports showed.</summary>
-    Public Sub CloseExcel()
-        For Each app In Excel.Application.Instances
-            For Each book As Excel.Workbook In app.Workbooks
-                For Each ws As Excel.Worksheet In book.Sheets
-                    ws.ViewWindow?.Close()
-                Next
-            Next
-        Next
-    End Sub
-
 End Module
 
 ''' <summary>Residents whose address no street entry covers, or two cover.</summary>

@@ -88,6 +88,22 @@ Public Module Support
         Return list
     End Function
 
+    ''' <summary>The sheet of the last Excel application made.</summary>
+    Public Function Sheet() As Microsoft.Office.Interop.Excel.Worksheet
+        Return DirectCast(Microsoft.Office.Interop.Excel.Application.Instances.Last().Workbooks(1).Sheets(1), Microsoft.Office.Interop.Excel.Worksheet)
+    End Function
+
+    ''' <summary>Closes the window of every sheet the exports showed.</summary>
+    Public Sub CloseExcel()
+        For Each app In Microsoft.Office.Interop.Excel.Application.Instances
+            For Each book As Microsoft.Office.Interop.Excel.Workbook In app.Workbooks
+                For Each ws As Microsoft.Office.Interop.Excel.Worksheet In book.Sheets
+                    ws.ViewWindow?.Close()
+                Next
+            Next
+        Next
+    End Sub
+
     ''' <summary>Shows a form modelessly and lets its Load run.</summary>
     Public Function Shown(Of T As Form)(f As T) As T
         f.Show()
