@@ -7,6 +7,7 @@ Partial Class Cynelix
     Friend WithEvents mnuSkrar As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHverfaskra As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuListar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHorfnir As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHaetta As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents lblSveitarfelag As System.Windows.Forms.Label
     Friend WithEvents lblFjoldi As System.Windows.Forms.Label
@@ -16,6 +17,7 @@ Partial Class Cynelix
         Me.mnuSkrar = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHverfaskra = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuListar = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuHorfnir = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHaetta = New System.Windows.Forms.ToolStripMenuItem()
         Me.lblSveitarfelag = New System.Windows.Forms.Label()
         Me.lblFjoldi = New System.Windows.Forms.Label()
@@ -42,8 +44,14 @@ Partial Class Cynelix
         '
         'mnuListar
         '
+        Me.mnuListar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHorfnir})
         Me.mnuListar.Name = "mnuListar"
         Me.mnuListar.Text = "Listar"
+        '
+        'mnuHorfnir
+        '
+        Me.mnuHorfnir.Name = "mnuHorfnir"
+        Me.mnuHorfnir.Text = "Horfnir"
         '
         'mnuHaetta
         '

@@ -84,6 +84,10 @@ Partial Public Class Cynelix
         Opna(New Hverfaskra())
     End Sub
 
+    Private Sub mnuHorfnir_Click(sender As Object, e As EventArgs) Handles mnuHorfnir.Click
+        Opna(New Horfnir())
+    End Sub
+
     Private Sub mnuHaetta_Click(sender As Object, e As EventArgs) Handles mnuHaetta.Click
         Close()
     End Sub

@@ -261,15 +261,15 @@ Partial Public Class Horfnir
 
             Loop
 
-            ' Puts back the "ALLT" replaced before the search, so the global is not left at 1300
-            ' afterwards.
-            If BreytaSveit <> "0"c Then               'Ath hvort við eigum að breyta sveitarfélaginu til baka í upphaflegt horf ("ALLT")
-                Globals.xglbsvnr = "ALLT"
-            End If
-
             '
             progressBar1.Visible = False
             '
+        End If
+
+        ' Puts back the "ALLT" replaced before the search, so the global is not left at 1300
+        ' afterwards, also when the file had no records.
+        If BreytaSveit <> "0"c Then           'Ath hvort við eigum að breyta sveitarfélaginu til baka í upphaflegt horf ("ALLT")
+            Globals.xglbsvnr = "ALLT"
         End If
 
         '&& Ef engar færslur voru fundnar í MemFile þá tökum við það sérstaklega fram
@@ -536,7 +536,7 @@ Partial Public Class Horfnir
         '
     End Sub
 
-    Private Sub timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles timer1.Tick
         '
         Me.Close()
 
@@ -776,7 +776,7 @@ Partial Public Class Horfnir
             Return New System.String(c)
         End Function
 
-        Public Overrides Function ToString() As System.String
+        Public Overrides Function ToString() As System.String Implements ASNA.VisualRPG.Runtime.IDS2.ToString
             Return Me.Dump()
         End Function
 
@@ -889,7 +889,7 @@ Partial Public Class Horfnir
             Return New System.String(c)
         End Function
 
-        Public Overrides Function ToString() As System.String
+        Public Overrides Function ToString() As System.String Implements ASNA.VisualRPG.Runtime.IDS2.ToString
             Return Me.Dump()
         End Function
 
@@ -1002,9 +1002,9 @@ Partial Public Class Horfnir
         End Sub
 
         Protected Overrides Function allocateBuffer() As ASNA.DataGate.Client.AdgDataSet
-            buffer = New Horfnir_am0022l()
-            KeyAM0020P1 = New Horfnir_am0022l.AM0020P1.Key()
-            KezAM0020P1 = New Horfnir_am0022l.AM0020P1.Key()
+            buffer = New a.AM0022L()
+            KeyAM0020P1 = New a.AM0022L.AM0020P1.Key()
+            KezAM0020P1 = New a.AM0022L.AM0020P1.Key()
             Return buffer
         End Function
 
@@ -1111,7 +1111,7 @@ Partial Public Class Horfnir
         ''' When Kpa is true, ATSVFE and ATNAFN keep their values. Every other field is reset to
         ''' blanks or zero.
         ''' </summary>
-        Friend Overrides Sub ClearAM0020P1(ByVal Kpa As Boolean, ByVal Kpp As Boolean) 'Start
+        Friend Sub ClearAM0020P1(ByVal Kpa As Boolean, ByVal Kpp As Boolean) 'Start
             With parent
                 If Not Kpa Then
                     .ATSVFE = "    "
@@ -1134,11 +1134,11 @@ Partial Public Class Horfnir
             '
         End Sub
 
-        Public KeyAM0020P1 As Horfnir_am0022l.AM0020P1.Key
+        Public KeyAM0020P1 As a.AM0022L.AM0020P1.Key
 
-        Public KezAM0020P1 As Horfnir_am0022l.AM0020P1.Key
+        Public KezAM0020P1 As a.AM0022L.AM0020P1.Key
 
-        Private buffer As Horfnir_am0022l
+        Private buffer As a.AM0022L
 
         Private parent As Horfnir
 
@@ -1227,7 +1227,7 @@ Partial Public Class Horfnir
         ''' <summary>
         ''' Fields are reset only when pi is true.
         ''' </summary>
-        Friend Overrides Sub ClearMemFileFmt1(ByVal uli As Boolean, ByVal pi As Boolean) 'Start
+        Friend Sub ClearMemFileFmt1(ByVal uli As Boolean, ByVal pi As Boolean) 'Start
             'pi = primaries initialized
             With parent
                 If pi Then

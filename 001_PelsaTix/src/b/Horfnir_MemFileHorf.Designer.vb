@@ -1,4 +1,4 @@
-Namespace b
+Namespace PelsaTix
 '''<summary>
 '''Represents a strongly typed in-memory cache of data.
 '''</summary>
@@ -7,7 +7,7 @@ Namespace b
 Public Class Horfnir_MemFileHorf
     Inherits ASNA.DataGate.Client.AdgDataSet
     
-    Public tableMemFileFmt1 As MemFileFmt1
+    Public MemFileFmt1Record As MemFileFmt1
     
     Public Shared ReadOnly xmlStr As String
     
@@ -72,7 +72,7 @@ Public Class Horfnir_MemFileHorf
     End Sub
     
     Public Overrides Sub InitializeFormats()
-        Me.tableMemFileFmt1 = New MemFileFmt1(Me.Tables("MemFileFmt1"), Me)
+        Me.MemFileFmt1Record = New MemFileFmt1(Me.Tables("MemFileFmt1"), Me)
     End Sub
     
     Public Overloads Overrides Sub Initialize()
