@@ -1,4 +1,4 @@
-Namespace DataLinks
+Namespace DbBuffers
 <System.Serializable(), System.ComponentModel.ToolboxItem(False)>  _
 Public Class UtangardsIbuar_am0045L
     Inherits ASNA.DataGate.Client.AdgDataSet
@@ -135,7 +135,7 @@ Public Class UtangardsIbuar_am0045L
     End Sub
     
     Public Overrides Sub InitializeFormats()
-        am0040p1Format = new AM0040P1(MyBase.Tables("AM0040P1"), me) 
+        AM0040P1Record = new AM0040P1(MyBase.Tables("AM0040P1"), me) 
     End Sub
     
     Public Overrides Sub Initialize()
@@ -382,6 +382,6 @@ Public Class UtangardsIbuar_am0045L
     End Class
     
     Public Shared ReadOnly xmlStr As String
-    Public am0040p1Format As AM0040P1
+    Public AM0040P1Record As AM0040P1
 End Class
 End Namespace

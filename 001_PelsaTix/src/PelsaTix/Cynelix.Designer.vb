@@ -8,6 +8,8 @@ Partial Class Cynelix
     Friend WithEvents mnuHverfaskra As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuListar As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHorfnir As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuKerfiskenni As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUtangardsIbuar As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHaetta As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents lblSveitarfelag As System.Windows.Forms.Label
     Friend WithEvents lblFjoldi As System.Windows.Forms.Label
@@ -18,6 +20,8 @@ Partial Class Cynelix
         Me.mnuHverfaskra = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuListar = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHorfnir = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuKerfiskenni = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuUtangardsIbuar = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHaetta = New System.Windows.Forms.ToolStripMenuItem()
         Me.lblSveitarfelag = New System.Windows.Forms.Label()
         Me.lblFjoldi = New System.Windows.Forms.Label()
@@ -44,7 +48,7 @@ Partial Class Cynelix
         '
         'mnuListar
         '
-        Me.mnuListar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHorfnir})
+        Me.mnuListar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHorfnir, Me.mnuKerfiskenni, Me.mnuUtangardsIbuar})
         Me.mnuListar.Name = "mnuListar"
         Me.mnuListar.Text = "Listar"
         '
@@ -52,6 +56,16 @@ Partial Class Cynelix
         '
         Me.mnuHorfnir.Name = "mnuHorfnir"
         Me.mnuHorfnir.Text = "Horfnir"
+        '
+        'mnuKerfiskenni
+        '
+        Me.mnuKerfiskenni.Name = "mnuKerfiskenni"
+        Me.mnuKerfiskenni.Text = "Kerfiskennitöluaðilar í sveitarfélaginu"
+        '
+        'mnuUtangardsIbuar
+        '
+        Me.mnuUtangardsIbuar.Name = "mnuUtangardsIbuar"
+        Me.mnuUtangardsIbuar.Text = "Utangarðsaðilar í sveitarfélagi"
         '
         'mnuHaetta
         '

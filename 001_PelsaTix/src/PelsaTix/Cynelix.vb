@@ -88,6 +88,14 @@ Partial Public Class Cynelix
         Opna(New Horfnir())
     End Sub
 
+    Private Sub mnuKerfiskenni_Click(sender As Object, e As EventArgs) Handles mnuKerfiskenni.Click
+        Opna(New Kerfiskenni())
+    End Sub
+
+    Private Sub mnuUtangardsIbuar_Click(sender As Object, e As EventArgs) Handles mnuUtangardsIbuar.Click
+        Opna(New UtangardsIbuar())
+    End Sub
+
     Private Sub mnuHaetta_Click(sender As Object, e As EventArgs) Handles mnuHaetta.Click
         Close()
     End Sub

@@ -193,7 +193,7 @@ Public Class Kerfiskenni
         Me.progressBar1.Visible = True                           ' Sýna framvindustikuna.
 
         ' "ALLT" is swapped for a single municipality during the search. svarID remembers the swap
-        ' so the global can be set back to "ALLT" after the loop.
+        ' so the global can be set back to "ALLT" after the search, also when the file is empty.
         If HelperFunctions.CompareStrings(Globals.xglbsvnr, "ALLT") = 0 Then
             Globals.xglbsvnr = "1300"
             MessageBox.Show(Me, "Sveitarfélagi breytt í 1300 fyrir test v/ALLT", "", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
@@ -276,12 +276,12 @@ Public Class Kerfiskenni
 
             Dim y As Integer = Me.progressBar1.Maximum
 
-            If svarID <> "0"c Then
-                Globals.xglbsvnr = "ALLT"
-            End If
             Me.progressBar1.Visible = False
         End If
 
+        If svarID <> "0"c Then
+            Globals.xglbsvnr = "ALLT"
+        End If
         ' With no matching rows, a single placeholder row carrying the message is written so the
         ' grid is not empty. mRRN1 becomes 1 to count it, and the export buttons stay hidden so it
         ' is never exported.
@@ -529,7 +529,7 @@ Public Class Kerfiskenni
         timer1.Enabled = True
     End Sub
 
-    Private Sub timer1_Tick(sender As Object, e As EventArgs)
+    Private Sub timer1_Tick(sender As Object, e As EventArgs) Handles timer1.Tick
         Me.Close()
     End Sub
 
@@ -698,7 +698,7 @@ Public Class Kerfiskenni
             initFields()
         End Sub
 
-        Public Sub initFields()
+        Public Sub initFields() Implements ASNA.VisualRPG.Runtime.IDS2.initFields
             Me.afdrifdag = "  "
             Me.afdrifman = "  "
             Me.afdrifar = "    "
@@ -712,7 +712,7 @@ Public Class Kerfiskenni
             Return New String(chars)
         End Function
 
-        Public Overrides Function ToString() As String
+        Public Overrides Function ToString() As String Implements ASNA.VisualRPG.Runtime.IDS2.ToString
             Return Dump()
         End Function
 
@@ -815,7 +815,7 @@ Public Class Kerfiskenni
             Return New String(chars)
         End Function
 
-        Public Overrides Function ToString() As String
+        Public Overrides Function ToString() As String Implements ASNA.VisualRPG.Runtime.IDS2.ToString
             Return Dump()
         End Function
 
@@ -854,7 +854,7 @@ Public Class Kerfiskenni
             athktalar = HelperFunctions.GetDecimalFromZoned(chars, 4, 2, 0)
         End Sub
 
-        Public Sub Clear() Implements ASNA.VisualRPG.Runtime.IDS2.Clear
+        Public Sub Clear() Implements ASNA.VisualRPG.Runtime.IDS2.Clear, ASNA.VisualRPG.Runtime.IDS2.initFields
             athktaldag = 0D
             athktalman = 0D
             athktalar = 0D
@@ -889,10 +889,10 @@ Public Class Kerfiskenni
     Private Class am0545L_f
         Inherits ASNA.VisualRPG.Runtime.DBFile
 
-        Private buffer As FileBuffers.Kerfiskenni_am0545L
+        Private buffer As a.AM0545L
         Private parent As Kerfiskenni
-        Public KeyAM0540P1 As FileBuffers.Kerfiskenni_am0545L.AM0540P1.Key
-        Public KezAM0540P1 As FileBuffers.Kerfiskenni_am0545L.AM0540P1.Key
+        Public KeyAM0540P1 As a.AM0545L.AM0540P1.Key
+        Public KezAM0540P1 As a.AM0545L.AM0540P1.Key
 
         Public Sub New(parent As Kerfiskenni, dateOrdName As String,
                        resetName As String, openCloseErrorName As Integer, errorNumberName As String, fdBackName As Boolean,
@@ -908,9 +908,9 @@ Public Class Kerfiskenni
         ''' runs, and the search sets it after opening the file.
         ''' </summary>
         Protected Overrides Function allocateBuffer() As ASNA.DataGate.Client.AdgDataSet
-            Me.buffer = New FileBuffers.Kerfiskenni_am0545L()
-            Me.KeyAM0540P1 = New FileBuffers.Kerfiskenni_am0545L.AM0540P1.Key()
-            Me.KezAM0540P1 = New FileBuffers.Kerfiskenni_am0545L.AM0540P1.Key()
+            Me.buffer = New a.AM0545L()
+            Me.KeyAM0540P1 = New a.AM0545L.AM0540P1.Key()
+            Me.KezAM0540P1 = New a.AM0545L.AM0540P1.Key()
             Return Me.buffer
         End Function
 
@@ -1005,7 +1005,7 @@ Public Class Kerfiskenni
         ''' ATSVSK and ATKERFI are kept when only non-key fields are cleared, so these two form the
         ''' key.
         ''' </summary>
-        Friend Overrides Sub ClearAM0540P1(clearOnlyThoseNotKeyed As Boolean, clearDateFields As Boolean)
+        Friend Sub ClearAM0540P1(clearOnlyThoseNotKeyed As Boolean, clearDateFields As Boolean)
             With parent
                 If Not clearOnlyThoseNotKeyed Then
                     .ATSVSK = "    "
@@ -1036,7 +1036,7 @@ Public Class Kerfiskenni
     Private Class MemFileKerfiskIbuar_f
         Inherits ASNA.VisualRPG.Runtime.MemoryFile
 
-        Private buffer As MemoryBuffers.Kerfiskenni_MemFileKerfiskIbuar
+        Private buffer As MemBuffers.UtangardsIbuar_MemFileUtangIbuar
         Private parent As Kerfiskenni
 
         Public Sub New(parent As Kerfiskenni)
@@ -1045,7 +1045,7 @@ Public Class Kerfiskenni
         End Sub
 
         Protected Overrides Function allocateBuffer() As ASNA.DataGate.Client.AdgDataSet
-            Me.buffer = New MemoryBuffers.Kerfiskenni_MemFileKerfiskIbuar()
+            Me.buffer = New MemBuffers.UtangardsIbuar_MemFileUtangIbuar()
             Return Me.buffer
         End Function
 
@@ -1103,7 +1103,7 @@ Public Class Kerfiskenni
         ''' <summary>
         ''' Fields are reset only when initMr is True.
         ''' </summary>
-        Friend Overrides Sub ClearMemFileFmt1(initLev As Boolean, initMr As Boolean)
+        Friend Sub ClearMemFileFmt1(initLev As Boolean, initMr As Boolean)
             With parent
                 If initMr Then
                     .mKtal = New String(" "c, 11)

@@ -254,14 +254,14 @@ Partial Public Class UtangardsIbuar
                ekkitil = If(ekkitil = "0"c AndAlso Not Convert.ToBoolean(System.Threading.Thread.GetData(System.Threading.Thread.GetNamedDataSlot("%eof"))), "0"c, "1"c)
             Loop
 
-            ' Restores the global value changed above.
-            If w1300 <> "0"c Then
-               Globals.xglbsvnr = "ALLT"
-            End If
-
             progressBar1.Visible = False
          End If
       End With
+      ' Restores the global value changed above, also when the file had no records.
+      If w1300 <> "0"c Then
+         Globals.xglbsvnr = "ALLT"
+      End If
+
       ' With no matches, one placeholder row with mRRN1 = 1 is written so the grid shows the
       ' message, and the copy and Excel buttons stay hidden.
       If mRRN1 = 0D Then
@@ -352,7 +352,7 @@ Partial Public Class UtangardsIbuar
       ' The date is built day.month.year without zero padding: day 5 of month 3 gives "5.3."
       ' followed by the four-digit year.
       wDagur = 0D
-      wklukkudagur = DateTime.Now
+      wklukkudagur = System.DateTime.Now
       D9 = wklukkudagur.Day
       D0 = D9.ToString + "."
       D9 = wklukkudagur.Month
@@ -499,7 +499,7 @@ Partial Public Class UtangardsIbuar
    ''' <summary>
    ''' Closes the form when the inactivity interval runs out.
    ''' </summary>
-   Private Sub timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+   Private Sub timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles timer1.Tick
       Me.Close()
    End Sub
    ''' <summary>
@@ -688,30 +688,30 @@ Partial Public Class UtangardsIbuar
          initFields()
       End Sub
 
-      Public Sub initFields()
+      Public Sub initFields() Implements IDS2.initFields
          Me.afdrifdag = "  "
          Me.afdrifman = "  "
          Me.afdrifar = "    "
       End Sub
 
-      Public Function Dump() As String
+      Public Function Dump() As String Implements IDS2.Dump
          Dim s As Char() = New Char(7) {}
          FixedString.GetChars(Me.afdrifdag, s, 0, 2)
          FixedString.GetChars(Me.afdrifman, s, 2, 2)
          FixedString.GetChars(Me.afdrifar, s, 4, 4)
          Return New String(s)
       End Function
-      Public Overrides Function ToString() As String
+      Public Overrides Function ToString() As String Implements IDS2.ToString
          Return Dump()
       End Function
-      Public Function DumpToBuffer() As String
+      Public Function DumpToBuffer() As String Implements IDS2.DumpToBuffer
          Dim s As Char() = New Char(7) {}
          FixedString.GetChars(Me.afdrifdag, s, 0, 2)
          FixedString.GetChars(Me.afdrifman, s, 2, 2)
          FixedString.GetChars(Me.afdrifar, s, 4, 4)
          Return New String(s)
       End Function
-      Public Sub Load(_str As String)
+      Public Sub Load(_str As String) Implements IDS2.Load
          ' Fewer than eight characters is rejected; anything past the eighth is ignored.
          If _str.Length < 8 Then
             Throw New InvalidSourceLengthException()
@@ -722,10 +722,10 @@ Partial Public Class UtangardsIbuar
          Me.afdrifman = FixedString.SetChars(Me.afdrifman, s, 2, 2)
          Me.afdrifar = FixedString.SetChars(Me.afdrifar, s, 4, 4)
       End Sub
-      Public Sub LoadFromBuffer(_buffer As String)
+      Public Sub LoadFromBuffer(_buffer As String) Implements IDS2.LoadFromBuffer
          Load(_buffer)
       End Sub
-      Public Sub Clear()
+      Public Sub Clear() Implements IDS2.Clear
          Me.afdrifdag = "  "
          Me.afdrifman = "  "
          Me.afdrifar = "    "
@@ -769,7 +769,7 @@ Partial Public Class UtangardsIbuar
       <FixedDecimalType2(2, 0, CType(2, DecimalKind))> Public athktalman As Decimal
       <FixedDecimalType2(2, 0, CType(2, DecimalKind))> Public athktalar As Decimal
       <FixedDecimalType2(4, 0, CType(2, DecimalKind))> Public athktalrest As Decimal
-      Public Function Dump() As String
+      Public Function Dump() As String Implements IDS2.Dump
          Dim s As Char() = New Char(9) {}
          HelperFunctions.GetZoned(Me.athktaldag, s, 0, 2, 0)
          HelperFunctions.GetZoned(Me.athktalman, s, 2, 2, 0)
@@ -777,10 +777,10 @@ Partial Public Class UtangardsIbuar
          HelperFunctions.GetZoned(Me.athktalrest, s, 6, 4, 0)
          Return New String(s)
       End Function
-      Public Overrides Function ToString() As String
+      Public Overrides Function ToString() As String Implements IDS2.ToString
          Return Dump()
       End Function
-      Public Function DumpToBuffer() As String
+      Public Function DumpToBuffer() As String Implements IDS2.DumpToBuffer
          Dim s As Char() = New Char(9) {}
          HelperFunctions.GetZoned(Me.athktaldag, s, 0, 2, 0)
          HelperFunctions.GetZoned(Me.athktalman, s, 2, 2, 0)
@@ -788,7 +788,7 @@ Partial Public Class UtangardsIbuar
          HelperFunctions.GetZoned(Me.athktalrest, s, 6, 4, 0)
          Return New String(s)
       End Function
-      Public Sub Load(_str As String)
+      Public Sub Load(_str As String) Implements IDS2.Load
          ' Fewer than ten characters is rejected; anything past the tenth is ignored.
          If _str.Length < 10 Then
             Throw New InvalidSourceLengthException()
@@ -800,10 +800,10 @@ Partial Public Class UtangardsIbuar
          Me.athktalar = HelperFunctions.GetDecimalFromZoned(s, 4, 2, 0)
          Me.athktalrest = HelperFunctions.GetDecimalFromZoned(s, 6, 4, 0)
       End Sub
-      Public Sub LoadFromBuffer(_buffer As String)
+      Public Sub LoadFromBuffer(_buffer As String) Implements IDS2.LoadFromBuffer
          Load(_buffer)
       End Sub
-      Public Sub Clear()
+      Public Sub Clear() Implements IDS2.Clear, IDS2.initFields
          Me.athktaldag = 0
          Me.athktalman = 0
          Me.athktalar = 0
@@ -978,7 +978,7 @@ Partial Public Class UtangardsIbuar
       ''' ATSVSK and ATKENN, the key fields, are cleared only when clearKeyFieldsOnly is False;
       ''' every other field is always cleared.
       ''' </summary>
-      Friend Overrides Sub ClearAM0040P1(clearKeyFieldsOnly As Boolean, clearBuffer As Boolean)
+      Friend Sub ClearAM0040P1(clearKeyFieldsOnly As Boolean, clearBuffer As Boolean)
          With parent
             If Not clearKeyFieldsOnly Then
                .ATSVSK = "    "
@@ -1085,7 +1085,7 @@ Partial Public Class UtangardsIbuar
       ''' <summary>
       ''' Nothing is reset unless clearBuffer is True.
       ''' </summary>
-      Friend Overrides Sub ClearMemFileFmt1(clearKeyFieldsOnly As Boolean, clearBuffer As Boolean)
+      Friend Sub ClearMemFileFmt1(clearKeyFieldsOnly As Boolean, clearBuffer As Boolean)
          With parent
             If clearBuffer Then
                .mKtal = "           "

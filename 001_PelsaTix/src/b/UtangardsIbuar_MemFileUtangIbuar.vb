@@ -2,7 +2,7 @@ Option Strict Off
 
 Imports ASNA.DataGate.Client
 
-Namespace b
+Namespace MemBuffers
 ''' <summary>
 ''' This layout has the same shape as the other in-memory record: one format, a schema embedded in
 ''' xmlStr, and typed access through MemFileFmt1.
@@ -80,7 +80,7 @@ Public Class UtangardsIbuar_MemFileUtangIbuar
    ''' <summary>
    ''' This is Nothing until Initialize has run InitializeFormats.
    ''' </summary>
-   Public Fmt1 As MemFileFmt1
+   Public MemFileFmt1Record As MemFileFmt1
 
    Public Sub New()
       MyBase.New("UtangardsIbuar_MemFileUtangIbuar")
@@ -97,7 +97,7 @@ Public Class UtangardsIbuar_MemFileUtangIbuar
 
    Public Overrides Sub InitializeFormats()
       ' The table name must match the element name in xmlStr, or the lookup returns Nothing.
-      Me.Fmt1 = New MemFileFmt1(Me.Tables("MemFileFmt1"), Me)
+      Me.MemFileFmt1Record = New MemFileFmt1(Me.Tables("MemFileFmt1"), Me)
    End Sub
 
    Public Overrides Sub Initialize()
