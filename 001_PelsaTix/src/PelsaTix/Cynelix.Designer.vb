@@ -10,6 +10,7 @@ Partial Class Cynelix
     Friend WithEvents mnuHorfnir As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuKerfiskenni As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuUtangardsIbuar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHreyfingarEinn As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHaetta As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents lblSveitarfelag As System.Windows.Forms.Label
     Friend WithEvents lblFjoldi As System.Windows.Forms.Label
@@ -22,6 +23,7 @@ Partial Class Cynelix
         Me.mnuHorfnir = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuKerfiskenni = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuUtangardsIbuar = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuHreyfingarEinn = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHaetta = New System.Windows.Forms.ToolStripMenuItem()
         Me.lblSveitarfelag = New System.Windows.Forms.Label()
         Me.lblFjoldi = New System.Windows.Forms.Label()
@@ -48,7 +50,7 @@ Partial Class Cynelix
         '
         'mnuListar
         '
-        Me.mnuListar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHorfnir, Me.mnuKerfiskenni, Me.mnuUtangardsIbuar})
+        Me.mnuListar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHorfnir, Me.mnuKerfiskenni, Me.mnuUtangardsIbuar, Me.mnuHreyfingarEinn})
         Me.mnuListar.Name = "mnuListar"
         Me.mnuListar.Text = "Listar"
         '
@@ -66,6 +68,11 @@ Partial Class Cynelix
         '
         Me.mnuUtangardsIbuar.Name = "mnuUtangardsIbuar"
         Me.mnuUtangardsIbuar.Text = "Utangarðsaðilar í sveitarfélagi"
+        '
+        'mnuHreyfingarEinn
+        '
+        Me.mnuHreyfingarEinn.Name = "mnuHreyfingarEinn"
+        Me.mnuHreyfingarEinn.Text = "Skoða hreyfingar á einn aðila"
         '
         'mnuHaetta
         '

@@ -96,6 +96,10 @@ Partial Public Class Cynelix
         Opna(New UtangardsIbuar())
     End Sub
 
+    Private Sub mnuHreyfingarEinn_Click(sender As Object, e As EventArgs) Handles mnuHreyfingarEinn.Click
+        Opna(New HreyfingarEinn())
+    End Sub
+
     Private Sub mnuHaetta_Click(sender As Object, e As EventArgs) Handles mnuHaetta.Click
         Close()
     End Sub

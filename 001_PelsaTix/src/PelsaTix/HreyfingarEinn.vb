@@ -864,7 +864,7 @@ Partial Public Class HreyfingarEinn
 
         'Hreinsa út
         wDagur = 0
-        wklukkudagur = DateTime.Now()
+        wklukkudagur = System.DateTime.Now()
 
         ' Day, month and year come from ToString with no format, so values below 10 have a single
         ' digit. The text is padded to 35 and trimmed when written.
@@ -1096,7 +1096,7 @@ Partial Public Class HreyfingarEinn
         timer1.Enabled = True
     End Sub
 
-    Private Sub timer1_Tick(sender As System.Object, e As System.EventArgs)
+    Private Sub timer1_Tick(sender As System.Object, e As System.EventArgs) Handles timer1.Tick
 
         'Eftir að tímamælir er liðinn út, þá hefur notandi ekkert aðhafst og þá loka
         Close()
@@ -1143,7 +1143,7 @@ Partial Public Class HreyfingarEinn
             Return New String(buf)
         End Function
 
-        Public Overrides Function ToString() As String
+        Public Overrides Function ToString() As String Implements IDS2.ToString
             Return Dump()
         End Function
 
@@ -1178,7 +1178,7 @@ Partial Public Class HreyfingarEinn
             WdagTil = HelperFunctions.GetDecimalFromZoned(buf, 6, 2, 0)
         End Sub
 
-        Public Sub Clear() Implements IDS2.Clear
+        Public Sub Clear() Implements IDS2.Clear, IDS2.initFields
             WArTil = 0D
             WManTil = 0D
             WdagTil = 0D
@@ -1235,7 +1235,7 @@ Partial Public Class HreyfingarEinn
             Return New String(buf)
         End Function
 
-        Public Overrides Function ToString() As String
+        Public Overrides Function ToString() As String Implements IDS2.ToString
             Return Dump()
         End Function
 
@@ -1269,7 +1269,7 @@ Partial Public Class HreyfingarEinn
             WdagTil2 = HelperFunctions.GetDecimalFromZoned(buf, 6, 2, 0)
         End Sub
 
-        Public Sub Clear() Implements IDS2.Clear
+        Public Sub Clear() Implements IDS2.Clear, IDS2.initFields
             WArTil2 = 0D
             WManTil2 = 0D
             WdagTil2 = 0D
@@ -1324,7 +1324,7 @@ Partial Public Class HreyfingarEinn
             initFields()
         End Sub
 
-        Public Sub initFields()
+        Public Sub initFields() Implements IDS2.initFields
             Dagdmy = "  "
             Strik1dmy = " "
             Mandmy = "  "
@@ -1342,7 +1342,7 @@ Partial Public Class HreyfingarEinn
             Return New String(buf)
         End Function
 
-        Public Overrides Function ToString() As String
+        Public Overrides Function ToString() As String Implements IDS2.ToString
             Return Dump()
         End Function
 
@@ -1439,7 +1439,7 @@ Partial Public Class HreyfingarEinn
             initFields()
         End Sub
 
-        Public Sub initFields()
+        Public Sub initFields() Implements IDS2.initFields
             stgrsvf = "    "
             stgrsta = "    "
             stgrhus = "    "
@@ -1453,7 +1453,7 @@ Partial Public Class HreyfingarEinn
             Return New String(buf)
         End Function
 
-        Public Overrides Function ToString() As String
+        Public Overrides Function ToString() As String Implements IDS2.ToString
             Return Dump()
         End Function
 
@@ -1529,10 +1529,10 @@ Partial Public Class HreyfingarEinn
     Private Class TalnefenStofn_f
         Inherits Global.ASNA.VisualRPG.Runtime.DBFile
 
-        Private buffer As ColNameWrk.HreyfingarEinn_TalnefenStofn
+        Private buffer As a.AM0001P
         Private parent As HreyfingarEinn
-        Public KeyAM0001P1 As ColNameWrk.HreyfingarEinn_TalnefenStofn.AM0001P1.Key
-        Public KezAM0001P1 As ColNameWrk.HreyfingarEinn_TalnefenStofn.AM0001P1.Key
+        Public KeyAM0001P1 As a.AM0001P.AM0001P1.Key
+        Public KezAM0001P1 As a.AM0001P.AM0001P1.Key
 
         Public Sub New(parent As HreyfingarEinn, asFileName As String, forFmtName As String, blockingFactor As Integer, opnaDB2file As String, readOnly_CAN_LEAVE As Boolean, apartIsolation As Integer, uKey1 As String, uKey2 As String, sortFile As String, apIsALIAS As Boolean, create As Boolean, f As System.Action)
             MyBase.New("TalnefenStofn", asFileName, forFmtName, blockingFactor, opnaDB2file, readOnly_CAN_LEAVE, apartIsolation, uKey1, uKey2, sortFile, apIsALIAS, create, f)
@@ -1544,14 +1544,14 @@ Partial Public Class HreyfingarEinn
         ''' runs.
         ''' </summary>
         Protected Overrides Function allocateBuffer() As Global.ASNA.DataGate.Client.AdgDataSet
-            buffer = New ColNameWrk.HreyfingarEinn_TalnefenStofn
-            KeyAM0001P1 = New ColNameWrk.HreyfingarEinn_TalnefenStofn.AM0001P1.Key
-            KezAM0001P1 = New ColNameWrk.HreyfingarEinn_TalnefenStofn.AM0001P1.Key
+            buffer = New a.AM0001P
+            KeyAM0001P1 = New a.AM0001P.AM0001P1.Key
+            KezAM0001P1 = New a.AM0001P.AM0001P1.Key
             Return buffer
         End Function
 
         Protected Overrides Sub populateBuffer(format As String)
-            With buffer.RecAM0001P1
+            With buffer.RecordAM0001P1
                 .ATEINK = parent.ATEINK
                 .ATKENN = parent.ATKENN
                 .ATNAFN = parent.ATNAFN
@@ -1595,7 +1595,7 @@ Partial Public Class HreyfingarEinn
         End Sub
 
         Protected Overrides Sub populateBufferWithFields(format As String, flds() As String)
-            With buffer.RecAM0001P1
+            With buffer.RecordAM0001P1
                 Dim i As Integer = 0
                 Do
                     ' Names are upper-cased in place, so the caller's array changes too. The Do
@@ -1724,7 +1724,7 @@ Partial Public Class HreyfingarEinn
         End Sub
 
         Protected Overrides Sub populateFields()
-            With buffer.RecAM0001P1
+            With buffer.RecordAM0001P1
                 parent.ATEINK = .ATEINK
                 parent.ATKENN = .ATKENN
                 parent.ATNAFN = .ATNAFN
@@ -1771,7 +1771,7 @@ Partial Public Class HreyfingarEinn
         ''' ATKENN is reset only when clearKeyParts is False. Every other field is always reset, and
         ''' clearNonKeyFields is not read.
         ''' </summary>
-        Friend Overrides Sub ClearAM0001P1(clearKeyParts As Boolean, clearNonKeyFields As Boolean)
+        Friend Sub ClearAM0001P1(clearKeyParts As Boolean, clearNonKeyFields As Boolean)
             With parent
                 If Not clearKeyParts Then
                     .ATKENN = 0
@@ -1931,7 +1931,7 @@ Partial Public Class HreyfingarEinn
         ''' When clearKeyParts is False, IPKTAL, IPBRAA, IPBRMM, IPBRDD and IPHEIM are reset. The
         ''' remaining fields are always reset.
         ''' </summary>
-        Friend Overrides Sub ClearIP0000P1(clearKeyParts As Boolean, clearNonKeyFields As Boolean)
+        Friend Sub ClearIP0000P1(clearKeyParts As Boolean, clearNonKeyFields As Boolean)
             With parent
                 If Not clearKeyParts Then
                     .IPKTAL = 0
@@ -2079,7 +2079,7 @@ Partial Public Class HreyfingarEinn
         ''' Resets the fields only when clearNonKeyFields is True, including mRRN1. Otherwise
         ''' nothing changes.
         ''' </summary>
-        Friend Overrides Sub ClearMemFileFmt1(clearKeyParts As Boolean, clearNonKeyFields As Boolean)
+        Friend Sub ClearMemFileFmt1(clearKeyParts As Boolean, clearNonKeyFields As Boolean)
             With parent
                 If clearNonKeyFields Then
                     .mKtal = "           "

@@ -1,4 +1,4 @@
-Namespace a
+Namespace ColNameWrk
 <System.Serializable(), _
  System.ComponentModel.ToolboxItem(false)> _
 Public Class HreyfingarEinn_ip0000p
@@ -64,7 +64,7 @@ Public Class HreyfingarEinn_ip0000p
         "  </xs:element>" & ControlChars.NewLine & _
         "</xs:schema>"
 
-    Public nm As IP0000P1
+    Public RecIP0000P1 As IP0000P1
 
     Public Sub New()
         MyBase.New("HreyfingarEinn_ip0000p")
@@ -78,7 +78,7 @@ Public Class HreyfingarEinn_ip0000p
     End Sub
 
     Public Overrides Sub InitializeFormats()
-        nm = New IP0000P1(Me.Tables("IP0000P1"), Me)
+        RecIP0000P1 = New IP0000P1(Me.Tables("IP0000P1"), Me)
     End Sub
 
     Public Overrides Sub Initialize()

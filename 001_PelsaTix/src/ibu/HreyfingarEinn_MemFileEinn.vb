@@ -1,6 +1,6 @@
 Option Explicit On
 
-Namespace ibu
+Namespace MemWrk
 ''' <summary>
 ''' Serializable lets the runtime serializer copy the data set, and the protected constructor taking
 ''' SerializationInfo is the one used to rebuild it.
@@ -47,7 +47,7 @@ Public Class HreyfingarEinn_MemFileEinn
     ''' Typed view over the "MemFileFmt1" table. Only InitializeFormats sets it, so it is Nothing
     ''' before that runs.
     ''' </summary>
-    Public Fmt1Table As MemFileFmt1
+    Public RecMemFileFmt1 As MemFileFmt1
 
     Public Sub New()
         MyBase.New("HreyfingarEinn_MemFileEinn")
@@ -67,7 +67,7 @@ Public Class HreyfingarEinn_MemFileEinn
         ' The name must match the element name in xmlStr exactly. DataTableCollection returns
         ' Nothing for an unknown name, and the typed table would then be built over no table at
         ' all.
-        Fmt1Table = New MemFileFmt1(Tables("MemFileFmt1"), Me)
+        RecMemFileFmt1 = New MemFileFmt1(Tables("MemFileFmt1"), Me)
         Return
     End Sub 'InitializeFormats
 
