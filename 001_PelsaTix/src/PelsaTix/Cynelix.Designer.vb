@@ -11,6 +11,7 @@ Partial Class Cynelix
     Friend WithEvents mnuKerfiskenni As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuUtangardsIbuar As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHreyfingarEinn As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSamtolulisti As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHaetta As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents lblSveitarfelag As System.Windows.Forms.Label
     Friend WithEvents lblFjoldi As System.Windows.Forms.Label
@@ -24,6 +25,7 @@ Partial Class Cynelix
         Me.mnuKerfiskenni = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuUtangardsIbuar = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHreyfingarEinn = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSamtolulisti = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHaetta = New System.Windows.Forms.ToolStripMenuItem()
         Me.lblSveitarfelag = New System.Windows.Forms.Label()
         Me.lblFjoldi = New System.Windows.Forms.Label()
@@ -50,7 +52,7 @@ Partial Class Cynelix
         '
         'mnuListar
         '
-        Me.mnuListar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHorfnir, Me.mnuKerfiskenni, Me.mnuUtangardsIbuar, Me.mnuHreyfingarEinn})
+        Me.mnuListar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHorfnir, Me.mnuKerfiskenni, Me.mnuUtangardsIbuar, Me.mnuHreyfingarEinn, Me.mnuSamtolulisti})
         Me.mnuListar.Name = "mnuListar"
         Me.mnuListar.Text = "Listar"
         '
@@ -73,6 +75,11 @@ Partial Class Cynelix
         '
         Me.mnuHreyfingarEinn.Name = "mnuHreyfingarEinn"
         Me.mnuHreyfingarEinn.Text = "Skoða hreyfingar á einn aðila"
+        '
+        'mnuSamtolulisti
+        '
+        Me.mnuSamtolulisti.Name = "mnuSamtolulisti"
+        Me.mnuSamtolulisti.Text = "Samtölulisti sveitarfélags"
         '
         'mnuHaetta
         '

@@ -100,6 +100,10 @@ Partial Public Class Cynelix
         Opna(New HreyfingarEinn())
     End Sub
 
+    Private Sub mnuSamtolulisti_Click(sender As Object, e As EventArgs) Handles mnuSamtolulisti.Click
+        Opna(New Samtolulisti())
+    End Sub
+
     Private Sub mnuHaetta_Click(sender As Object, e As EventArgs) Handles mnuHaetta.Click
         Close()
     End Sub

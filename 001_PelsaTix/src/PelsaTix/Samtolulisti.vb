@@ -360,8 +360,8 @@ Public Class Samtolulisti
             End If
 
             '*
-            mFaeddir = FixedDecimal.Truncate(arrfjoldifaeddra(AVRConvert.ToInt32(doteljari)), 2, 0, False)
-            mLatnir = FixedDecimal.Truncate(arrfjoldilatinna(AVRConvert.ToInt32(doteljari)), 2, 0, False)
+            mFaeddir = FixedDecimal.Truncate(arrfjoldifaeddra(AVRConvert.ToInt32(doteljari)), 5, 0, False)
+            mLatnir = FixedDecimal.Truncate(arrfjoldilatinna(AVRConvert.ToInt32(doteljari)), 5, 0, False)
             '*
             mRRN1 = FixedDecimal.Truncate(mRRN1 + 1D, 5, 0, False)
             MemFileSamt1.Write("MemFileFmt1", Indicators)
@@ -373,8 +373,8 @@ Public Class Samtolulisti
 
         ' The total is the 13th row written (mRRN1 = 13), which is grid row index 12.
         ' dataGridView_Click uses that index to list the whole year.
-        mFaeddir = FixedDecimal.Truncate(faeddir, 2, 0, False)
-        mLatnir = FixedDecimal.Truncate(latnir, 2, 0, False)
+        mFaeddir = FixedDecimal.Truncate(faeddir, 5, 0, False)
+        mLatnir = FixedDecimal.Truncate(latnir, 5, 0, False)
         mRRN1 = FixedDecimal.Truncate(mRRN1 + 1D, 5, 0, False)
         MemFileSamt1.Write("MemFileFmt1", Indicators)
 
@@ -809,11 +809,11 @@ Public Class Samtolulisti
     ''' Greys and bolds rows whose ID cell is blank, which are the header rows.
     ''' </summary>
     Private Sub dataGridView2_CellFormatting(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles dataGridView2.CellFormatting
-        If HelperFunctions.CompareStrings(dataGridView.Columns(e.ColumnIndex).HeaderText.ToString(), "Kennitala") = 0 Then
-            dataGridView.Columns(e.ColumnIndex).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        If HelperFunctions.CompareStrings(dataGridView2.Columns(e.ColumnIndex).HeaderText.ToString(), "Kennitala") = 0 Then
+            dataGridView2.Columns(e.ColumnIndex).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         End If
-        If HelperFunctions.CompareStrings(dataGridView.Columns(e.ColumnIndex).HeaderText.ToString(), "Nafn") = 0 Then
-            dataGridView.Columns(e.ColumnIndex).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
+        If HelperFunctions.CompareStrings(dataGridView2.Columns(e.ColumnIndex).HeaderText.ToString(), "Nafn") = 0 Then
+            dataGridView2.Columns(e.ColumnIndex).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
         End If
         If HelperFunctions.CompareStrings(dataGridView2.Columns(e.ColumnIndex).Name, "wKenni") = 0 Then
             If e.Value IsNot Nothing AndAlso HelperFunctions.CompareStrings(e.Value.ToString(), " ") = 0 Then
@@ -1010,7 +1010,7 @@ Public Class Samtolulisti
     ''' <summary>
     ''' When the idle time runs out the form closes, which runs MainForm_FormClosing.
     ''' </summary>
-    Private Sub timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timer1.Tick
         '*
         Me.Close()
         '*
@@ -1246,7 +1246,7 @@ Public Class Samtolulisti
             Return New String(result)
         End Function
 
-        Public Overrides Function ToString() As String
+        Public Overrides Function ToString() As String Implements IDS2.ToString
             Return Me.Dump()
         End Function
         Public Function DumpToBuffer() As String Implements IDS2.DumpToBuffer
@@ -1291,7 +1291,7 @@ Public Class Samtolulisti
 
         End Sub
 
-        Public Sub Clear() Implements IDS2.Clear
+        Public Sub Clear() Implements IDS2.Clear, IDS2.initFields
             athktaldag = 0D
             athktalman = 0D
             athktalar = 0D
@@ -1351,7 +1351,7 @@ Public Class Samtolulisti
             Return New String(result)
         End Function
 
-        Public Overrides Function ToString() As String
+        Public Overrides Function ToString() As String Implements IDS2.ToString
             Return Me.Dump()
         End Function
         Public Function DumpToBuffer() As String Implements IDS2.DumpToBuffer
@@ -1392,7 +1392,7 @@ Public Class Samtolulisti
 
         End Sub
 
-        Public Sub Clear() Implements IDS2.Clear
+        Public Sub Clear() Implements IDS2.Clear, IDS2.initFields
             afdrifdag = 0D
             afdrifman = 0D
             afdrifar = 0D
@@ -1432,11 +1432,11 @@ Public Class Samtolulisti
         ''' Copies between the DataGate record buffer of AM0105L and the AT* fields of the parent
         ''' form, in both directions.
         ''' </summary>
-        Private buffer As DbBuffers.Samtolulisti_AM0105L
+        Private buffer As a.AM0105L
         Private parent As Samtolulisti
         ' Implement fieldlevel keys
-        Public KeyAM0001P1 As DbBuffers.Samtolulisti_AM0105L.AM0001P1.Key
-        Public KezAM0001P1 As DbBuffers.Samtolulisti_AM0105L.AM0001P1.Key
+        Public KeyAM0001P1 As a.AM0105L.AM0001P1.Key
+        Public KezAM0001P1 As a.AM0105L.AM0001P1.Key
         '
         Public Sub New(ByVal p As Samtolulisti, ByVal name As String, ByVal fileOpenMode As String, ByVal stackingLevel As Integer, ByVal fileFormat As String, ByVal inputOnly As Boolean, ByVal unitCount As Integer, ByVal unit1 As String, ByVal unit2 As String, ByVal openType As String, ByVal useOptionalArgs As Boolean, ByVal useCommitmentControl As Boolean, ByVal closeExit As System.Action)
             MyBase.New("AM0105L", name, fileOpenMode, stackingLevel, fileFormat, inputOnly, unitCount, unit1, unit2, openType, useOptionalArgs, useCommitmentControl, closeExit)
@@ -1445,9 +1445,9 @@ Public Class Samtolulisti
 
         Protected Overrides Function allocateBuffer() As AdgDataSet
             '
-            Me.buffer = New DbBuffers.Samtolulisti_AM0105L()
-            KeyAM0001P1 = New DbBuffers.Samtolulisti_AM0105L.AM0001P1.Key()
-            KezAM0001P1 = New DbBuffers.Samtolulisti_AM0105L.AM0001P1.Key()
+            Me.buffer = New a.AM0105L()
+            KeyAM0001P1 = New a.AM0105L.AM0001P1.Key()
+            KezAM0001P1 = New a.AM0105L.AM0001P1.Key()
             '        
             Return Me.buffer
         End Function
@@ -1599,7 +1599,7 @@ Public Class Samtolulisti
         ''' When keepKeyFields is set, ATFART and ATRANA are kept and every other field is blanked
         ''' or zeroed. resetAllFields has no effect here.
         ''' </summary>
-        Friend Overrides Sub ClearAM0001P1(ByVal keepKeyFields As Boolean, ByVal resetAllFields As Boolean)
+        Friend Sub ClearAM0001P1(ByVal keepKeyFields As Boolean, ByVal resetAllFields As Boolean)
             With Me.parent
                 If Not keepKeyFields Then
                     .ATFART = 0D
@@ -1653,11 +1653,11 @@ Public Class Samtolulisti
     Private Class AM0107L_f
         Inherits DBFile
 
-        Private buffer As DbBuffers.Samtolulisti_AM0107L
+        Private buffer As a.AM0107L
         Private parent As Samtolulisti
         ' Implement fieldlevel keys
-        Public KeyAM0001P1 As DbBuffers.Samtolulisti_AM0107L.AM0001P1.Key
-        Public KezAM0001P1 As DbBuffers.Samtolulisti_AM0107L.AM0001P1.Key
+        Public KeyAM0001P1 As a.AM0107L.AM0001P1.Key
+        Public KezAM0001P1 As a.AM0107L.AM0001P1.Key
         '
         Public Sub New(ByVal p As Samtolulisti, ByVal name As String, ByVal fileOpenMode As String, ByVal stackingLevel As Integer, ByVal fileFormat As String, ByVal inputOnly As Boolean, ByVal unitCount As Integer, ByVal unit1 As String, ByVal unit2 As String, ByVal openType As String, ByVal useOptionalArgs As Boolean, ByVal useCommitmentControl As Boolean, ByVal closeExit As System.Action)
             MyBase.New("AM0107L", name, fileOpenMode, stackingLevel, fileFormat, inputOnly, unitCount, unit1, unit2, openType, useOptionalArgs, useCommitmentControl, closeExit)
@@ -1666,9 +1666,9 @@ Public Class Samtolulisti
 
         Protected Overrides Function allocateBuffer() As AdgDataSet
             '
-            Me.buffer = New DbBuffers.Samtolulisti_AM0107L()
-            KeyAM0001P1 = New DbBuffers.Samtolulisti_AM0107L.AM0001P1.Key()
-            KezAM0001P1 = New DbBuffers.Samtolulisti_AM0107L.AM0001P1.Key()
+            Me.buffer = New a.AM0107L()
+            KeyAM0001P1 = New a.AM0107L.AM0001P1.Key()
+            KezAM0001P1 = New a.AM0107L.AM0001P1.Key()
             '
             Return Me.buffer
         End Function
@@ -1818,7 +1818,7 @@ Public Class Samtolulisti
         ''' When keepKeyFields is set, ATKENN is kept and every other field is blanked or zeroed.
         ''' resetAllFields has no effect here.
         ''' </summary>
-        Friend Overrides Sub ClearAM0001P1(ByVal keepKeyFields As Boolean, ByVal resetAllFields As Boolean)
+        Friend Sub ClearAM0001P1(ByVal keepKeyFields As Boolean, ByVal resetAllFields As Boolean)
             With Me.parent
                 If Not keepKeyFields Then
                     .ATKENN = 0D
@@ -1926,7 +1926,7 @@ Public Class Samtolulisti
             End With
         End Sub
         '
-        Friend Overrides Sub ClearMemFileFmt1(ByVal keepKeyFields As Boolean, ByVal resetAllFields As Boolean)
+        Friend Sub ClearMemFileFmt1(ByVal keepKeyFields As Boolean, ByVal resetAllFields As Boolean)
             With Me.parent
                 ' Fields are reset only when resetAllFields is set. Otherwise the parent keeps its
                 ' current values.
@@ -2003,7 +2003,7 @@ Public Class Samtolulisti
             End With
         End Sub
         '
-        Friend Overrides Sub ClearMemFileFmt2(ByVal keepKeyFields As Boolean, ByVal resetAllFields As Boolean)
+        Friend Sub ClearMemFileFmt2(ByVal keepKeyFields As Boolean, ByVal resetAllFields As Boolean)
             With Me.parent
                 ' Fields are reset only when resetAllFields is set. Otherwise the parent keeps its
                 ' current values.

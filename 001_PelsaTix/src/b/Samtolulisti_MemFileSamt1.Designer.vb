@@ -1,18 +1,18 @@
-Namespace b
+Namespace MemBuffers
 <Serializable>
 <System.ComponentModel.ToolboxItem(False)> _
 Public Class Samtolulisti_MemFileSamt1
     Inherits ASNA.DataGate.Client.AdgDataSet
-    Public Shared ReadOnly xmlStr As String = "<?xml version=""1.0"" encoding=""utf-16""?>" & vbCrLf & "<xs:schema id=""MemFileSamt1"" xmlns="""" xmlns:xs=""http://www.w3.org/2001/XMLSchema"" xmlns:msdata=""urn:schemas-microsoft-com:xml-msdata"" xmlns:msprop=""urn:schemas-microsoft-com:xml-msprop"">" & vbCrLf & "  <xs:element name=""MemFileSamt1"" msdata:IsDataSet=""true"" msdata:UseCurrentLocale=""true"" msprop:cFormats=""1"">" & vbCrLf & "    <xs:complexType>" & vbCrLf & "      <xs:choice minOccurs=""0"" maxOccurs=""unbounded"">" & vbCrLf & "        <xs:element name=""MemFileFmt1"" msprop:format=""MemFileFmt1"" msprop:iFormat=""0"">" & vbCrLf & "          <xs:complexType>" & vbCrLf & "            <xs:attribute name=""mManud"" msprop:direction=""6"" msprop:length=""20"" msprop:fieldType=""Char"" use=""required"">" & vbCrLf & "              <xs:simpleType>" & vbCrLf & "                <xs:restriction base=""xs:string"">" & vbCrLf & "                  <xs:maxLength value=""20"" />" & vbCrLf & "                </xs:restriction>" & vbCrLf & "              </xs:simpleType>" & vbCrLf & "            </xs:attribute>" & vbCrLf & "            <xs:attribute name=""mFaeddir"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""2"" type=""xs:decimal"" use=""required"" />" & vbCrLf & "            <xs:attribute name=""mLatnir"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""2"" type=""xs:decimal"" use=""required"" />" & vbCrLf & "            <xs:attribute name=""mRRN1"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""5"" type=""xs:decimal"" use=""required"" />" & vbCrLf & "          </xs:complexType>" & vbCrLf & "        </xs:element>" & vbCrLf & "      </xs:choice>" & vbCrLf & "    </xs:complexType>" & vbCrLf & "  </xs:element>" & vbCrLf & "</xs:schema>"
+    Public Shared ReadOnly xmlStr As String = "<?xml version=""1.0"" encoding=""utf-16""?>" & vbCrLf & "<xs:schema id=""MemFileSamt1"" xmlns="""" xmlns:xs=""http://www.w3.org/2001/XMLSchema"" xmlns:msdata=""urn:schemas-microsoft-com:xml-msdata"" xmlns:msprop=""urn:schemas-microsoft-com:xml-msprop"">" & vbCrLf & "  <xs:element name=""MemFileSamt1"" msdata:IsDataSet=""true"" msdata:UseCurrentLocale=""true"" msprop:cFormats=""1"">" & vbCrLf & "    <xs:complexType>" & vbCrLf & "      <xs:choice minOccurs=""0"" maxOccurs=""unbounded"">" & vbCrLf & "        <xs:element name=""MemFileFmt1"" msprop:format=""MemFileFmt1"" msprop:iFormat=""0"">" & vbCrLf & "          <xs:complexType>" & vbCrLf & "            <xs:attribute name=""mManud"" msprop:direction=""6"" msprop:length=""20"" msprop:fieldType=""Char"" use=""required"">" & vbCrLf & "              <xs:simpleType>" & vbCrLf & "                <xs:restriction base=""xs:string"">" & vbCrLf & "                  <xs:maxLength value=""20"" />" & vbCrLf & "                </xs:restriction>" & vbCrLf & "              </xs:simpleType>" & vbCrLf & "            </xs:attribute>" & vbCrLf & "            <xs:attribute name=""mFaeddir"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""5"" type=""xs:decimal"" use=""required"" />" & vbCrLf & "            <xs:attribute name=""mLatnir"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""5"" type=""xs:decimal"" use=""required"" />" & vbCrLf & "            <xs:attribute name=""mRRN1"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""5"" type=""xs:decimal"" use=""required"" />" & vbCrLf & "          </xs:complexType>" & vbCrLf & "        </xs:element>" & vbCrLf & "      </xs:choice>" & vbCrLf & "    </xs:complexType>" & vbCrLf & "  </xs:element>" & vbCrLf & "</xs:schema>"
     Public Sub New()
         MyBase.New("Samtolulisti_MemFileSamt1")
     End Sub
     Protected Sub New(ByVal info As System.Runtime.Serialization.SerializationInfo, ByVal context As System.Runtime.Serialization.StreamingContext)
         MyBase.New(info, context)
     End Sub
-    Public MemFileFmt1Table As MemFileFmt1
+    Public RecordMemFileFmt1 As MemFileFmt1
     Public Overrides Sub InitializeFormats()
-        MemFileFmt1Table = New MemFileFmt1(Me.Tables("MemFileFmt1"), Me)
+        RecordMemFileFmt1 = New MemFileFmt1(Me.Tables("MemFileFmt1"), Me)
     End Sub
     Public Overrides Sub Initialize()
         Me.ReadXmlSchema(New System.IO.StringReader(xmlStr))
@@ -32,7 +32,7 @@ Public Class Samtolulisti_MemFileSamt1
                 Row(0) = value
             End Set
         End Property
-        <ASNA.DataGate.Client.FixedDecimal(2, 0), ASNA.DataGate.Client.FieldType(ASNA.DataGate.Common.DataTypes.Zoned), ASNA.DataGate.Client.Direction(6)> Public Property mFaeddir() As Decimal
+        <ASNA.DataGate.Client.FixedDecimal(5, 0), ASNA.DataGate.Client.FieldType(ASNA.DataGate.Common.DataTypes.Zoned), ASNA.DataGate.Client.Direction(6)> Public Property mFaeddir() As Decimal
             Get
                 Return CType(Row(1), Decimal)
             End Get
@@ -40,7 +40,7 @@ Public Class Samtolulisti_MemFileSamt1
                 Row(1) = value
             End Set
         End Property
-        <ASNA.DataGate.Client.FieldType(ASNA.DataGate.Common.DataTypes.Zoned), ASNA.DataGate.Client.Direction(6), ASNA.DataGate.Client.FixedDecimal(2, 0)> Public Property mLatnir() As Decimal
+        <ASNA.DataGate.Client.FieldType(ASNA.DataGate.Common.DataTypes.Zoned), ASNA.DataGate.Client.Direction(6), ASNA.DataGate.Client.FixedDecimal(5, 0)> Public Property mLatnir() As Decimal
             Get
                 Return CType(Row(2), Decimal)
             End Get

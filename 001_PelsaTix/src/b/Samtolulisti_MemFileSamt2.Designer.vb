@@ -1,4 +1,4 @@
-Namespace b
+Namespace MemBuffers
 <Serializable>
 <System.ComponentModel.ToolboxItem(False)> _
 Public Class Samtolulisti_MemFileSamt2
@@ -10,9 +10,9 @@ Public Class Samtolulisti_MemFileSamt2
     Protected Sub New(ByVal info As System.Runtime.Serialization.SerializationInfo, ByVal context As System.Runtime.Serialization.StreamingContext)
         MyBase.New(info, context)
     End Sub
-    Public MemFileFmt2Table As MemFileFmt2
+    Public RecordMemFileFmt2 As MemFileFmt2
     Public Overrides Sub InitializeFormats()
-        MemFileFmt2Table = New MemFileFmt2(Me.Tables("MemFileFmt2"), Me)
+        RecordMemFileFmt2 = New MemFileFmt2(Me.Tables("MemFileFmt2"), Me)
     End Sub
     Public Overrides Sub Initialize()
         Me.ReadXmlSchema(New System.IO.StringReader(xmlStr))
