@@ -12,6 +12,9 @@ Partial Class Cynelix
     Friend WithEvents mnuUtangardsIbuar As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHreyfingarEinn As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSamtolulisti As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHreyfingarH As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHreyfingarB As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHreyfingarN As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHaetta As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents lblSveitarfelag As System.Windows.Forms.Label
     Friend WithEvents lblFjoldi As System.Windows.Forms.Label
@@ -26,6 +29,9 @@ Partial Class Cynelix
         Me.mnuUtangardsIbuar = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHreyfingarEinn = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSamtolulisti = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuHreyfingarH = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuHreyfingarB = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuHreyfingarN = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHaetta = New System.Windows.Forms.ToolStripMenuItem()
         Me.lblSveitarfelag = New System.Windows.Forms.Label()
         Me.lblFjoldi = New System.Windows.Forms.Label()
@@ -52,7 +58,7 @@ Partial Class Cynelix
         '
         'mnuListar
         '
-        Me.mnuListar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHorfnir, Me.mnuKerfiskenni, Me.mnuUtangardsIbuar, Me.mnuHreyfingarEinn, Me.mnuSamtolulisti})
+        Me.mnuListar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHorfnir, Me.mnuKerfiskenni, Me.mnuUtangardsIbuar, Me.mnuHreyfingarEinn, Me.mnuSamtolulisti, Me.mnuHreyfingarH, Me.mnuHreyfingarB, Me.mnuHreyfingarN})
         Me.mnuListar.Name = "mnuListar"
         Me.mnuListar.Text = "Listar"
         '
@@ -80,6 +86,21 @@ Partial Class Cynelix
         '
         Me.mnuSamtolulisti.Name = "mnuSamtolulisti"
         Me.mnuSamtolulisti.Text = "Samtölulisti sveitarfélags"
+        '
+        'mnuHreyfingarH
+        '
+        Me.mnuHreyfingarH.Name = "mnuHreyfingarH"
+        Me.mnuHreyfingarH.Text = "Allar hreyfingar á ákveðnu tímabili"
+        '
+        'mnuHreyfingarB
+        '
+        Me.mnuHreyfingarB.Name = "mnuHreyfingarB"
+        Me.mnuHreyfingarB.Text = "Brottfluttir íbúar á ákveðnu tímabili"
+        '
+        'mnuHreyfingarN
+        '
+        Me.mnuHreyfingarN.Name = "mnuHreyfingarN"
+        Me.mnuHreyfingarN.Text = "Nýir íbúar sem flytja í sveitarfélagið"
         '
         'mnuHaetta
         '

@@ -104,6 +104,21 @@ Partial Public Class Cynelix
         Opna(New Samtolulisti())
     End Sub
 
+    Private Sub mnuHreyfingarH_Click(sender As Object, e As EventArgs) Handles mnuHreyfingarH.Click
+        Globals.xglbTegHreyf = "H"
+        Opna(New Hreyfingar())
+    End Sub
+
+    Private Sub mnuHreyfingarB_Click(sender As Object, e As EventArgs) Handles mnuHreyfingarB.Click
+        Globals.xglbTegHreyf = "B"
+        Opna(New Hreyfingar())
+    End Sub
+
+    Private Sub mnuHreyfingarN_Click(sender As Object, e As EventArgs) Handles mnuHreyfingarN.Click
+        Globals.xglbTegHreyf = "N"
+        Opna(New Hreyfingar())
+    End Sub
+
     Private Sub mnuHaetta_Click(sender As Object, e As EventArgs) Handles mnuHaetta.Click
         Close()
     End Sub

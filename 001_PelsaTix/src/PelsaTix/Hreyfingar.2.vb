@@ -78,7 +78,7 @@ Partial Public Class Hreyfingar
     RemoveHandler SystemEvents.UserPreferenceChanged, AddressOf SystemEvents_UserPreferenceChanged
 
   End Sub
-  Private Sub btnLeita_Click(ByVal sender As Object, ByVal e As EventArgs)
+  Private Sub btnLeita_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnLeita.Click
     Dim wwsvnr As String
     wwsvnr = "    "
     ' Files are opened read-only and only when not already open, so repeated searches reuse them.
@@ -395,12 +395,12 @@ Partial Public Class Hreyfingar
 
   End Sub 'btnLeita_Click
 
-  Private Sub dataGridView_CellFormatting_1(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs)
+  Private Sub dataGridView_CellFormatting_1(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs) Handles dataGridView.CellFormatting
 
   End Sub
 
 
-  Private Sub dataGridView2_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs)
+  Private Sub dataGridView2_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs) Handles dataGridView2.CellFormatting
 
   End Sub
 

@@ -4,7 +4,7 @@ Partial Public Class Hreyfingar
 
     Partial Private Class TalnefenStofn_f
         Inherits ASNA.VisualRPG.Runtime.DBFile
-        Friend Overrides Sub ClearAM0001P1(def As Boolean, reinit As Boolean)
+        Friend Sub ClearAM0001P1(def As Boolean, reinit As Boolean)
             With Me.parent
                 If Not def Then
                     If reinit Then
@@ -59,12 +59,12 @@ Partial Public Class Hreyfingar
                 .ATKDAG = 0
             End With 'parent
         End Sub 'ClearAM0001P1
-        Private buffer As Global.PelsaTix.FileBuffers.Hreyfingar_TalnefenStofn
+        Private buffer As Global.a.AM0001P
         Private parent As Global.PelsaTix.Hreyfingar
 #Region "Support for multiple formats"
         Protected Overrides Sub populateFields()
             With DirectCast(parent, Global.PelsaTix.Hreyfingar)
-                With DirectCast(buffer, Global.PelsaTix.FileBuffers.Hreyfingar_TalnefenStofn).AM0001P1
+                With DirectCast(buffer, Global.a.AM0001P).RecordAM0001P1
                     DirectCast(parent, Global.PelsaTix.Hreyfingar).ATEINK = .ATEINK
                     DirectCast(parent, Global.PelsaTix.Hreyfingar).ATKENN = .ATKENN
                     DirectCast(parent, Global.PelsaTix.Hreyfingar).ATNAFN = .ATNAFN
@@ -111,7 +111,7 @@ Partial Public Class Hreyfingar
     End Class 'TalnefenStofn_f
     Private Class ip0001L_f
         Inherits ASNA.VisualRPG.Runtime.DBFile
-        Friend Overrides Sub ClearIP0000P1(def As Boolean, reinit As Boolean)
+        Friend Sub ClearIP0000P1(def As Boolean, reinit As Boolean)
             With Me.parent
                 If Not def Then
                     If reinit Then
@@ -156,7 +156,7 @@ Partial Public Class Hreyfingar
         End Function
 #Region "Support for multiple formats"
         Protected Overrides Sub populateBuffer(ByVal format As String)
-            With DirectCast(buffer, Global.PelsaTix.FileBuffers.Hreyfingar_ip0001L).IP0000P1
+            With DirectCast(buffer, Global.PelsaTix.FileBuffers.Hreyfingar_ip0001L).lw
                 .IPKTAL = DirectCast(parent, Global.PelsaTix.Hreyfingar).IPKTAL
                 .IPHEIM = DirectCast(parent, Global.PelsaTix.Hreyfingar).IPHEIM
                 .IPPONR = DirectCast(parent, Global.PelsaTix.Hreyfingar).IPPONR
@@ -174,7 +174,7 @@ Partial Public Class Hreyfingar
         End Sub
         Protected Overrides Sub populateBufferWithFields(ByVal recordFormatName As String, ByVal fields As String())
             With DirectCast(parent, Global.PelsaTix.Hreyfingar)
-                With DirectCast(buffer, Global.PelsaTix.FileBuffers.Hreyfingar_ip0001L).IP0000P1
+                With DirectCast(buffer, Global.PelsaTix.FileBuffers.Hreyfingar_ip0001L).lw
                     Dim j As Integer = 0
                     Do
                         fields(j) = fields(j).ToUpper()
@@ -224,7 +224,7 @@ Partial Public Class Hreyfingar
         End Sub
         Protected Overrides Sub populateFields()
             With DirectCast(parent, Global.PelsaTix.Hreyfingar)
-                With DirectCast(buffer, Global.PelsaTix.FileBuffers.Hreyfingar_ip0001L).IP0000P1
+                With DirectCast(buffer, Global.PelsaTix.FileBuffers.Hreyfingar_ip0001L).lw
                     DirectCast(parent, Global.PelsaTix.Hreyfingar).IPKTAL = .IPKTAL
                     DirectCast(parent, Global.PelsaTix.Hreyfingar).IPHEIM = .IPHEIM
                     DirectCast(parent, Global.PelsaTix.Hreyfingar).IPPONR = .IPPONR
@@ -245,7 +245,7 @@ Partial Public Class Hreyfingar
     End Class 'ip0001L_f
     Private Class ip0002L_f
         Inherits ASNA.VisualRPG.Runtime.DBFile
-        Friend Overrides Sub ClearIP0000P1(def As Boolean, reinit As Boolean)
+        Friend Sub ClearIP0000P1(def As Boolean, reinit As Boolean)
             With Me.parent
                 If Not def Then
                     If reinit Then
@@ -290,7 +290,7 @@ Partial Public Class Hreyfingar
         End Function
 #Region "Support for multiple formats"
         Protected Overrides Sub populateBuffer(ByVal format As String)
-            With DirectCast(buffer, Global.PelsaTix.FileBuffers.Hreyfingar_ip0002L).IP0000P1
+            With DirectCast(buffer, Global.PelsaTix.FileBuffers.Hreyfingar_ip0002L).lx
                 .IPKTAL = DirectCast(parent, Global.PelsaTix.Hreyfingar).IPKTAL
                 .IPHEIM = DirectCast(parent, Global.PelsaTix.Hreyfingar).IPHEIM
                 .IPPONR = DirectCast(parent, Global.PelsaTix.Hreyfingar).IPPONR
@@ -308,7 +308,7 @@ Partial Public Class Hreyfingar
         End Sub
         Protected Overrides Sub populateBufferWithFields(ByVal recordFormatName As String, ByVal fields As String())
             With DirectCast(parent, Global.PelsaTix.Hreyfingar)
-                With DirectCast(buffer, Global.PelsaTix.FileBuffers.Hreyfingar_ip0002L).IP0000P1
+                With DirectCast(buffer, Global.PelsaTix.FileBuffers.Hreyfingar_ip0002L).lx
                     Dim j As Integer = 0
                     Do
                         fields(j) = fields(j).ToUpper()
@@ -358,7 +358,7 @@ Partial Public Class Hreyfingar
         End Sub
         Protected Overrides Sub populateFields()
             With DirectCast(parent, Global.PelsaTix.Hreyfingar)
-                With DirectCast(buffer, Global.PelsaTix.FileBuffers.Hreyfingar_ip0002L).IP0000P1
+                With DirectCast(buffer, Global.PelsaTix.FileBuffers.Hreyfingar_ip0002L).lx
                     DirectCast(parent, Global.PelsaTix.Hreyfingar).IPKTAL = .IPKTAL
                     DirectCast(parent, Global.PelsaTix.Hreyfingar).IPHEIM = .IPHEIM
                     DirectCast(parent, Global.PelsaTix.Hreyfingar).IPPONR = .IPPONR
@@ -379,7 +379,7 @@ Partial Public Class Hreyfingar
     End Class 'ip0002L_f
     Private Class MemFileHreyf_f
         Inherits ASNA.VisualRPG.Runtime.MemoryFile
-        Friend Overrides Sub ClearMemFileFmt1(def As Boolean, reinit As Boolean)
+        Friend Sub ClearMemFileFmt1(def As Boolean, reinit As Boolean)
             With Me.parent
                 If Not def Then
                     If reinit Then
@@ -422,7 +422,7 @@ Partial Public Class Hreyfingar
         End Function
 #Region "Support for multiple formats"
         Protected Overrides Sub populateBuffer(ByVal format As String)
-            With DirectCast(buffer, Global.PelsaTix.MemoryFileBuffers.Hreyfingar_MemFileHreyf).MemFileFmt1
+            With DirectCast(buffer, Global.PelsaTix.MemoryFileBuffers.Hreyfingar_MemFileHreyf).avl
                 .mKtal = DirectCast(parent, Global.PelsaTix.Hreyfingar).mKtal.TrimEnd(Nothing)
                 .mNafn = DirectCast(parent, Global.PelsaTix.Hreyfingar).mNafn.TrimEnd(Nothing)
                 .mHeim = DirectCast(parent, Global.PelsaTix.Hreyfingar).mHeim.TrimEnd(Nothing)
@@ -442,7 +442,7 @@ Partial Public Class Hreyfingar
         End Sub
         Protected Overrides Sub populateBufferWithFields(ByVal recordFormatName As String, ByVal fields As String())
             With DirectCast(parent, Global.PelsaTix.Hreyfingar)
-                With DirectCast(buffer, Global.PelsaTix.MemoryFileBuffers.Hreyfingar_MemFileHreyf).MemFileFmt1
+                With DirectCast(buffer, Global.PelsaTix.MemoryFileBuffers.Hreyfingar_MemFileHreyf).avl
                     Dim j As Integer = 0
                     Do
                         fields(j) = fields(j).ToUpper()
@@ -498,7 +498,7 @@ Partial Public Class Hreyfingar
         End Sub
         Protected Overrides Sub populateFields()
             With DirectCast(parent, Global.PelsaTix.Hreyfingar)
-                With DirectCast(buffer, Global.PelsaTix.MemoryFileBuffers.Hreyfingar_MemFileHreyf).MemFileFmt1
+                With DirectCast(buffer, Global.PelsaTix.MemoryFileBuffers.Hreyfingar_MemFileHreyf).avl
                     DirectCast(parent, Global.PelsaTix.Hreyfingar).mKtal = ASNA.VisualRPG.Runtime.FixedString.AdjustRightLength(.mKtal, 11)
                     DirectCast(parent, Global.PelsaTix.Hreyfingar).mNafn = ASNA.VisualRPG.Runtime.FixedString.AdjustRightLength(.mNafn, 31)
                     DirectCast(parent, Global.PelsaTix.Hreyfingar).mHeim = ASNA.VisualRPG.Runtime.FixedString.AdjustRightLength(.mHeim, 21)
@@ -521,7 +521,7 @@ Partial Public Class Hreyfingar
     End Class
     Private Class MemfileHreyf2_f
         Inherits ASNA.VisualRPG.Runtime.MemoryFile
-        Friend Overrides Sub ClearMemFileFmt2(def As Boolean, reinit As Boolean)
+        Friend Sub ClearMemFileFmt2(def As Boolean, reinit As Boolean)
             With Me.parent
                 If Not def Then
                     If reinit Then
@@ -564,7 +564,7 @@ Partial Public Class Hreyfingar
         End Function
 #Region "Support for multiple formats"
         Protected Overrides Sub populateBuffer(ByVal format As String)
-            With DirectCast(buffer, Global.PelsaTix.MemoryFileBuffers.Hreyfingar_MemfileHreyf2).MemFileFmt2
+            With DirectCast(buffer, Global.PelsaTix.MemoryFileBuffers.Hreyfingar_MemfileHreyf2).avm
                 .mKtal2 = DirectCast(parent, Global.PelsaTix.Hreyfingar).mKtal2.TrimEnd(Nothing)
                 .mNafn2 = DirectCast(parent, Global.PelsaTix.Hreyfingar).mNafn2.TrimEnd(Nothing)
                 .mHeim2 = DirectCast(parent, Global.PelsaTix.Hreyfingar).mHeim2.TrimEnd(Nothing)
@@ -584,7 +584,7 @@ Partial Public Class Hreyfingar
         End Sub
         Protected Overrides Sub populateBufferWithFields(ByVal recordFormatName As String, ByVal fields As String())
             With DirectCast(parent, Global.PelsaTix.Hreyfingar)
-                With DirectCast(buffer, Global.PelsaTix.MemoryFileBuffers.Hreyfingar_MemfileHreyf2).MemFileFmt2
+                With DirectCast(buffer, Global.PelsaTix.MemoryFileBuffers.Hreyfingar_MemfileHreyf2).avm
                     Dim j As Integer = 0
                     Do
                         fields(j) = fields(j).ToUpper()
@@ -640,7 +640,7 @@ Partial Public Class Hreyfingar
         End Sub
         Protected Overrides Sub populateFields()
             With DirectCast(parent, Global.PelsaTix.Hreyfingar)
-                With DirectCast(buffer, Global.PelsaTix.MemoryFileBuffers.Hreyfingar_MemfileHreyf2).MemFileFmt2
+                With DirectCast(buffer, Global.PelsaTix.MemoryFileBuffers.Hreyfingar_MemfileHreyf2).avm
                     DirectCast(parent, Global.PelsaTix.Hreyfingar).mKtal2 = ASNA.VisualRPG.Runtime.FixedString.AdjustRightLength(.mKtal2, 11)
                     DirectCast(parent, Global.PelsaTix.Hreyfingar).mNafn2 = ASNA.VisualRPG.Runtime.FixedString.AdjustRightLength(.mNafn2, 31)
                     DirectCast(parent, Global.PelsaTix.Hreyfingar).mHeim2 = ASNA.VisualRPG.Runtime.FixedString.AdjustRightLength(.mHeim2, 21)

@@ -11,7 +11,7 @@ Partial Public Class Hreyfingar
 
     'Hér er excel 1 takki  --Excel flipaframsetning
 
-    Private Sub btnExcel1_Click(sender As Object, e As EventArgs)
+    Private Sub btnExcel1_Click(sender As Object, e As EventArgs) Handles btnExcel1.Click
 
         ' Writes every record of MemFileHreyf, up to mRRN1 of them, into a new Excel workbook, one
         ' row each from row 6, under a title, a run stamp and a header row.

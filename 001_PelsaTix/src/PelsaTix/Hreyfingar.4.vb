@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Text.Encoding
 Imports System.Resources
 Imports System.Threading
 Imports System.Windows.Forms.ComboBox
@@ -17,7 +16,7 @@ Partial Public Class Hreyfingar
 
 #Region "Excel"
 
-    Private Sub btnExcel2_Click(sender As Object, e As EventArgs)
+    Private Sub btnExcel2_Click(sender As Object, e As EventArgs) Handles btnExcel2.Click
         Dim Arow As Decimal
         Dim Aritun As Decimal
         Dim Ex1 As String = "                                   "
@@ -46,7 +45,7 @@ Partial Public Class Hreyfingar
         xlSheet = xlBook.Sheets(1)
         xlSheet.Name = "Hreyfingar"
         wDagur = 0
-        Wklukkudagur = DateTime.Now
+        Wklukkudagur = System.DateTime.Now
         ' Day and month are not zero-padded, so a single-digit day or month is written with one
         ' digit; the 35-character padding is trimmed again before writing.
         Ex1 = FixedString.AdjustRightLength(Wklukkudagur.Day.ToString() + "." _
@@ -241,7 +240,7 @@ Partial Public Class Hreyfingar
 #End Region
 
 #Region "Lokum forritinu"
-    Private Sub btnExit_Click(sender As Object, e As EventArgs)
+    Private Sub btnExit_Click(sender As Object, e As EventArgs) Handles btnExit.Click
         Me.Close()
     End Sub
 
@@ -259,14 +258,14 @@ Partial Public Class Hreyfingar
     ''' Fires only when no mouse movement has restarted the timer within the interval, and closes
     ''' the form.
     ''' </summary>
-    Private Sub timer1_Tick(sender As Object, e As EventArgs)
+    Private Sub timer1_Tick(sender As Object, e As EventArgs) Handles timer1.Tick
         Close()
     End Sub
 
     ''' <summary>
     ''' Each mouse move over the form postpones the inactivity close.
     ''' </summary>
-    Private Sub Hreyfingar_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub Hreyfingar_MouseMove(sender As Object, e As MouseEventArgs) Handles MyBase.MouseMove
         UpDateTimer()
     End Sub
 
@@ -511,7 +510,9 @@ Partial Public Class Hreyfingar
     ''' Creates the data structures before anything else, because the properties above read and
     ''' write them directly, then blank-fills fields to their fixed widths and opens the files.
     ''' </summary>
-    Private Sub lu()
+    Private Sub AddVarsTo_Hreyfingar()
+        jn = New String("0"c, 100).ToCharArray()
+        Indicators = jn
         stadgr = New stadgr_DS()
         dagsDMY = New dagsDMY_DS()
         Sk = New Sk_DS()

@@ -21,14 +21,14 @@ Partial Public Class Hreyfingar
         ''' Dump and DumpToBuffer build the same image. A layout change must be made in both, and in
         ''' Load and LoadFromBuffer, or round trips will shift fields.
         ''' </summary>
-        Public Function Dump() As String
+        Public Function Dump() As String Implements IDS2.Dump
             Dim Buffer(7) As Char
             HelperFunctions.GetZoned(WArTil, Buffer, 0, 4, 0)
             HelperFunctions.GetZoned(WManTil, Buffer, 4, 2, 0)
             HelperFunctions.GetZoned(WdagTil, Buffer, 6, 2, 0)
             Return New String(Buffer)
         End Function
-        Public Overrides Function ToString() As String
+        Public Overrides Function ToString() As String Implements IDS2.ToString
             Return Dump()
         End Function
         Public Function DumpToBuffer() As String Implements IDS2.DumpToBuffer
@@ -59,7 +59,7 @@ Partial Public Class Hreyfingar
             WManTil = HelperFunctions.GetDecimalFromZoned(B, 4, 2, 0)
             WdagTil = HelperFunctions.GetDecimalFromZoned(B, 6, 2, 0)
         End Sub
-        Public Sub Clear() Implements IDS2.Clear
+        Public Sub Clear() Implements IDS2.Clear, IDS2.initFields
             WArTil = 0
             WManTil = 0
             WdagTil = 0
@@ -109,14 +109,14 @@ Partial Public Class Hreyfingar
         Public WWManFra As Decimal
         <FixedDecimalType2(2, 0, FixedDecimalType2Attribute.DecimalKind.Zoned)> _
         Public WWdagFra As Decimal
-        Public Function Dump() As String
+        Public Function Dump() As String Implements IDS2.Dump
             Dim Buffer(7) As Char
             HelperFunctions.GetZoned(WWArFra, Buffer, 0, 4, 0)
             HelperFunctions.GetZoned(WWManFra, Buffer, 4, 2, 0)
             HelperFunctions.GetZoned(WWdagFra, Buffer, 6, 2, 0)
             Return New String(Buffer)
         End Function
-        Public Overrides Function ToString() As String
+        Public Overrides Function ToString() As String Implements IDS2.ToString
             Return Dump()
         End Function
         Public Function DumpToBuffer() As String Implements IDS2.DumpToBuffer
@@ -142,7 +142,7 @@ Partial Public Class Hreyfingar
             WWManFra = HelperFunctions.GetDecimalFromZoned(B, 4, 2, 0)
             WWdagFra = HelperFunctions.GetDecimalFromZoned(B, 6, 2, 0)
         End Sub
-        Public Sub Clear() Implements IDS2.Clear
+        Public Sub Clear() Implements IDS2.Clear, IDS2.initFields
             WWArFra = 0
             WWManFra = 0
             WWdagFra = 0
@@ -181,14 +181,14 @@ Partial Public Class Hreyfingar
         Public WManTil2 As Decimal
         <FixedDecimalType2(2, 0, FixedDecimalType2Attribute.DecimalKind.Zoned)> _
         Public WdagTil2 As Decimal
-        Public Function Dump() As String
+        Public Function Dump() As String Implements IDS2.Dump
             Dim Buffer(7) As Char
             HelperFunctions.GetZoned(WArTil2, Buffer, 0, 4, 0)
             HelperFunctions.GetZoned(WManTil2, Buffer, 4, 2, 0)
             HelperFunctions.GetZoned(WdagTil2, Buffer, 6, 2, 0)
             Return New String(Buffer)
         End Function
-        Public Overrides Function ToString() As String
+        Public Overrides Function ToString() As String Implements IDS2.ToString
             Return Dump()
         End Function
         Public Function DumpToBuffer() As String Implements IDS2.DumpToBuffer
@@ -214,7 +214,7 @@ Partial Public Class Hreyfingar
             WManTil2 = HelperFunctions.GetDecimalFromZoned(B, 4, 2, 0)
             WdagTil2 = HelperFunctions.GetDecimalFromZoned(B, 6, 2, 0)
         End Sub
-        Public Sub Clear() Implements IDS2.Clear
+        Public Sub Clear() Implements IDS2.Clear, IDS2.initFields
             WArTil2 = 0
             WManTil2 = 0
             WdagTil2 = 0
@@ -264,14 +264,14 @@ Partial Public Class Hreyfingar
         Public Sub New()
             initFields()
         End Sub
-        Public Sub initFields()
+        Public Sub initFields() Implements IDS2.initFields
             Dagdmy = "  "
             Strik1dmy = " "
             Mandmy = "  "
             Strik2dmy = " "
             Ardmy = "    "
         End Sub
-        Public Function Dump() As String
+        Public Function Dump() As String Implements IDS2.Dump
             Dim Buffer(9) As Char
             FixedString.GetChars(Dagdmy, Buffer, 0, 2)
             FixedString.GetChars(Strik1dmy, Buffer, 2, 1)
@@ -280,7 +280,7 @@ Partial Public Class Hreyfingar
             FixedString.GetChars(Ardmy, Buffer, 6, 4)
             Return New String(Buffer)
         End Function
-        Public Overrides Function ToString() As String
+        Public Overrides Function ToString() As String Implements IDS2.ToString
             Return Dump()
         End Function
         Public Function DumpToBuffer() As String Implements IDS2.DumpToBuffer
@@ -377,19 +377,19 @@ Partial Public Class Hreyfingar
         Public Sub New()
             initFields()
         End Sub
-        Public Sub initFields()
+        Public Sub initFields() Implements IDS2.initFields
             stgrsvf = "    "
             stgrsta = "    "
             stgrhus = "    "
         End Sub
-        Public Function Dump() As String
+        Public Function Dump() As String Implements IDS2.Dump
             Dim Buffer(11) As Char
             FixedString.GetChars(stgrsvf, Buffer, 0, 4)
             FixedString.GetChars(stgrsta, Buffer, 4, 4)
             FixedString.GetChars(stgrhus, Buffer, 8, 4)
             Return New String(Buffer)
         End Function
-        Public Overrides Function ToString() As String
+        Public Overrides Function ToString() As String Implements IDS2.ToString
             Return Dump()
         End Function
         Public Function DumpToBuffer() As String Implements IDS2.DumpToBuffer
@@ -458,8 +458,8 @@ Partial Public Class Hreyfingar
     'Files
     Private Partial Class TalnefenStofn_f
         Inherits DBFile
-        Public KeyAM0001P1 As DataSets.Hreyfingar_TalnefenStofn.AM0001P1.Key
-        Public KezAM0001P1 As DataSets.Hreyfingar_TalnefenStofn.AM0001P1.Key
+        Public KeyAM0001P1 As Global.a.AM0001P.AM0001P1.Key
+        Public KezAM0001P1 As Global.a.AM0001P.AM0001P1.Key
         Public Sub New(ByVal parent1 As Hreyfingar, ByVal deviceName As String, ByVal recordFormat As String, ByVal blockSize As Integer, ByVal helperFunction As String, ByVal readOnly1 As Boolean, ByVal recordLength As Integer, ByVal alias1 As String, ByVal undefined As String, ByVal undefined1 As String, ByVal update As Boolean, ByVal add As Boolean, ByVal delete As System.Action)
             ' The file name "TalnefenStofn" is fixed here, so every instance opens the same file.
             ' Only the device, format and access options vary per caller.
@@ -471,9 +471,9 @@ Partial Public Class Hreyfingar
         ''' previous KeyAM0001P1 or KezAM0001P1 no longer points at the file's current keys.
         ''' </summary>
         Protected Overrides Function allocateBuffer() As ASNA.DataGate.Client.AdgDataSet
-            buffer = New DataSets.Hreyfingar_TalnefenStofn
-            KeyAM0001P1 = New DataSets.Hreyfingar_TalnefenStofn.AM0001P1.Key
-            KezAM0001P1 = New DataSets.Hreyfingar_TalnefenStofn.AM0001P1.Key
+            buffer = New Global.a.AM0001P
+            KeyAM0001P1 = New Global.a.AM0001P.AM0001P1.Key
+            KezAM0001P1 = New Global.a.AM0001P.AM0001P1.Key
             Return buffer
         End Function
         ''' <summary>
@@ -482,7 +482,7 @@ Partial Public Class Hreyfingar
         ''' or it will not reach the file.
         ''' </summary>
         Protected Overrides Sub populateBuffer(ByVal recordFormat As String)
-            With buffer.lv
+            With buffer.RecordAM0001P1
                 .ATEINK = parent.ATEINK
                 .ATKENN = parent.ATKENN
                 .ATNAFN = parent.ATNAFN
@@ -531,7 +531,7 @@ Partial Public Class Hreyfingar
         ''' same value again.
         ''' </summary>
         Protected Overrides Sub populateBufferWithFields(ByVal recordFormat As String, ByVal actualFields() As String)
-            With buffer.lv
+            With buffer.RecordAM0001P1
                 Dim p = parent
                 Dim i As Integer = 0
                 ' Upper-cases the caller's array in place, so the caller sees the changed names

@@ -8,6 +8,10 @@ Partial Class Hreyfingar
     <DimArrayTypeAttribute(New Integer() {100})>
     Protected jn() As Char
 
+    ' The indicator array under the name the search uses; AddVarsTo_Hreyfingar makes it jn.
+    Protected Indicators() As Char
+    Private EofFlag As Char
+
     <IndicatorTypeAttribute()>
     Protected jo As Char
 
@@ -172,7 +176,7 @@ Partial Class Hreyfingar
     <FixedDecimalType2Attribute(6, 0, FixedDecimalType2Attribute.DecimalKind.Packed)>
     Private ATKDAG As Decimal
 
-    Private TalnefenStofn As DBFile
+    Private TalnefenStofn As TalnefenStofn_f
 
 
     ''' <summary>
@@ -205,8 +209,8 @@ Partial Class Hreyfingar
     Private IPSTMM As Decimal
     <FixedDecimalType2Attribute(2, 0, FixedDecimalType2Attribute.DecimalKind.Zoned)>
     Private IPSTDD As Decimal
-    Private ip0001L As DBFile
-    Private ip0002L As DBFile
+    Private ip0001L As ip0001L_f
+    Private ip0002L As ip0002L_f
     ''' <summary>
     ''' At 11 characters this is one wider than the 10-digit IPKTAL and the 10-character wwktal and
     ''' Ktala10, so a full 10-digit value fits here with one position to spare.

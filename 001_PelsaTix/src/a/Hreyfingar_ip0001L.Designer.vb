@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 
-Namespace a
+Namespace PelsaTix.FileBuffers
 
 <System.Serializable(),  _
 System.ComponentModel.ToolboxItem(False)>  _

@@ -5,7 +5,7 @@ Imports System.Data
 Imports ASNA.DataGate.Common
 Imports ASNA.DataGate.Client
 
-Namespace a
+Namespace PelsaTix.FileBuffers
 <System.SerializableAttribute(), _
 System.ComponentModel.ToolboxItem(false)> _
 Public Class Hreyfingar_ip0002L

@@ -1,7 +1,7 @@
 Option Strict Off
 Option Explicit On
 
-Namespace b
+Namespace PelsaTix.MemoryFileBuffers
 <System.SerializableAttribute(), System.ComponentModel.ToolboxItem(False)> _
 Public Class Hreyfingar_MemfileHreyf2
    Inherits ASNA.DataGate.Client.AdgDataSet
