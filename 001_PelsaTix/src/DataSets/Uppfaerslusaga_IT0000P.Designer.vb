@@ -1,4 +1,4 @@
-Namespace FileBuffers
+Namespace PelsaTix.FileBuffers
 <Serializable(), _
     System.ComponentModel.ToolboxItem(False)> _
 Public Class Uppfaerslusaga_IT0000P

@@ -24,6 +24,14 @@ Partial Class Cynelix
     Friend WithEvents mnuKynjaskipting As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuUppfaerslusaga As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuNafnognetfang As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHorfnir As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuKerfiskenni As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUtangardsIbuar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHreyfingarEinn As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSamtolulisti As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHreyfingarH As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHreyfingarB As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHreyfingarN As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHaetta As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents lblSveitarfelag As System.Windows.Forms.Label
     Friend WithEvents lblFjoldi As System.Windows.Forms.Label
@@ -50,6 +58,14 @@ Partial Class Cynelix
         Me.mnuKynjaskipting = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuUppfaerslusaga = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuNafnognetfang = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuHorfnir = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuKerfiskenni = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuUtangardsIbuar = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuHreyfingarEinn = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSamtolulisti = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuHreyfingarH = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuHreyfingarB = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuHreyfingarN = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHaetta = New System.Windows.Forms.ToolStripMenuItem()
         Me.lblSveitarfelag = New System.Windows.Forms.Label()
         Me.lblFjoldi = New System.Windows.Forms.Label()
@@ -81,7 +97,7 @@ Partial Class Cynelix
         '
         'mnuListar
         '
-        Me.mnuListar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuUrvHverfi, Me.mnuUrvGaggo, Me.mnuUrvSkoli, Me.mnuUrvLeiksk, Me.mnuUrvKjord, Me.mnuAllirIGotuskra, Me.mnuEruGoturOK, Me.mnuKynjaskipting, Me.mnuUppfaerslusaga})
+        Me.mnuListar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuUrvHverfi, Me.mnuUrvGaggo, Me.mnuUrvSkoli, Me.mnuUrvLeiksk, Me.mnuUrvKjord, Me.mnuAllirIGotuskra, Me.mnuEruGoturOK, Me.mnuKynjaskipting, Me.mnuUppfaerslusaga, Me.mnuHorfnir, Me.mnuKerfiskenni, Me.mnuUtangardsIbuar, Me.mnuHreyfingarEinn, Me.mnuSamtolulisti, Me.mnuHreyfingarH, Me.mnuHreyfingarB, Me.mnuHreyfingarN})
         Me.mnuListar.Name = "mnuListar"
         Me.mnuListar.Text = "Listar"
         Me.mnuUrvHverfi.Name = "mnuUrvHverfi"
@@ -154,6 +170,46 @@ Partial Class Cynelix
         '
         Me.mnuNafnognetfang.Name = "mnuNafnognetfang"
         Me.mnuNafnognetfang.Text = "Nafn og netfang notanda"
+        '
+        'mnuHorfnir
+        '
+        Me.mnuHorfnir.Name = "mnuHorfnir"
+        Me.mnuHorfnir.Text = "Horfnir"
+        '
+        'mnuKerfiskenni
+        '
+        Me.mnuKerfiskenni.Name = "mnuKerfiskenni"
+        Me.mnuKerfiskenni.Text = "Kerfiskennitöluaðilar í sveitarfélaginu"
+        '
+        'mnuUtangardsIbuar
+        '
+        Me.mnuUtangardsIbuar.Name = "mnuUtangardsIbuar"
+        Me.mnuUtangardsIbuar.Text = "Utangarðsaðilar í sveitarfélagi"
+        '
+        'mnuHreyfingarEinn
+        '
+        Me.mnuHreyfingarEinn.Name = "mnuHreyfingarEinn"
+        Me.mnuHreyfingarEinn.Text = "Skoða hreyfingar á einn aðila"
+        '
+        'mnuSamtolulisti
+        '
+        Me.mnuSamtolulisti.Name = "mnuSamtolulisti"
+        Me.mnuSamtolulisti.Text = "Samtölulisti sveitarfélags"
+        '
+        'mnuHreyfingarH
+        '
+        Me.mnuHreyfingarH.Name = "mnuHreyfingarH"
+        Me.mnuHreyfingarH.Text = "Allar hreyfingar á ákveðnu tímabili"
+        '
+        'mnuHreyfingarB
+        '
+        Me.mnuHreyfingarB.Name = "mnuHreyfingarB"
+        Me.mnuHreyfingarB.Text = "Brottfluttir íbúar á ákveðnu tímabili"
+        '
+        'mnuHreyfingarN
+        '
+        Me.mnuHreyfingarN.Name = "mnuHreyfingarN"
+        Me.mnuHreyfingarN.Text = "Nýir íbúar sem flytja í sveitarfélagið"
         '
         'mnuHaetta
         '

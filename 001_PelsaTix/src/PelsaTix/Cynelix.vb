@@ -139,6 +139,41 @@ Partial Public Class Cynelix
         Opna(New Uppfaerslusaga())
     End Sub
 
+    Private Sub mnuHorfnir_Click(sender As Object, e As EventArgs) Handles mnuHorfnir.Click
+        Opna(New Horfnir())
+    End Sub
+
+    Private Sub mnuKerfiskenni_Click(sender As Object, e As EventArgs) Handles mnuKerfiskenni.Click
+        Opna(New Kerfiskenni())
+    End Sub
+
+    Private Sub mnuUtangardsIbuar_Click(sender As Object, e As EventArgs) Handles mnuUtangardsIbuar.Click
+        Opna(New UtangardsIbuar())
+    End Sub
+
+    Private Sub mnuHreyfingarEinn_Click(sender As Object, e As EventArgs) Handles mnuHreyfingarEinn.Click
+        Opna(New HreyfingarEinn())
+    End Sub
+
+    Private Sub mnuSamtolulisti_Click(sender As Object, e As EventArgs) Handles mnuSamtolulisti.Click
+        Opna(New Samtolulisti())
+    End Sub
+
+    Private Sub mnuHreyfingarH_Click(sender As Object, e As EventArgs) Handles mnuHreyfingarH.Click
+        Globals.xglbTegHreyf = "H"
+        Opna(New Hreyfingar())
+    End Sub
+
+    Private Sub mnuHreyfingarB_Click(sender As Object, e As EventArgs) Handles mnuHreyfingarB.Click
+        Globals.xglbTegHreyf = "B"
+        Opna(New Hreyfingar())
+    End Sub
+
+    Private Sub mnuHreyfingarN_Click(sender As Object, e As EventArgs) Handles mnuHreyfingarN.Click
+        Globals.xglbTegHreyf = "N"
+        Opna(New Hreyfingar())
+    End Sub
+
     Private Sub mnuHaetta_Click(sender As Object, e As EventArgs) Handles mnuHaetta.Click
         Close()
     End Sub
