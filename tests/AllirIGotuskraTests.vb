@@ -1,5 +1,4 @@
 Imports PelsaTix
-Imports Microsoft.Office.Interop
 
 ''' <summary>A small register shared by the street lists: three streets in IG0000P and residents in AM0001P.</summary>
 Friend Module Ibuaskra

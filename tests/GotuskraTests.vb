@@ -1,5 +1,4 @@
 Imports PelsaTix
-Imports Microsoft.Office.Interop
 
 ''' <summary>The street register, IBFIL/IG0000P, through its screen.</summary>
 Public Class GotuskraTests
@@ -118,11 +117,11 @@ Public Class GotuskraTests
         Using f = Open(), d As New Dialogs()
             Menu(f, 0, "toolStripMnyEyda")
             Member(Of Button)(f, "btnExcel").PerformClick()
-            Dim sheet = DirectCast(Excel.Application.Instances.Last().Workbooks(1).Sheets(1), Excel.Worksheet)
-            Assert.Equal(10, sheet.LastRow)
+            Dim ws = Sheet()
+            Assert.Equal(10, ws.LastRow)
             Assert.Equal({"Aðalgata", "0100", "1-Miðbær", "2-Lundur", "3-Grunnskóli", "4-Gaggó", "5-Ráðhús"},
-                         {1, 7, 8, 9, 10, 11, 12}.Select(Function(c) sheet.CellText(7, c).Trim()))
-            Assert.Equal("9 Ekki til", sheet.CellText(10, 8).Trim())
+                         {1, 7, 8, 9, 10, 11, 12}.Select(Function(c) ws.CellText(7, c).Trim()))
+            Assert.Equal("9 Ekki til", ws.CellText(10, 8).Trim())
             CloseExcel()
         End Using
     End Sub

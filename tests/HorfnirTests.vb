@@ -1,5 +1,4 @@
 Imports PelsaTix
-Imports Microsoft.Office.Interop.Excel
 
 ''' <summary>The deceased of the municipality in a year, AMFIL/AM0022L over AM0020P, through its screen.</summary>
 Public Class HorfnirTests
@@ -20,7 +19,7 @@ Public Class HorfnirTests
             Assert.Equal({"120340-1239|Jón Jónsson|Gata 1|05.03." & y & "|150440-2349"}, GridRows(grid))
 
             Member(Of Button)(f, "btnExcel1").PerformClick()
-            Dim ws = DirectCast(Application.Instances.Last().Workbooks(1).Sheets(1), Worksheet)
+            Dim ws = Sheet()
             Assert.Equal("Íbúasýn - Horfnir/Látnir aðilar árið " & y, ws.CellText(1, 1))
             Assert.Equal("Jón Jónsson", ws.CellText(6, 2).Trim())
             Assert.Contains("Yfirfærslu í Excel lauk eðlilega", d.AllText())

@@ -1,5 +1,4 @@
 Imports PelsaTix
-Imports Microsoft.Office.Interop.Excel
 
 ''' <summary>One person's movements, IBFIL/IP0000P with the name from AMFIL/AM0001P, through its screen.</summary>
 Public Class HreyfingarEinnTests
@@ -19,7 +18,7 @@ Public Class HreyfingarEinnTests
             Member(Of TextBox)(f, "txtKennitala").Text = "1203401239"
             Assert.Equal({"120340-1239|Jón Jónsson|Gata 1|220|1300|1234-5678|1000|05.03.2024|B|01.03.2024|120340-1239|1|IS"}, GridRows(Member(Of DataGridView)(f, "dataGridView")))
             Member(Of Button)(f, "btnExcel1").PerformClick()
-            Dim ws = DirectCast(Application.Instances.Last().Workbooks(1).Sheets(1), Worksheet)
+            Dim ws = Sheet()
             Assert.Equal("Íbúasýn - Hreyfingar á ákveðinn aðila", ws.CellText(1, 1))
             Assert.Equal("Jón Jónsson", ws.CellText(6, 2).Trim())
         End Using

@@ -1,5 +1,4 @@
 Imports PelsaTix
-Imports Microsoft.Office.Interop.Excel
 
 ''' <summary>Movements between two dates, IBFIL/IP0001L and IP0002L over IP0000P, through the screen in its three modes.</summary>
 Public Class HreyfingarTests
@@ -32,11 +31,11 @@ Public Class HreyfingarTests
             Assert.Equal({"120340-2229|Finnst ekki|Gata 2|101|1000|8765-4321|1300|04.03.2024|K|05.03.2024|?|?|"}, Rows(f, "dataGridView2"))
 
             Member(Of Button)(f, "btnExcel1").PerformClick()
-            Dim ws = DirectCast(Application.Instances.Last().Workbooks(1).Sheets(1), Worksheet)
+            Dim ws = Sheet()
             Assert.StartsWith("Íbúasýn - Hreyfingar m.v keyrsludag - Allar hreyfingar Frá:", ws.CellText(1, 1))
             Assert.Equal({"Jón Jónsson", "Finnst ekki"}, {ws.CellText(6, 2).Trim(), ws.CellText(7, 2).Trim()})
             Member(Of Button)(f, "btnExcel2").PerformClick()
-            ws = DirectCast(Application.Instances.Last().Workbooks(1).Sheets(1), Worksheet)
+            ws = Sheet()
             Assert.StartsWith("Íbúasýn - Hreyfingar m.v. hreyfingardag - Allar hreyfingar Frá:", ws.CellText(1, 1))
             Assert.Equal({"Finnst ekki", ""}, {ws.CellText(6, 2).Trim(), ws.CellText(7, 2).Trim()})
             Assert.Equal(2, d.Texts.Count)

@@ -1,5 +1,4 @@
 Imports PelsaTix
-Imports Microsoft.Office.Interop.Excel
 
 ''' <summary>The system-ID holders of the municipality, AMFIL/AM0545L over AM0540P, through its screen.</summary>
 Public Class KerfiskenniTests
@@ -18,7 +17,7 @@ Public Class KerfiskenniTests
             Assert.Equal({"800101-1230|Ole Hansen|220|1300|120340-1239"}, GridRows(grid))
 
             Member(Of Button)(f, "btnExcel1").PerformClick()
-            Dim ws = DirectCast(Application.Instances.Last().Workbooks(1).Sheets(1), Worksheet)
+            Dim ws = Sheet()
             Assert.Equal("Íbúasýn - Kerfiskennitölur í sveitarfélaginu", ws.CellText(1, 1))
             Assert.Equal("Ole Hansen", ws.CellText(6, 2).Trim())
 

@@ -1,5 +1,4 @@
 Imports PelsaTix
-Imports Microsoft.Office.Interop.Excel
 
 ''' <summary>Births and deaths per month of the current year, AMFIL/AM0105L and AM0107L over AM0001P, through its screen.</summary>
 Public Class SamtolulistiTests
@@ -24,7 +23,7 @@ Public Class SamtolulistiTests
             CallPrivate(f, "dataGridView_Click", grid, EventArgs.Empty)
             Assert.Equal({"|Börn sem fæðast á árinu:|", "010326-1001|Barn 1|Gata 1".Replace("26", yy)}, GridRows(Member(Of DataGridView)(f, "dataGridView2")).Take(2))
             Member(Of Button)(f, "btnExcel").PerformClick()
-            Dim ws = DirectCast(Application.Instances.Last().Workbooks(1).Sheets(1), Worksheet)
+            Dim ws = Sheet()
             Assert.Equal("Íbúasýn - Samtölulisti sveitarfélags - Tímabil: Allt árið", ws.CellText(1, 1).Trim())
             Assert.Equal("Barn 1", ws.CellText(7, 2).Trim())
             Assert.Contains("Yfirfærslu í Excel lauk eðlilega", d.AllText())

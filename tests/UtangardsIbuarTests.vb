@@ -1,5 +1,4 @@
 Imports PelsaTix
-Imports Microsoft.Office.Interop.Excel
 
 ''' <summary>The non-residents of the municipality, AMFIL/AM0045L over AM0040P, through its screen.</summary>
 Public Class UtangardsIbuarTests
@@ -17,7 +16,7 @@ Public Class UtangardsIbuarTests
             Assert.Equal({"120340-4209|Ole Hansen|220|1300|120340-1239"}, GridRows(grid))
 
             Member(Of Button)(f, "btnExcel1").PerformClick()
-            Dim ws = DirectCast(Application.Instances.Last().Workbooks(1).Sheets(1), Worksheet)
+            Dim ws = Sheet()
             Assert.Equal("Íbúasýn - Utangarðs í sveitarfélaginu", ws.CellText(1, 1))
             Assert.Equal("Ole Hansen", ws.CellText(6, 2).Trim())
 
