@@ -165,7 +165,7 @@ Partial Class Adsetur
     Private ekkitil As Char
 
     <DateTimeTypeAttribute2(2, 0, 0)> _
-    Public wklukkudagur As DateTime
+    Public wklukkudagur As System.DateTime
     <CharType(8)> _
     Private Wklukka As String
     <FixedDecimalType2(8, 0, FixedDecimalType2Attribute.DecimalKind.Zoned)> _
@@ -440,8 +440,7 @@ Partial Class Adsetur
         ' The not-found state is taken from the "%notfound" thread slot after ChainKey.
         ekkitil = If(ekkitil = "0"c AndAlso Not Convert.ToBoolean(System.Threading.Thread.GetData(System.Threading.Thread.GetNamedDataSlot("%notfound"))), "0"c, "1"c)
         If ekkitil = "0"c Then
-            ' Cut or padded to twelve characters; mAdsetur pads it back to 21.
-            Globals.xglbAdseturheim = FixedString.AdjustRightLength(AHHEIM, 12)
+            Globals.xglbAdseturheim = FixedString.AdjustRightLength(AHHEIM, 21)
 
             ' A zero AHPONR means no postal number, so AM0005P is not searched.
             If Not AHPONR = 0 Then
@@ -877,11 +876,11 @@ Partial Class Adsetur
     Private Class AM0002L_f
         Inherits DBFile
 
-        Private buffer As Adsetur_AM0002L
+        Private buffer As a.AM0002L
         Private parent As Adsetur
 
-        Public KeyAM0001P1 As Adsetur_AM0002L.AM0001P1.Key
-        Public KezAM0001P1 As Adsetur_AM0002L.AM0001P1.Key 'kez key structure for AM0001P1 record format
+        Public KeyAM0001P1 As a.AM0002L.AM0001P1.Key
+        Public KezAM0001P1 As a.AM0002L.AM0001P1.Key 'kez key structure for AM0001P1 record format
 
         Public Sub New(ByVal parentObj As Adsetur, ByVal filePath As String, ByVal position As String, ByVal recordLength As Integer, ByVal filter As String, ByVal open As Boolean, ByVal sortSequence As Integer, ByVal commitment As String, ByVal waitTime As String, ByVal lang As String, ByVal downLoadData As Boolean, ByVal disponse As Boolean, ByVal handler As System.Action)
             MyBase.New("AM0002L", filePath, position, recordLength, filter, open, sortSequence, commitment, waitTime, lang, downLoadData, disponse, handler)
@@ -893,14 +892,14 @@ Partial Class Adsetur
         ''' no initializer.
         ''' </summary>
         Protected Overrides Function allocateBuffer() As ASNA.DataGate.Client.AdgDataSet
-            buffer = New Adsetur_AM0002L()
-            KeyAM0001P1 = New Adsetur_AM0002L.AM0001P1.Key()
-            KezAM0001P1 = New Adsetur_AM0002L.AM0001P1.Key()
+            buffer = New a.AM0002L()
+            KeyAM0001P1 = New a.AM0002L.AM0001P1.Key()
+            KezAM0001P1 = New a.AM0002L.AM0001P1.Key()
             Return buffer
         End Function
 
         Protected Overrides Sub populateBuffer(ByVal recordFormat As String)
-            With buffer.AM0001P1
+            With buffer.RecordAM0001P1
                 .ATEINK = parent.ATEINK
                 .ATKENN = parent.ATKENN
                 .ATNAFN = parent.ATNAFN
@@ -949,7 +948,7 @@ Partial Class Adsetur
         ''' </summary>
         Protected Overrides Sub populateBufferWithFields(ByVal recordFormat As String, ByVal fields As String())
 
-            With buffer.AM0001P1
+            With buffer.RecordAM0001P1
                 Dim index As Integer = 0
                 Do
                     fields(index) = fields(index).ToUpper()
@@ -1076,7 +1075,7 @@ Partial Class Adsetur
         End Sub
 
         Protected Overrides Sub populateFields()
-            Dim record As Adsetur_AM0002L.AM0001P1 = buffer.AM0001P1
+            Dim record As a.AM0002L.AM0001P1 = buffer.RecordAM0001P1
             With parent
                 .ATEINK = record.ATEINK
                 .ATKENN = record.ATKENN
@@ -1194,7 +1193,7 @@ Partial Class Adsetur
         End Function
 
         Protected Overrides Sub populateBuffer(ByVal recordFormat As String)
-            With buffer.AM0005P1
+            With buffer.RecordFormat
                 .APPONR = parent.APPONR
                 .APPOST = parent.APPOST
                 .APUMBO = parent.APUMBO
@@ -1203,7 +1202,7 @@ Partial Class Adsetur
 
         Protected Overrides Sub populateBufferWithFields(ByVal recordFormat As String, ByVal fields As String())
 
-            With buffer.AM0005P1
+            With buffer.RecordFormat
                 Dim index As Integer = 0
                 Do
                     fields(index) = fields(index).ToUpper()
@@ -1222,7 +1221,7 @@ Partial Class Adsetur
         End Sub
 
         Protected Overrides Sub populateFields()
-            Dim record As Adsetur_AM0005P.AM0005P1 = buffer.AM0005P1
+            Dim record As Adsetur_AM0005P.AM0005P1 = buffer.RecordFormat
             With parent
                 .APPONR = record.APPONR
                 .APPOST = record.APPOST
@@ -1268,7 +1267,7 @@ Partial Class Adsetur
         End Function
 
         Protected Overrides Sub populateBuffer(ByVal recordFormat As String)
-            With buffer.AM0030P1
+            With buffer.aq
                 .AHLOGK = parent.AHLOGK
                 .AHHEIM = parent.AHHEIM
                 .AHSVFE = parent.AHSVFE
@@ -1278,7 +1277,7 @@ Partial Class Adsetur
 
         Protected Overrides Sub populateBufferWithFields(ByVal recordFormat As String, ByVal fields As String())
 
-            With buffer.AM0030P1
+            With buffer.aq
                 Dim index As Integer = 0
                 Do
                     fields(index) = fields(index).ToUpper()
@@ -1300,7 +1299,7 @@ Partial Class Adsetur
         End Sub
 
         Protected Overrides Sub populateFields()
-            Dim record As Adsetur_AM0030P.AM0030P1 = buffer.AM0030P1
+            Dim record As Adsetur_AM0030P.AM0030P1 = buffer.aq
             With parent
                 .AHLOGK = record.AHLOGK
                 .AHHEIM = record.AHHEIM
@@ -1351,7 +1350,7 @@ Partial Class Adsetur
         ''' declared lengths.
         ''' </summary>
         Protected Overrides Sub populateBuffer(ByVal recordFormat As String)
-            With buffer.MemFileFmt
+            With buffer.ave
                 .mKtal = parent.mKtal.TrimEnd()
                 .mNafn = parent.mNafn.TrimEnd()
                 .mHeim = parent.mHeim.TrimEnd()
@@ -1367,7 +1366,7 @@ Partial Class Adsetur
 
         Protected Overrides Sub populateBufferWithFields(ByVal recordFormat As String, ByVal fields As String())
 
-            With buffer.MemFileFmt
+            With buffer.ave
                 Dim index As Integer = 0
                 Do
                     fields(index) = fields(index).ToUpper()
@@ -1407,7 +1406,7 @@ Partial Class Adsetur
         End Sub
 
         Protected Overrides Sub populateFields()
-            Dim record As Adsetur_MemFileAdsetur.MemFileFmt = buffer.MemFileFmt
+            Dim record As Adsetur_MemFileAdsetur.MemFileFmt = buffer.ave
             With parent
                 .mKtal = FixedString.AdjustRightLength(record.mKtal, 11)
                 .mNafn = FixedString.AdjustRightLength(record.mNafn, 31)

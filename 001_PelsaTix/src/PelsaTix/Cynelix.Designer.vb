@@ -7,6 +7,10 @@ Partial Class Cynelix
     Friend WithEvents mnuSkrar As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHverfaskra As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuListar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHusaskra As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAdseturUtan As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAdseturI As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRikisfong As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHaetta As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents lblSveitarfelag As System.Windows.Forms.Label
     Friend WithEvents lblFjoldi As System.Windows.Forms.Label
@@ -16,6 +20,10 @@ Partial Class Cynelix
         Me.mnuSkrar = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHverfaskra = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuListar = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuHusaskra = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuAdseturUtan = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuAdseturI = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuRikisfong = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHaetta = New System.Windows.Forms.ToolStripMenuItem()
         Me.lblSveitarfelag = New System.Windows.Forms.Label()
         Me.lblFjoldi = New System.Windows.Forms.Label()
@@ -31,7 +39,7 @@ Partial Class Cynelix
         '
         'mnuSkrar
         '
-        Me.mnuSkrar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHverfaskra})
+        Me.mnuSkrar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHverfaskra, Me.mnuHusaskra})
         Me.mnuSkrar.Name = "mnuSkrar"
         Me.mnuSkrar.Text = "Skrár"
         '
@@ -40,10 +48,31 @@ Partial Class Cynelix
         Me.mnuHverfaskra.Name = "mnuHverfaskra"
         Me.mnuHverfaskra.Text = "Hverfaskrá"
         '
+        'mnuHusaskra
+        '
+        Me.mnuHusaskra.Name = "mnuHusaskra"
+        Me.mnuHusaskra.Text = "Húsaskrá"
+        '
         'mnuListar
         '
+        Me.mnuListar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuAdseturUtan, Me.mnuAdseturI, Me.mnuRikisfong})
         Me.mnuListar.Name = "mnuListar"
         Me.mnuListar.Text = "Listar"
+        '
+        'mnuAdseturUtan
+        '
+        Me.mnuAdseturUtan.Name = "mnuAdseturUtan"
+        Me.mnuAdseturUtan.Text = "Aðilar með aðsetur utan sveitarfélags"
+        '
+        'mnuAdseturI
+        '
+        Me.mnuAdseturI.Name = "mnuAdseturI"
+        Me.mnuAdseturI.Text = "Aðilar með aðsetur í sveitarfélaginu"
+        '
+        'mnuRikisfong
+        '
+        Me.mnuRikisfong.Name = "mnuRikisfong"
+        Me.mnuRikisfong.Text = "Aðilar með erlend ríkisföng"
         '
         'mnuHaetta
         '

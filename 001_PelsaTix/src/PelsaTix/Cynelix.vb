@@ -84,6 +84,24 @@ Partial Public Class Cynelix
         Opna(New Hverfaskra())
     End Sub
 
+    Private Sub mnuHusaskra_Click(sender As Object, e As EventArgs) Handles mnuHusaskra.Click
+        Opna(New Husaskra())
+    End Sub
+
+    Private Sub mnuAdseturUtan_Click(sender As Object, e As EventArgs) Handles mnuAdseturUtan.Click
+        Globals.xglbAdSeturAdgerd = "U"
+        Opna(New Adsetur())
+    End Sub
+
+    Private Sub mnuAdseturI_Click(sender As Object, e As EventArgs) Handles mnuAdseturI.Click
+        Globals.xglbAdSeturAdgerd = "I"
+        Opna(New Adsetur())
+    End Sub
+
+    Private Sub mnuRikisfong_Click(sender As Object, e As EventArgs) Handles mnuRikisfong.Click
+        Opna(New Rikisfong())
+    End Sub
+
     Private Sub mnuHaetta_Click(sender As Object, e As EventArgs) Handles mnuHaetta.Click
         Close()
     End Sub

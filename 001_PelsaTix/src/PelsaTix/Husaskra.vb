@@ -94,7 +94,7 @@ Partial Public Class Husaskra
     <FixedDecimalType2(5, 0, FixedDecimalType2Attribute.DecimalKind.Packed)> Private memRecFjoldi As Decimal
     Private BakColorGrar, BakcolorHvitur As DataGridViewCellStyle
     <IndicatorType()> Private ekkitil As Char
-    <DateTimeTypeAttribute2(2, 0, 0)> Public wklukkudagur As DateTime
+    <DateTimeTypeAttribute2(2, 0, 0)> Public wklukkudagur As System.DateTime
     <CharType(8)> Private Wklukka As String
     <FixedDecimalType2(8, 0, FixedDecimalType2Attribute.DecimalKind.Packed)> Private wDagur As Decimal  '9(08)
     <IndicatorType()> Private wVarGertExcel As Char
@@ -785,7 +785,7 @@ Partial Public Class Husaskra
         ''' <summary>
         ''' With exceptKeys the key fields AHSVFE and AHHEIM are kept; allFields is not used.
         ''' </summary>
-        Friend Overrides Sub ClearAM0030P1(ByVal exceptKeys As Boolean, ByVal allFields As Boolean)
+        Friend Sub ClearAM0030P1(ByVal exceptKeys As Boolean, ByVal allFields As Boolean)
             Dim p As Husaskra = parent
             If Not exceptKeys Then
                 p.AHSVFE = "    "
@@ -863,7 +863,7 @@ Partial Public Class Husaskra
         ''' <summary>
         ''' With exceptKeys only the key AHLOGK is kept; allFields is not used.
         ''' </summary>
-        Friend Overrides Sub ClearAM0030P1(ByVal exceptKeys As Boolean, ByVal allFields As Boolean)
+        Friend Sub ClearAM0030P1(ByVal exceptKeys As Boolean, ByVal allFields As Boolean)
             Dim p As Husaskra = parent
             If Not exceptKeys Then
                 p.AHLOGK = "            "
@@ -880,10 +880,10 @@ Partial Public Class Husaskra
     Private Class Talnefenstofn_f
         Inherits DBFile
 
-        Private buffer As FileData.Husaskra_Talnefenstofn
+        Private buffer As a.AM0001P
         Private parent As Husaskra
-        Public KeyAM0001P1 As FileData.Husaskra_Talnefenstofn.AM0001P1.Key
-        Public KezAM0001P1 As FileData.Husaskra_Talnefenstofn.AM0001P1.Key
+        Public KeyAM0001P1 As a.AM0001P.AM0001P1.Key
+        Public KezAM0001P1 As a.AM0001P.AM0001P1.Key
 
         Public Sub New(ByVal owner As Husaskra, ByVal dbName As String, ByVal startPosition As String, ByVal blockingFactor As Integer, ByVal memberName As String, ByVal shareOpen As Boolean, ByVal waitRecord As Integer, ByVal impOpen As String, ByVal usrOpen As String, ByVal nameKind As String, ByVal addRecords As Boolean, ByVal isInput As Boolean, ByVal onOpen As System.Action)
             MyBase.New("Talnefenstofn", dbName, startPosition, blockingFactor, memberName, shareOpen, waitRecord, impOpen, usrOpen, nameKind, addRecords, isInput, onOpen)
@@ -891,14 +891,14 @@ Partial Public Class Husaskra
         End Sub
 
         Protected Overrides Function allocateBuffer() As AdgDataSet
-            buffer = New FileData.Husaskra_Talnefenstofn()
-            KeyAM0001P1 = New FileData.Husaskra_Talnefenstofn.AM0001P1.Key()
-            KezAM0001P1 = New FileData.Husaskra_Talnefenstofn.AM0001P1.Key()
+            buffer = New a.AM0001P()
+            KeyAM0001P1 = New a.AM0001P.AM0001P1.Key()
+            KezAM0001P1 = New a.AM0001P.AM0001P1.Key()
             Return buffer
         End Function
 
         Protected Overrides Sub populateBuffer(ByVal formatName As String)
-            Dim rec As FileData.Husaskra_Talnefenstofn.AM0001P1 = buffer.RecordFormat
+            Dim rec As a.AM0001P.AM0001P1 = buffer.RecordAM0001P1
             Dim p As Husaskra = parent
             rec.ATEINK = p.ATEINK
             rec.ATKENN = p.ATKENN
@@ -942,7 +942,7 @@ Partial Public Class Husaskra
         End Sub
 
         Protected Overrides Sub populateBufferWithFields(ByVal formatName As String, ByVal fields As String())
-            Dim rec As FileData.Husaskra_Talnefenstofn.AM0001P1 = buffer.RecordFormat
+            Dim rec As a.AM0001P.AM0001P1 = buffer.RecordAM0001P1
             Dim p As Husaskra = parent
             Dim idx As Integer = 0
             Do
@@ -1069,7 +1069,7 @@ Partial Public Class Husaskra
         End Sub
 
         Protected Overrides Sub populateFields()
-            Dim rec As FileData.Husaskra_Talnefenstofn.AM0001P1 = buffer.RecordFormat
+            Dim rec As a.AM0001P.AM0001P1 = buffer.RecordAM0001P1
             Dim p As Husaskra = parent
             p.ATEINK = rec.ATEINK
             p.ATKENN = rec.ATKENN
@@ -1112,7 +1112,7 @@ Partial Public Class Husaskra
             p.ATKDAG = rec.ATKDAG
         End Sub
 
-        Friend Overrides Sub ClearAM0001P1(ByVal exceptKeys As Boolean, ByVal allFields As Boolean)
+        Friend Sub ClearAM0001P1(ByVal exceptKeys As Boolean, ByVal allFields As Boolean)
             Dim p As Husaskra = parent
             If Not exceptKeys Then
                 p.ATKENN = 0D
@@ -1164,10 +1164,10 @@ Partial Public Class Husaskra
     Private Class AM0005P_f
         Inherits DBFile
 
-        Private buffer As FileData.Husaskra_AM0005P
+        Private buffer As FileDefinitions.Adsetur_AM0005P
         Private parent As Husaskra
-        Public KeyAM0005P1 As FileData.Husaskra_AM0005P.AM0005P1.Key
-        Public KezAM0005P1 As FileData.Husaskra_AM0005P.AM0005P1.Key
+        Public KeyAM0005P1 As FileDefinitions.Adsetur_AM0005P.AM0005P1.Key
+        Public KezAM0005P1 As FileDefinitions.Adsetur_AM0005P.AM0005P1.Key
 
         Public Sub New(ByVal owner As Husaskra, ByVal dbName As String, ByVal startPosition As String, ByVal blockingFactor As Integer, ByVal memberName As String, ByVal shareOpen As Boolean, ByVal waitRecord As Integer, ByVal impOpen As String, ByVal usrOpen As String, ByVal nameKind As String, ByVal addRecords As Boolean, ByVal isInput As Boolean, ByVal onOpen As System.Action)
             MyBase.New("AM0005P", dbName, startPosition, blockingFactor, memberName, shareOpen, waitRecord, impOpen, usrOpen, nameKind, addRecords, isInput, onOpen)
@@ -1175,14 +1175,14 @@ Partial Public Class Husaskra
         End Sub
 
         Protected Overrides Function allocateBuffer() As AdgDataSet
-            buffer = New FileData.Husaskra_AM0005P()
-            KeyAM0005P1 = New FileData.Husaskra_AM0005P.AM0005P1.Key()
-            KezAM0005P1 = New FileData.Husaskra_AM0005P.AM0005P1.Key()
+            buffer = New FileDefinitions.Adsetur_AM0005P()
+            KeyAM0005P1 = New FileDefinitions.Adsetur_AM0005P.AM0005P1.Key()
+            KezAM0005P1 = New FileDefinitions.Adsetur_AM0005P.AM0005P1.Key()
             Return buffer
         End Function
 
         Protected Overrides Sub populateBuffer(ByVal formatName As String)
-            Dim rec As FileData.Husaskra_AM0005P.AM0005P1 = buffer.RecordFormat
+            Dim rec As FileDefinitions.Adsetur_AM0005P.AM0005P1 = buffer.RecordFormat
             Dim p As Husaskra = parent
             rec.APPONR = p.APPONR
             rec.APPOST = p.APPOST
@@ -1190,7 +1190,7 @@ Partial Public Class Husaskra
         End Sub
 
         Protected Overrides Sub populateBufferWithFields(ByVal formatName As String, ByVal fields As String())
-            Dim rec As FileData.Husaskra_AM0005P.AM0005P1 = buffer.RecordFormat
+            Dim rec As FileDefinitions.Adsetur_AM0005P.AM0005P1 = buffer.RecordFormat
             Dim p As Husaskra = parent
             Dim idx As Integer = 0
             Do
@@ -1209,14 +1209,14 @@ Partial Public Class Husaskra
         End Sub
 
         Protected Overrides Sub populateFields()
-            Dim rec As FileData.Husaskra_AM0005P.AM0005P1 = buffer.RecordFormat
+            Dim rec As FileDefinitions.Adsetur_AM0005P.AM0005P1 = buffer.RecordFormat
             Dim p As Husaskra = parent
             p.APPONR = rec.APPONR
             p.APPOST = rec.APPOST
             p.APUMBO = rec.APUMBO
         End Sub
 
-        Friend Overrides Sub ClearAM0005P1(ByVal exceptKeys As Boolean, ByVal allFields As Boolean)
+        Friend Sub ClearAM0005P1(ByVal exceptKeys As Boolean, ByVal allFields As Boolean)
             Dim p As Husaskra = parent
             If Not exceptKeys Then
                 p.APPONR = 0D
@@ -1289,7 +1289,7 @@ Partial Public Class Husaskra
             p.mRRN1 = rec.mRRN1
         End Sub
 
-        Friend Overrides Sub ClearMemFileFmt1(ByVal exceptKeys As Boolean, ByVal allFields As Boolean)
+        Friend Sub ClearMemFileFmt1(ByVal exceptKeys As Boolean, ByVal allFields As Boolean)
             Dim p As Husaskra = parent
             ' Clearing depends only on allFields; exceptKeys is ignored.
             If allFields Then

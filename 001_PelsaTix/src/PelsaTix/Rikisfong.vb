@@ -107,7 +107,7 @@ Partial Public Class Rikisfong
     <IndicatorType()>
     Private ekkitil As Char
     <DateTimeTypeAttribute2(2, 0, 0)>
-    Public wklukkudagur As DateTime
+    Public wklukkudagur As System.DateTime
     <CharType(8)>
     Private Wklukka As String
     <FixedDecimalType2(8, 0, CType(2, FixedDecimalType2Attribute.DecimalKind))>
@@ -231,7 +231,7 @@ Partial Public Class Rikisfong
 
         ' With "ALLT", the municipality number is forced to "1300", a notice is shown, and the
         ' read counter starts at 1 instead of 0.
-        If HelperFunctions.CompareStrings(Me.xglbsvnrChar, "ALLT") = 0 Then
+        If HelperFunctions.CompareStrings(Globals.xglbsvnr, "ALLT") = 0 Then
             xglbsvnr = "1300"
             System.Windows.Forms.MessageBox.Show(Me, "Sveitarfélagi breytt í 1300 fyrir test v/ALLT", "", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Asterisk, System.Windows.Forms.MessageBoxDefaultButton.Button1)
             Teljari = FixedDecimal.Truncate(Teljari + 1D, 7, 0, False)
@@ -253,7 +253,7 @@ Partial Public Class Rikisfong
         Dim personFile As DBFile = am0101l
         ' Positions before the first record. -9999999999 is the lowest value a signed 10-digit
         ' ATKENN can hold, so the scan covers the whole file in key order.
-        Dim personKey As Rikisfong_WindowsDF.Rikisfong_am0101l.AM0001P1.Key = CType(personFile, am0101l_f).KeyAM0001P1
+        Dim personKey As a.AM0101L.AM0001P1.Key = CType(personFile, am0101l_f).KeyAM0001P1
         personKey.ATKENN = -9999999999D
         personKey.KeyPartCount = 1
         personFile.Seek("*FILE", CType(am0101l, am0101l_f).KeyAM0001P1, 47)
@@ -456,7 +456,7 @@ Partial Public Class Rikisfong
         xlSheet.Name = "Rikisfong"
 
         wDagur = 0D
-        wklukkudagur = DateTime.Now
+        wklukkudagur = System.DateTime.Now
         ' Day and month are not zero-padded: day 5 of month 3 prints as "5.3." followed by the
         ' year.
         Xtxt = FixedString.AdjustRightLength(wklukkudagur.Day.ToString & "." & wklukkudagur.Month.ToString & "." & wklukkudagur.Year.ToString, 35)
@@ -624,7 +624,7 @@ Partial Public Class Rikisfong
         Me.timer1.Enabled = True
     End Sub
 
-    Private Sub timer1_Tick(sender As Object, e As EventArgs)
+    Private Sub timer1_Tick(sender As Object, e As EventArgs) Handles timer1.Tick
         Me.Close()
     End Sub
 
@@ -830,7 +830,7 @@ Partial Public Class Rikisfong
             initFields()
         End Sub
 
-        Public Sub initFields()
+        Public Sub initFields() Implements IDS2.initFields
             afdrifdag = "  "
             afdrifman = "  "
             afdrifar = "    "
@@ -839,7 +839,7 @@ Partial Public Class Rikisfong
         ''' <summary>
         ''' Dump and DumpToBuffer build the same 8 characters.
         ''' </summary>
-        Public Function Dump() As String
+        Public Function Dump() As String Implements IDS2.Dump
             Dim buffer(7) As Char
             FixedString.GetChars(afdrifdag, buffer, 0, 2)
             FixedString.GetChars(afdrifman, buffer, 2, 2)
@@ -847,7 +847,7 @@ Partial Public Class Rikisfong
             Return New String(buffer)
         End Function
 
-        Public Overrides Function ToString() As String
+        Public Overrides Function ToString() As String Implements IDS2.ToString
             Return Dump()
         End Function
 
@@ -863,7 +863,7 @@ Partial Public Class Rikisfong
         ''' Input shorter than 8 characters throws InvalidSourceLengthException; anything past 8 is
         ''' ignored.
         ''' </summary>
-        Public Sub Load(ByVal theString As String)
+        Public Sub Load(ByVal theString As String) Implements IDS2.Load
             If theString.Length < 8 Then
                 Throw New InvalidSourceLengthException()
             End If
@@ -937,7 +937,7 @@ Partial Public Class Rikisfong
         <FixedDecimalType2(4, 0, CType(2, FixedDecimalType2Attribute.DecimalKind))>
         Public athktalrest As Decimal
 
-        Public Function Dump() As String
+        Public Function Dump() As String Implements IDS2.Dump
             Dim buffer(9) As Char
             HelperFunctions.GetZoned(athktaldag, buffer, 0, 2, 0)
             HelperFunctions.GetZoned(athktalman, buffer, 2, 2, 0)
@@ -946,7 +946,7 @@ Partial Public Class Rikisfong
             Return New String(buffer)
         End Function
 
-        Public Overrides Function ToString() As String
+        Public Overrides Function ToString() As String Implements IDS2.ToString
             Return Dump()
         End Function
 
@@ -963,7 +963,7 @@ Partial Public Class Rikisfong
         ''' Input shorter than 10 characters throws InvalidSourceLengthException; only the first 10
         ''' are read.
         ''' </summary>
-        Public Sub Load(ByVal theString As String)
+        Public Sub Load(ByVal theString As String) Implements IDS2.Load
             If theString.Length < 10 Then
                 Throw New InvalidSourceLengthException()
             End If
@@ -990,7 +990,7 @@ Partial Public Class Rikisfong
         ''' <summary>
         ''' Numeric fields clear to 0, where afdrifdags_DS clears to blanks.
         ''' </summary>
-        Public Sub Clear() Implements IDS2.Clear
+        Public Sub Clear() Implements IDS2.Clear, IDS2.initFields
             athktaldag = 0D
             athktalman = 0D
             athktalar = 0D
@@ -1034,10 +1034,10 @@ Partial Public Class Rikisfong
     ''' </summary>
     Private Class am0101l_f
         Inherits DBFile
-        Private buffer As Rikisfong_WindowsDF.Rikisfong_am0101l
+        Private buffer As a.AM0101L
         Private parent As Rikisfong
-        Public KeyAM0001P1 As Rikisfong_WindowsDF.Rikisfong_am0101l.AM0001P1.Key
-        Public KezAM0001P1 As Rikisfong_WindowsDF.Rikisfong_am0101l.AM0001P1.Key
+        Public KeyAM0001P1 As a.AM0101L.AM0001P1.Key
+        Public KezAM0001P1 As a.AM0101L.AM0001P1.Key
 
         Public Sub New(ByVal parent As Rikisfong, ByVal DbgFilePath As String, ByVal DbgPosition As String, ByVal DbgLineNumber As Integer,
           ByVal DbgName As String, ByVal DbgIsReferenced As Boolean, ByVal DbgSize As Integer, ByVal DbgOpenMode As String,
@@ -1053,9 +1053,9 @@ Partial Public Class Rikisfong
         ''' opening the file.
         ''' </summary>
         Protected Overrides Function allocateBuffer() As AdgDataSet
-            buffer = New Rikisfong_WindowsDF.Rikisfong_am0101l()
-            KeyAM0001P1 = New Rikisfong_WindowsDF.Rikisfong_am0101l.AM0001P1.Key()
-            KezAM0001P1 = New Rikisfong_WindowsDF.Rikisfong_am0101l.AM0001P1.Key()
+            buffer = New a.AM0101L()
+            KeyAM0001P1 = New a.AM0101L.AM0001P1.Key()
+            KezAM0001P1 = New a.AM0101L.AM0001P1.Key()
             Return buffer
         End Function
 
@@ -1063,7 +1063,7 @@ Partial Public Class Rikisfong
         ''' Copies every form field into the record buffer.
         ''' </summary>
         Protected Overrides Sub populateBuffer(ByVal recordFormatName As String)
-            Dim brw As Rikisfong_WindowsDF.Rikisfong_am0101l.AM0001P1 = buffer.AM0001P1Record
+            Dim brw As a.AM0101L.AM0001P1 = buffer.RecordAM0001P1
             With parent
                 brw.ATEINK = .ATEINK
                 brw.ATKENN = .ATKENN
@@ -1112,7 +1112,7 @@ Partial Public Class Rikisfong
         ''' runs before its test, so an empty array throws IndexOutOfRangeException.
         ''' </summary>
         Protected Overrides Sub populateBufferWithFields(ByVal recordFormatName As String, ByVal fields() As String)
-            Dim brw As Rikisfong_WindowsDF.Rikisfong_am0101l.AM0001P1 = buffer.AM0001P1Record
+            Dim brw As a.AM0101L.AM0001P1 = buffer.RecordAM0001P1
             With parent
 
                 Dim i As Integer = 0
@@ -1245,7 +1245,7 @@ Partial Public Class Rikisfong
         ''' After each read, overwrites every AT field on the form with the record's values.
         ''' </summary>
         Protected Overrides Sub populateFields()
-            Dim brw As Rikisfong_WindowsDF.Rikisfong_am0101l.AM0001P1 = buffer.AM0001P1Record
+            Dim brw As a.AM0101L.AM0001P1 = buffer.RecordAM0001P1
             With parent
                 .ATEINK = brw.ATEINK
                 .ATKENN = brw.ATKENN

@@ -1,7 +1,7 @@
 Imports ASNA.DataGate.Client
 Imports System.ComponentModel
 
-Namespace a
+Namespace FileDefinitions
 	
 	<Serializable(), ToolboxItem(False)>  _
 	Public Class Adsetur_AM0030P

@@ -1,6 +1,6 @@
 Imports ASNA.DataGate.Client ' Runtime support
 
-Namespace a
+Namespace FileData
 
     <Serializable(), _
      System.ComponentModel.ToolboxItem(False)> _
@@ -46,7 +46,7 @@ Namespace a
             "  </xs:element>" & vbCrLf & _
             "</xs:schema>"
 
-        Public pc As AM0030P1
+        Public RecordFormat As AM0030P1
 
         Public Sub New()
             MyBase.New("Husaskra_AM0030L")
@@ -60,7 +60,7 @@ Namespace a
         End Sub
 
         Public Overrides Sub InitializeFormats()
-            pc = New AM0030P1(Me.Tables("AM0030P1"), Me)
+            RecordFormat = New AM0030P1(Me.Tables("AM0030P1"), Me)
         End Sub
 
         Public Overrides Sub Initialize()

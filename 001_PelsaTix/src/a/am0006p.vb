@@ -9,7 +9,7 @@ Imports ASNA.DataGate.Common
 Imports ASNA.DataGate.Client
 
 
-  Namespace a
+  Namespace Rikisfong_WindowsDF
   ''' <summary>
   ''' Typed dataset for a two-field code table, with one record format and a lookup key on the code
   ''' field.
@@ -69,7 +69,7 @@ Imports ASNA.DataGate.Client
 
   Public Overrides Sub InitializeFormats()
     ' Wraps the schema-built table so its fields can be read by name instead of by position.
-    AM0006P1Format = New AM0006P1(Me.Tables("AM0006P1"), Me)
+    AM0006P1Record = New AM0006P1(Me.Tables("AM0006P1"), Me)
   End Sub
 
   Public Overrides Sub Initialize()
@@ -188,7 +188,7 @@ Imports ASNA.DataGate.Client
   ''' <summary>
   ''' Remains Nothing until Initialize or InitializeFormats has run.
   ''' </summary>
-  Public AM0006P1Format As AM0006P1
+  Public AM0006P1Record As AM0006P1
 
   End Class
   End Namespace

@@ -1,4 +1,4 @@
-Namespace b
+Namespace MemoryFileDefinitions
 
 <Serializable(), System.ComponentModel.ToolboxItem(False)> _
 Public Class Adsetur_MemFileAdsetur

@@ -5,7 +5,7 @@ Imports System.IO
 Imports ASNA.DataGate.Client
 Imports ASNA.DataGate.Common
 
-Namespace b
+Namespace ApplicationDF
 <ToolBoxItem(False)> _
 <Serializable()> _
 Public Class Rikisfong_MemRikisfFile
@@ -87,7 +87,7 @@ Public Class Rikisfong_MemRikisfFile
     End Sub
 
     Overrides Sub InitializeFormats()
-        MemFileFmt1Table = New MemFileFmt1(Tables("MemFileFmt1"), Me)
+        MemFileFmt1Record = New MemFileFmt1(Tables("MemFileFmt1"), Me)
     End Sub
 
     Overrides Sub Initialize()
@@ -177,7 +177,7 @@ Public Class Rikisfong_MemRikisfFile
     End Class
 #End Region
 
-    Public MemFileFmt1Table As MemFileFmt1
+    Public MemFileFmt1Record As MemFileFmt1
 
 End Class
 End Namespace

@@ -1,6 +1,6 @@
 Option Explicit On
 
-Namespace ibu
+Namespace MemData
 ''' <summary>
 ''' Serializable, with the protected SerializationInfo constructor below used when the runtime
 ''' rebuilds an instance.
@@ -30,7 +30,7 @@ Public Class Husaskra_MemFileHus
     ''' <summary>
     ''' Only InitializeFormats sets this field; it is Nothing before that.
     ''' </summary>
-    Public Fmt1Table As MemFileFmt1
+    Public RecordFormat As MemFileFmt1
 
     Public Sub New()
         MyBase.New("Husaskra_MemFileHus")
@@ -48,7 +48,7 @@ Public Class Husaskra_MemFileHus
         ' The name must match the element in xmlStr. The table shares the name "MemFileFmt1" with
         ' the one in HreyfingarEinn_MemFileEinn, but each sits in its own data set, so the two do
         ' not clash.
-        Fmt1Table = New MemFileFmt1(Tables("MemFileFmt1"), Me)
+        RecordFormat = New MemFileFmt1(Tables("MemFileFmt1"), Me)
         Return
     End Sub 'InitializeFormats
 
