@@ -32,6 +32,10 @@ Partial Class Cynelix
     Friend WithEvents mnuHreyfingarH As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHreyfingarB As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHreyfingarN As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHusaskra As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAdseturUtan As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAdseturI As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRikisfong As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHaetta As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents lblSveitarfelag As System.Windows.Forms.Label
     Friend WithEvents lblFjoldi As System.Windows.Forms.Label
@@ -66,6 +70,10 @@ Partial Class Cynelix
         Me.mnuHreyfingarH = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHreyfingarB = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHreyfingarN = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuHusaskra = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuAdseturUtan = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuAdseturI = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuRikisfong = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuHaetta = New System.Windows.Forms.ToolStripMenuItem()
         Me.lblSveitarfelag = New System.Windows.Forms.Label()
         Me.lblFjoldi = New System.Windows.Forms.Label()
@@ -81,7 +89,7 @@ Partial Class Cynelix
         '
         'mnuSkrar
         '
-        Me.mnuSkrar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHverfaskra, Me.mnuKjorskra, Me.mnuLeikskolar, Me.mnuGaggo, Me.mnuSkolaskra, Me.mnuSveitarfelag, Me.mnuStjornskra, Me.mnuGotuskra, Me.mnuNafnognetfang})
+        Me.mnuSkrar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHverfaskra, Me.mnuKjorskra, Me.mnuLeikskolar, Me.mnuGaggo, Me.mnuSkolaskra, Me.mnuSveitarfelag, Me.mnuStjornskra, Me.mnuGotuskra, Me.mnuNafnognetfang, Me.mnuHusaskra})
         Me.mnuSkrar.Name = "mnuSkrar"
         Me.mnuSkrar.Text = "Skrár"
         '
@@ -89,52 +97,6 @@ Partial Class Cynelix
         '
         Me.mnuHverfaskra.Name = "mnuHverfaskra"
         Me.mnuHverfaskra.Text = "Hverfaskrá"
-        '
-        'mnuGotuskra
-        '
-        Me.mnuGotuskra.Name = "mnuGotuskra"
-        Me.mnuGotuskra.Text = "Götuskrá"
-        '
-        'mnuListar
-        '
-        Me.mnuListar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuUrvHverfi, Me.mnuUrvGaggo, Me.mnuUrvSkoli, Me.mnuUrvLeiksk, Me.mnuUrvKjord, Me.mnuAllirIGotuskra, Me.mnuEruGoturOK, Me.mnuKynjaskipting, Me.mnuUppfaerslusaga, Me.mnuHorfnir, Me.mnuKerfiskenni, Me.mnuUtangardsIbuar, Me.mnuHreyfingarEinn, Me.mnuSamtolulisti, Me.mnuHreyfingarH, Me.mnuHreyfingarB, Me.mnuHreyfingarN})
-        Me.mnuListar.Name = "mnuListar"
-        Me.mnuListar.Text = "Listar"
-        Me.mnuUrvHverfi.Name = "mnuUrvHverfi"
-        Me.mnuUrvHverfi.Tag = "Hverfi "
-        Me.mnuUrvHverfi.Text = "Útlistun úr hverfaskrá"
-        Me.mnuUrvGaggo.Name = "mnuUrvGaggo"
-        Me.mnuUrvGaggo.Tag = "Gaggo  "
-        Me.mnuUrvGaggo.Text = "Útlistun úr gagnfr.skólaskrá"
-        Me.mnuUrvSkoli.Name = "mnuUrvSkoli"
-        Me.mnuUrvSkoli.Tag = "Skoli  "
-        Me.mnuUrvSkoli.Text = "Útlistun úr skólahverfaskrá"
-        Me.mnuUrvLeiksk.Name = "mnuUrvLeiksk"
-        Me.mnuUrvLeiksk.Tag = "Leiksk "
-        Me.mnuUrvLeiksk.Text = "Útlistun úr leikskólahverfaskrá"
-        Me.mnuUrvKjord.Name = "mnuUrvKjord"
-        Me.mnuUrvKjord.Tag = "Kjord  "
-        Me.mnuUrvKjord.Text = "Útlistun úr kjördeildaskrá"
-        '
-        'mnuAllirIGotuskra
-        '
-        Me.mnuAllirIGotuskra.Name = "mnuAllirIGotuskra"
-        Me.mnuAllirIGotuskra.Text = "Afstemming við þjóðskrá"
-        '
-        'mnuEruGoturOK
-        '
-        Me.mnuEruGoturOK.Name = "mnuEruGoturOK"
-        Me.mnuEruGoturOK.Text = "Eru götur rétt skráðar"
-        '
-        'mnuKynjaskipting
-        '
-        Me.mnuKynjaskipting.Name = "mnuKynjaskipting"
-        Me.mnuKynjaskipting.Text = "Kynjaskipting í götum"
-        '
-        'mnuUppfaerslusaga
-        '
-        Me.mnuUppfaerslusaga.Name = "mnuUppfaerslusaga"
-        Me.mnuUppfaerslusaga.Text = "Uppfærslusaga"
         '
         'mnuKjorskra
         '
@@ -166,10 +128,76 @@ Partial Class Cynelix
         Me.mnuStjornskra.Name = "mnuStjornskra"
         Me.mnuStjornskra.Text = "Stjórnfærsla"
         '
+        'mnuGotuskra
+        '
+        Me.mnuGotuskra.Name = "mnuGotuskra"
+        Me.mnuGotuskra.Text = "Götuskrá"
+        '
         'mnuNafnognetfang
         '
         Me.mnuNafnognetfang.Name = "mnuNafnognetfang"
         Me.mnuNafnognetfang.Text = "Nafn og netfang notanda"
+        '
+        'mnuHusaskra
+        '
+        Me.mnuHusaskra.Name = "mnuHusaskra"
+        Me.mnuHusaskra.Text = "Húsaskrá"
+        '
+        'mnuListar
+        '
+        Me.mnuListar.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuUrvHverfi, Me.mnuUrvGaggo, Me.mnuUrvSkoli, Me.mnuUrvLeiksk, Me.mnuUrvKjord, Me.mnuAllirIGotuskra, Me.mnuEruGoturOK, Me.mnuKynjaskipting, Me.mnuUppfaerslusaga, Me.mnuHorfnir, Me.mnuKerfiskenni, Me.mnuUtangardsIbuar, Me.mnuHreyfingarEinn, Me.mnuSamtolulisti, Me.mnuHreyfingarH, Me.mnuHreyfingarB, Me.mnuHreyfingarN, Me.mnuAdseturUtan, Me.mnuAdseturI, Me.mnuRikisfong})
+        Me.mnuListar.Name = "mnuListar"
+        Me.mnuListar.Text = "Listar"
+        '
+        'mnuUrvHverfi
+        '
+        Me.mnuUrvHverfi.Name = "mnuUrvHverfi"
+        Me.mnuUrvHverfi.Tag = "Hverfi "
+        Me.mnuUrvHverfi.Text = "Útlistun úr hverfaskrá"
+        '
+        'mnuUrvGaggo
+        '
+        Me.mnuUrvGaggo.Name = "mnuUrvGaggo"
+        Me.mnuUrvGaggo.Tag = "Gaggo  "
+        Me.mnuUrvGaggo.Text = "Útlistun úr gagnfr.skólaskrá"
+        '
+        'mnuUrvSkoli
+        '
+        Me.mnuUrvSkoli.Name = "mnuUrvSkoli"
+        Me.mnuUrvSkoli.Tag = "Skoli  "
+        Me.mnuUrvSkoli.Text = "Útlistun úr skólahverfaskrá"
+        '
+        'mnuUrvLeiksk
+        '
+        Me.mnuUrvLeiksk.Name = "mnuUrvLeiksk"
+        Me.mnuUrvLeiksk.Tag = "Leiksk "
+        Me.mnuUrvLeiksk.Text = "Útlistun úr leikskólahverfaskrá"
+        '
+        'mnuUrvKjord
+        '
+        Me.mnuUrvKjord.Name = "mnuUrvKjord"
+        Me.mnuUrvKjord.Tag = "Kjord  "
+        Me.mnuUrvKjord.Text = "Útlistun úr kjördeildaskrá"
+        '
+        'mnuAllirIGotuskra
+        '
+        Me.mnuAllirIGotuskra.Name = "mnuAllirIGotuskra"
+        Me.mnuAllirIGotuskra.Text = "Afstemming við þjóðskrá"
+        '
+        'mnuEruGoturOK
+        '
+        Me.mnuEruGoturOK.Name = "mnuEruGoturOK"
+        Me.mnuEruGoturOK.Text = "Eru götur rétt skráðar"
+        '
+        'mnuKynjaskipting
+        '
+        Me.mnuKynjaskipting.Name = "mnuKynjaskipting"
+        Me.mnuKynjaskipting.Text = "Kynjaskipting í götum"
+        '
+        'mnuUppfaerslusaga
+        '
+        Me.mnuUppfaerslusaga.Name = "mnuUppfaerslusaga"
+        Me.mnuUppfaerslusaga.Text = "Uppfærslusaga"
         '
         'mnuHorfnir
         '
@@ -210,6 +238,21 @@ Partial Class Cynelix
         '
         Me.mnuHreyfingarN.Name = "mnuHreyfingarN"
         Me.mnuHreyfingarN.Text = "Nýir íbúar sem flytja í sveitarfélagið"
+        '
+        'mnuAdseturUtan
+        '
+        Me.mnuAdseturUtan.Name = "mnuAdseturUtan"
+        Me.mnuAdseturUtan.Text = "Aðilar með aðsetur utan sveitarfélags"
+        '
+        'mnuAdseturI
+        '
+        Me.mnuAdseturI.Name = "mnuAdseturI"
+        Me.mnuAdseturI.Text = "Aðilar með aðsetur í sveitarfélaginu"
+        '
+        'mnuRikisfong
+        '
+        Me.mnuRikisfong.Name = "mnuRikisfong"
+        Me.mnuRikisfong.Text = "Aðilar með erlend ríkisföng"
         '
         'mnuHaetta
         '
