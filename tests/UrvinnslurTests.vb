@@ -53,6 +53,8 @@ Public Class UrvinnslurTests
     Public Sub EachReportKindListsTheResidents(kind As Integer, expected As String)
         Dim rows = Listing("Hverfi ", Sub(f)
                                           Member(Of CheckBox)(f, "chkHverfi").Checked = kind <> 1
+                                          ' Report 1 ignores a district and the name-list box left from before.
+                                          If kind = 1 Then Member(Of ComboBox)(f, "CboListi").SelectedIndex = 1 : Member(Of CheckBox)(f, "chkGotur").Checked = True
                                           Member(Of CheckBox)(f, "chkAldur").Checked = {1, 3, 5, 7, 8}.Contains(kind)
                                           If kind >= 4 AndAlso kind <= 7 Then Member(Of ComboBox)(f, "CboListi").SelectedIndex = 1
                                           If kind >= 6 AndAlso kind <= 7 Then Member(Of ComboBox)(f, "CboGotur").SelectedIndex = 2
@@ -79,6 +81,18 @@ Public Class UrvinnslurTests
                                       End Sub)
         Assert.Contains(rows, Function(r) r.StartsWith("Austur|0100|Aðalgata|1990|0101902219|Anna|"))
         Assert.Contains(rows, Function(r) r.StartsWith("Austur|0100|Aðalgata|1990|0707902879|Gunnar|"))
+    End Sub
+
+    <Fact>
+    Public Sub AGaggoListingLeavesTheStreetChoicesWorking()
+        Registers()
+        Residents()
+        Globals.xglburvinnslur = "Gaggo  "
+        Using f = Shown(New Urvinnslur()), d As New Dialogs("OK", Sub(frh) frh.Close())
+            Member(Of Button)(f, "BtnUtlistun").PerformClick()
+            Member(Of ComboBox)(f, "CboListi").SelectedIndex = 2
+            Assert.Equal({"*Allt", "Bakkavegur", "Dalur"}, Items(Member(Of ComboBox)(f, "CboGotur")))
+        End Using
     End Sub
 
     Private Shared Function Items(c As ComboBox) As String()

@@ -517,7 +517,7 @@ Namespace ASNA.VisualRPG.Runtime
         End Function
 
         Protected Overrides Function Rows() As IList(Of DataRow)
-            If mStore Is Nothing Then Return New List(Of DataRow)
+            If Not mOpen Then Throw New DataGateException("File " & mFile & " is not open.")
             mStore.Refresh()
             If mOrderVersion <> mStore.Version Then
                 Dim last As DataRow = If(Position > 0 AndAlso mOrder IsNot Nothing AndAlso Position <= mOrder.Count, mOrder(Position - 1), Nothing)

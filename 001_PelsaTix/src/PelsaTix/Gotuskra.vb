@@ -672,7 +672,7 @@ Partial Public Class Gotuskra
 
     Private Sub toolStripMnuBreyta_Click(sender As System.Object, e As System.EventArgs) Handles toolStripMnuBreyta.Click
         groupbox1.Text = "Breyta færslu"
-        ' The street name is the lookup key for the update, so it stays read-only here.
+        ' The street name is part of the lookup key for the update, so it stays read-only here.
         txtGata.Enabled = False
         txtStutt.Enabled = True
         txtFraNum1.Enabled = True

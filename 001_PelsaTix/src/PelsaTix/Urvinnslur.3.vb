@@ -543,9 +543,13 @@ Partial Public Class Urvinnslur
         Else
             nr = If(chkAldur.Checked, "7", "6")
         End If
-        Dim nafnalisti As Boolean = chkGotur.Checked
+        ' chkHverfi disables chkGotur without clearing it, so report 1 never lists names.
+        Dim nafnalisti As Boolean = chkGotur.Checked AndAlso nr <> "1"
         Dim aldursbil As Boolean = chkAldur.Checked AndAlso HelperFunctions.CompareStrings(cboFarFra.Text, "*Allt") <> 0 AndAlso HelperFunctions.CompareStrings(CboFarTil.Text, "*Allt") <> 0
-        If HelperFunctions.CompareStrings(CboListi.Text, "*Allt") <> 0 Then
+        ' Reports 4-7 are for one district, 6 and 7 for one street of it.
+        Dim eittHverfi As Boolean = nr >= "4" AndAlso nr <= "7"
+        Dim einGata As Boolean = nr = "6" OrElse nr = "7"
+        If eittHverfi Then
             xhverfi = MemUnit.MemUnitsToDecimal(MemUnit.MergeRight(MemUnit.CharToMemUnitsSigned(HelperFunctions.DoBuiltInSubSt(CboListi.Text, 1, 4)), MemUnit.DecimalToMemUnitsSigned(xhverfi, 4, 0)), 4, 0)
         End If
         dagsidag.LoadFromBuffer(System.DateTime.Today.ToString("MMdd"))
@@ -563,7 +567,9 @@ Partial Public Class Urvinnslur
         If adgerd = "S" Then gotur = IG0007L
         If adgerd = "L" Then gotur = IG0008L
         If adgerd = "K" Then gotur = IG0009L
-        gotur.Open(Globals.ValneroDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Unspecified)
+        ' The Gaggo list (IG0010L) stays open from Load for the street choices: leave it open.
+        Dim opnadHer As Boolean = Not gotur.IsOpen
+        If opnadHer Then gotur.Open(Globals.ValneroDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Unspecified)
 
         Me.Cursor = Cursors.WaitCursor
         teljari = 0
@@ -583,7 +589,7 @@ Partial Public Class Urvinnslur
             If adgerd = "S" Then hverfi = IGSKOL
             If adgerd = "L" Then hverfi = IGLEIK
             If adgerd = "K" Then hverfi = IGKJOR
-            If (HelperFunctions.CompareStrings(CboListi.Text, "*Allt") = 0 OrElse hverfi = xhverfi) AndAlso (HelperFunctions.CompareStrings(CboGotur.Text, "*Allt") = 0 OrElse HelperFunctions.CompareStrings(CboGotur.Text, IGGATA) = 0) Then
+            If (Not eittHverfi OrElse hverfi = xhverfi) AndAlso (Not einGata OrElse HelperFunctions.CompareStrings(CboGotur.Text, IGGATA) = 0) Then
                 With CType(AM0106L, AM0106L_f).KeyAM0001P1
                     .ATBTIL = FixedString.AdjustRightLength(svf & IGSTGR & "0000", 31)
                     .KeyPartCount = 1
@@ -593,7 +599,7 @@ Partial Public Class Urvinnslur
                 AM0106L.ReadSeq("*FILE", True, False, aqm(99))
                 ekkitil2 = If(If(ekkitil2 = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
                 stadgr.LoadFromBuffer(MemUnit.MergeLeft(ATBTIL, stadgr.DumpToBuffer()))
-                While ekkitil2 = "0"c AndAlso HelperFunctions.CompareStrings(stgrsta, IGSTGR) = 0
+                While ekkitil2 = "0"c AndAlso HelperFunctions.CompareStrings(stgrsvf, svf) = 0 AndAlso HelperFunctions.CompareStrings(stgrsta, IGSTGR) = 0
                     ' House numbers as the street's IGFLOK says: 1 all, 2 from-to, 3 odd, 4 even.
                     skrifaokey = "1"
                     If HelperFunctions.CompareStrings(IGFLOK, "1") <> 0 AndAlso (HelperFunctions.CompareStrings(stgrhus, IGNUMF) < 0 OrElse HelperFunctions.CompareStrings(stgrhus, IGNUMT) > 0) Then skrifaokey = "0"
@@ -653,7 +659,7 @@ Partial Public Class Urvinnslur
             IVFJOLSK = 0
             skrifaIV(nr)
         Next
-        gotur.Close()
+        If opnadHer Then gotur.Close()
         AM0106L.Close()
         AM0001P.Close()
         IV0000P.Close()
