@@ -98,6 +98,16 @@ Public Class GotuskraTests
             Assert.Equal("Búið að uppfæra færsluna", Member(Of Label)(f, "Msg").Text)
             Assert.Contains("IGGATA=Bakkabraut|IGNUMF=0010|IGGATS=Bakkabr", Streets())
             Assert.Contains("IGGATA=Bakkabraut|IGNUMF=0020|IGGATS=Bakki", Streets())
+
+            ' A "from" number that another entry of the street holds is refused.
+            Using d As New Dialogs()
+                Menu(f, 1, "toolStripMnuBreyta")
+                Assert.Equal("002", Member(Of TextBox)(f, "txtFraNum1").Text)
+                Member(Of TextBox)(f, "txtFraNum1").Text = "001"
+                Member(Of Button)(f, "btnChange").PerformClick()
+                Assert.Contains("Ekki var hægt að breyta færslu !", d.AllText())
+            End Using
+            Assert.Single(Streets().Where(Function(s) s.StartsWith("IGGATA=Bakkabraut|IGNUMF=0010|")))
         End Using
     End Sub
 

@@ -7,7 +7,7 @@ Public Class HreyfingarTests
         NewStore()
         WriteData("AMFIL", "AM0001P", "AM0001P1", "ATKENN=1203401239|ATNAFN=Jón Jónsson|ATKYN=1|ATISAT=IS|ATFJSK=1203401239")
         WriteData("IBFIL", "IP0000P", "IP0000P1",
-                  "IPKTAL=1203401239|IPHEIM=Gata 1|IPPONR=220|IPSVFE=1300|IPSVFV=1000|IPSTGR=12345678|IPBRAA=2024|IPBRMM=2|IPBRDD=20|IPTEGU=B|IPSTAA=2024|IPSTMM=3|IPSTDD=1",
+                  "IPKTAL=1203401239|IPHEIM=Gata 1|IPPONR=220|IPSVFE=1300|IPSVFV=1000|IPSTGR=12345678|IPBRAA=2024|IPBRMM=2|IPBRDD=20|IPTEGU=B|IPSTAA=2024|IPSTMM=3|IPSTDD=10",
                   "IPKTAL=1203402229|IPHEIM=Gata 2|IPPONR=101|IPSVFE=1000|IPSVFV=1300|IPSTGR=87654321|IPBRAA=2024|IPBRMM=3|IPBRDD=4|IPTEGU=K|IPSTAA=2024|IPSTMM=3|IPSTDD=5",
                   "IPKTAL=1203403219|IPHEIM=Gata 3|IPPONR=101|IPSVFE=1300|IPSVFV=1300|IPSTGR=87654321|IPBRAA=2024|IPBRMM=4|IPBRDD=30|IPTEGU=B|IPSTAA=2024|IPSTMM=5|IPSTDD=1")
         Globals.xglbsvnr = "1300"
@@ -26,14 +26,14 @@ Public Class HreyfingarTests
     <Fact>
     Public Sub ListsAllMovementsByRunAndChangeDateAndExportsBoth()
         Using f = Search("H", #3/1/2024#, #3/31/2024#), d As New Dialogs()
-            Assert.Equal({"120340-1239|Jón Jónsson|Gata 1|220|1300|1234-5678|1000|20.02.2024|B|01.03.2024|120340-1239|1|IS",
-                          "120340-2229|Finnst ekki|Gata 2|101|1000|8765-4321|1300|04.03.2024|K|05.03.2024|?|?|?"}, Rows(f, "dataGridView"))
+            Assert.Equal({"120340-2229|Finnst ekki|Gata 2|101|1000|8765-4321|1300|04.03.2024|K|05.03.2024|?|?|?",
+                          "120340-1239|Jón Jónsson|Gata 1|220|1300|1234-5678|1000|20.02.2024|B|10.03.2024|120340-1239|1|IS"}, Rows(f, "dataGridView"))
             Assert.Equal({"120340-2229|Finnst ekki|Gata 2|101|1000|8765-4321|1300|04.03.2024|K|05.03.2024|?|?|"}, Rows(f, "dataGridView2"))
 
             Member(Of Button)(f, "btnExcel1").PerformClick()
             Dim ws = Sheet()
             Assert.StartsWith("Íbúasýn - Hreyfingar m.v keyrsludag - Allar hreyfingar Frá:", ws.CellText(1, 1))
-            Assert.Equal({"Jón Jónsson", "Finnst ekki"}, {ws.CellText(6, 2).Trim(), ws.CellText(7, 2).Trim()})
+            Assert.Equal({"Finnst ekki", "Jón Jónsson"}, {ws.CellText(6, 2).Trim(), ws.CellText(7, 2).Trim()})
             Member(Of Button)(f, "btnExcel2").PerformClick()
             ws = Sheet()
             Assert.StartsWith("Íbúasýn - Hreyfingar m.v. hreyfingardag - Allar hreyfingar Frá:", ws.CellText(1, 1))

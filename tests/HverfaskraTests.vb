@@ -5,7 +5,7 @@ Public Class HverfaskraTests
 
     Private Shared Function Open() As Hverfaskra
         NewStore()
-        WriteData("IBFIL", "IH0000P", "IH0000P1", "IHHVER=3|IHHVEH=Vestur", "IHHVER=1|IHHVEH=Austur", "IHHVER=2|IHHVEH=Mið")
+        WriteData("IBFIL", "IH0000P", "IH0000P1", "IHHVER=10|IHHVEH=Vestur", "IHHVER=1|IHHVEH=Austur", "IHHVER=2|IHHVEH=Mið")
         Return Shown(New Hverfaskra())
     End Function
 
@@ -19,9 +19,9 @@ Public Class HverfaskraTests
     Public Sub ListsInNumberOrderAndTypedNumberPositions()
         Using f = Open()
             Dim grid = Member(Of DataGridView)(f, "dataGridView")
-            Assert.Equal({"1|Austur", "2|Mið", "3|Vestur"}, GridRows(grid))
+            Assert.Equal({"1|Austur", "2|Mið", "10|Vestur"}, GridRows(grid))
             Member(Of TextBox)(f, "tbxNumer").Text = "2"
-            Assert.Equal({"2|Mið", "3|Vestur"}, GridRows(grid))
+            Assert.Equal({"2|Mið", "10|Vestur"}, GridRows(grid))
         End Using
     End Sub
 
@@ -52,7 +52,7 @@ Public Class HverfaskraTests
             Assert.Equal("2", Member(Of TextBox)(f, "txtwNumer").Text.Trim())
             Member(Of TextBox)(f, "txtwLysing").Text = "Miðbær"
             Member(Of Button)(f, "btnChange").PerformClick()
-            Assert.Equal({"IHHVER=1|IHHVEH=Austur", "IHHVER=2|IHHVEH=Miðbær", "IHHVER=3|IHHVEH=Vestur"},
+            Assert.Equal({"IHHVER=1|IHHVEH=Austur", "IHHVER=10|IHHVEH=Vestur", "IHHVER=2|IHHVEH=Miðbær"},
                          ReadData("IBFIL", "IH0000P", "IHHVER", "IHHVEH").OrderBy(Function(s) s))
         End Using
     End Sub

@@ -75,7 +75,7 @@ Public Class StartTests
         NewStore()
         WriteData("IBFIL", "IC0000P", "IC0000P1", "ICKENN=5501690339|ICNAFN=Bær|ICSVFE=1300")
         WriteData("AMFIL", "AM0004P", "AM0004P1", "ASSVNR=0000|ASSVFE=Annar", "ASSVNR=1300|ASSVFE=Garðabær")
-        WriteData("IBFIL", "IT0000P", "IT0000P1", "ITARTAL=2020|ITDAGS=1|ITFJOLDI=100", "ITARTAL=2021|ITDAGS=1|ITFJOLDI=120")
+        WriteData("IBFIL", "IT0000P", "IT0000P1", "ITARTAL=2020|ITDAGS=1|ITFJOLDI=100", "ITARTAL=2021|ITDAGS=1|ITTIMI=101500|ITFJOLDI=120", "ITARTAL=2021|ITDAGS=1|ITTIMI=93000|ITFJOLDI=110")
         Dim opened As New List(Of String)
         Using f = Shown(New Cynelix()), d As New Dialogs("OK", Sub(s)
                                                                    opened.Add(s.GetType().Name)

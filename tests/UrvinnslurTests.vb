@@ -18,6 +18,7 @@ Public Class UrvinnslurTests
 
     Private Shared Sub Residents()
         WriteData("AMFIL", "AM0001P", "AM0001P1",
+                  "ATKENN=0101012019|ATNAFN=Ari|ATHEIM=Aðalgata 5|ATFART=2001|ATKYN=1|ATSVFE=2000|ATBTIL=20000100005 ",
                   "ATKENN=0101902219|ATNAFN=Anna|ATHEIM=Aðalgata 5|ATFART=1990|ATKYN=2|ATSVFE=1000|ATBTIL=10000100005 ",
                   "ATKENN=0202902329|ATNAFN=Björn|ATHEIM=Bakkavegur 3|ATFART=1990|ATKYN=1|ATSVFE=1000|ATBTIL=10000200003 ",
                   "ATKENN=0303012439|ATNAFN=Dóra|ATHEIM=Bakkavegur 12|ATFART=2001|ATKYN=2|ATSVFE=1000|ATBTIL=10000200012 ",
@@ -30,6 +31,7 @@ Public Class UrvinnslurTests
         Registers()
         Residents()
         Globals.xglburvinnslur = listi
+        Globals.xglbsvnr = "1000"
         Dim rows As List(Of String) = Nothing
         Using f = Shown(New Urvinnslur()), d As New Dialogs("OK", Sub(frh)
                                                                   rows = GridRows(Member(Of DataGridView)(frh, "dataGridView"))
@@ -135,6 +137,9 @@ Public Class UrvinnslurTests
             Member(Of Button)(f, "BtnUtlistun").PerformClick()
             Assert.Equal("Ef velja á *Allt þarf að vera *Allt bæði í frá og til!", Member(Of Label)(f, "Msg").Text)
             Assert.Empty(opened)
+            Member(Of ComboBox)(f, "CboFarTil").SelectedIndex = 0
+            Member(Of Button)(f, "BtnUtlistun").PerformClick()
+            Assert.Equal({"UrvinnslurFRH"}, opened)
         End Using
     End Sub
 

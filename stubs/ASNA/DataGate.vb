@@ -333,8 +333,14 @@ Namespace ASNA.VisualRPG.Runtime
             If Current Is Nothing OrElse Current.RowState = DataRowState.Detached OrElse Not CanChange() Then Return False
             populateBuffer(format)
             Dim f As AdgTable = Buffer.Format(format)
+            If KeyTaken(f, Current) Then Return False
             CopyInto(f, Current)
             Return Save()
+        End Function
+
+        ''' <summary>True when the buffer's full key stands on a record other than self in a file whose keys are unique.</summary>
+        Protected Overridable Function KeyTaken(f As AdgTable, self As DataRow) As Boolean
+            Return False
         End Function
 
         ''' <summary>Copies the buffer's fields into a stored row, trailing blanks dropped.</summary>
@@ -634,17 +640,23 @@ Namespace ASNA.VisualRPG.Runtime
         End Function
 
         Protected Overrides Function AddRow(format As AdgTable) As Boolean
+            If KeyTaken(format, Nothing) Then Return False
             Dim t As DataTable = mStore.Table
             Dim r As DataRow = t.NewRow()
             CopyInto(format, r)
-            If mUniqueKey AndAlso mKeyFields.Length > 0 Then
-                For Each other As DataRow In Rows()
-                    If CompareKeys(other, r, mKeyFields.Length) = 0 Then Return False
-                Next
-            End If
             t.Rows.Add(r)
             mStore.Changed()
             Return True
+        End Function
+
+        Protected Overrides Function KeyTaken(f As AdgTable, self As DataRow) As Boolean
+            If Not mUniqueKey OrElse mKeyFields.Length = 0 Then Return False
+            Dim r As DataRow = mStore.Table.NewRow()
+            CopyInto(f, r)
+            For Each other As DataRow In Rows()
+                If other IsNot self AndAlso CompareKeys(other, r, mKeyFields.Length) = 0 Then Return True
+            Next
+            Return False
         End Function
 
         Protected Overrides Sub CopyInto(f As AdgTable, row As DataRow)
@@ -672,6 +684,7 @@ Namespace ASNA.VisualRPG.Runtime
                 Me.FilePath = filePath
                 mPhysicalName = Path.GetFileNameWithoutExtension(filePath).Split("."c)(0)
                 Table = New DataTable(format.TableName)
+                AddColumns(format)
                 Load()
             End Sub
 
@@ -683,12 +696,17 @@ Namespace ASNA.VisualRPG.Runtime
                         Stores(filePath) = s
                     End If
                 End SyncLock
-                For Each c As DataColumn In format.Columns
-                    If Not s.Table.Columns.Contains(c.ColumnName) Then s.Table.Columns.Add(c.ColumnName, c.DataType)
-                Next
+                s.AddColumns(format)
                 s.Refresh()
                 Return s
             End Function
+
+            ''' <summary>Gives the table the format's fields with their types, so a number read from the file is a number.</summary>
+            Private Sub AddColumns(format As DataTable)
+                For Each c As DataColumn In format.Columns
+                    If Not Table.Columns.Contains(c.ColumnName) Then Table.Columns.Add(c.ColumnName, c.DataType)
+                Next
+            End Sub
 
             ''' <summary>Reads the file again when it changed on disk since it was read or written.</summary>
             Public Sub Refresh()

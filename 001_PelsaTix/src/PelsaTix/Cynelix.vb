@@ -51,6 +51,7 @@ Partial Public Class Cynelix
         IC0000P.Close()
 
         AM0004P.Open(Globals.ValneroDB, AccessMode.Read, False, False, ServerCursors.Default)
+        Globals.xglbsvnafn = ""
         With DirectCast(AM0004P, AM0004P_f).KeyAM0004P1
             .ASSVNR = Globals.xglbsvnr
             .KeyPartCount = 1

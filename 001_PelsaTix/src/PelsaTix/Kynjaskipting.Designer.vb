@@ -155,7 +155,7 @@ Partial Class Kynjaskipting
         Me.label3.Name = "label3"
         Me.label3.Size = New System.Drawing.Size(138, 13)
         Me.label3.TabIndex = 40
-        Me.label3.Text = "3= Konur eru 18 ára og eldri"
+        Me.label3.Text = "2= Konur eru 18 ára og eldri"
         '
         'toolStripMnuBreyta
         '
@@ -251,7 +251,7 @@ Partial Class Kynjaskipting
         Me.label5.Name = "label5"
         Me.label5.Size = New System.Drawing.Size(147, 13)
         Me.label5.TabIndex = 41
-        Me.label5.Text = "2= Drengir eru yngri en 18 ára"
+        Me.label5.Text = "3= Drengir eru yngri en 18 ára"
         '
         'label4
         '

@@ -328,9 +328,9 @@ Partial Public Class Urvinnslur
             ' "*Allt" xglblisti is left unchanged.
             Globals.xglblisti = MemUnit.MergeLeft(HelperFunctions.DoBuiltInSubSt(CboListi.Text, 1, 4), Globals.xglblisti)
         End If
-        ' Choosing "*Allt" on only one side of the birth-year range is rejected first. So the
-        ' comparison of years in the last branch is reached only when both sides are "*Allt" or
-        ' both are years.
+        ' Choosing "*Allt" on only one side of the birth-year range is rejected first. The
+        ' comparison of years in the last branch is made only when both sides are years: with
+        ' both "*Allt" the globals still hold years chosen earlier.
         If (HelperFunctions.CompareStrings(cboFarFra.Text, "*Allt") = 0) AndAlso Not (HelperFunctions.CompareStrings(CboFarTil.Text, "*Allt") = 0) Then
             villa = MemUnit.MergeRight("ja", villa)
             cboFarFra.Focus()
@@ -343,7 +343,7 @@ Partial Public Class Urvinnslur
             Msg.Text = "Ef velja á *Allt þarf að vera *Allt bæði í frá og til!"
 
 
-        ElseIf Globals.xglbffra > Globals.xglbftil Then
+        ElseIf HelperFunctions.CompareStrings(cboFarFra.Text, "*Allt") <> 0 AndAlso Globals.xglbffra > Globals.xglbftil Then
             ' Equal years pass, because only a start year greater than the end year is an error.
             villa = MemUnit.MergeRight("ja", villa)
             cboFarFra.Focus()
@@ -560,7 +560,6 @@ Partial Public Class Urvinnslur
         IV0001P.MemberName = MemberName
         IV0000P.Open(Globals.ValneroDB, ASNA.DataGate.Common.AccessMode.RWCD, False, False, ASNA.DataGate.Common.ServerCursors.Unspecified)
         IV0001P.Open(Globals.ValneroDB, ASNA.DataGate.Common.AccessMode.RWCD, False, False, ASNA.DataGate.Common.ServerCursors.Unspecified)
-        AM0001P.Open(Globals.ValneroDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Unspecified)
         AM0106L.Open(Globals.ValneroDB, ASNA.DataGate.Common.AccessMode.Read, False, False, ASNA.DataGate.Common.ServerCursors.Unspecified)
         Dim gotur As DBFile = IG0006L
         If adgerd = "G" Then gotur = IG0010L
@@ -574,11 +573,8 @@ Partial Public Class Urvinnslur
         Me.Cursor = Cursors.WaitCursor
         teljari = 0
         Dim fjoldi As New SortedDictionary(Of String, Decimal)
-        ' The municipality is taken from the first resident, as in Kynjaskipting.
-        AM0001P.Seek("*FILE", CType(AM0001P, AM0001P_f).KeyAM0001P1, 5)
-        ekkitil = "0"c
-        AM0001P.ReadSeq("*FILE", True, False, aqm(99))
-        Dim svf As String = ATSVFE
+        ' The municipality the main window set: the register holds residents of others too.
+        Dim svf As String = Globals.xglbsvnr
         gotur.Seek("*FILE", Nothing, 5)
         ekkitil = "0"c
         gotur.ReadSeq("*FILE", True, False, aqm(99))
@@ -661,7 +657,6 @@ Partial Public Class Urvinnslur
         Next
         If opnadHer Then gotur.Close()
         AM0106L.Close()
-        AM0001P.Close()
         IV0000P.Close()
         IV0001P.Close()
         Me.Cursor = Cursors.Default
