@@ -206,6 +206,17 @@ Public Class AM0001P
 "</xs:schema>"
     Public RecordAM0001P1 As AM0001P1
 
+    ''' <summary>
+    ''' This schema as a logical file over AM0001P holds it: under that file's name, with that
+    ''' file's key schema in the format's msprop:key attribute.
+    ''' </summary>
+    Friend Shared Function SchemaOf(file As String, keySchema As String) As String
+        Dim s As String = xmlStr.Replace("AMFIL%2FAM0001P", "AMFIL%2F" & file)
+        Dim i As Integer = s.IndexOf("msprop:key=""", StringComparison.Ordinal) + "msprop:key=""".Length
+        Dim key As String = System.Security.SecurityElement.Escape(keySchema).Replace(vbCr, "&#xD;").Replace(vbLf, "&#xA;")
+        Return s.Substring(0, i) & key & s.Substring(s.IndexOf(""""c, i))
+    End Function
+
     Public Sub New()
         MyBase.New("AM0001P")
     End Sub

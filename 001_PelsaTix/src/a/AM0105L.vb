@@ -11,199 +11,7 @@ Namespace a
 Public Class AM0105L
     Inherits ASNA.DataGate.Client.AdgDataSet
 
-    Public Shared ReadOnly xmlStr As String = _
-"<?xml version=""1.0"" encoding=""utf-16""?>" & vbCrLf & _
-"<xs:schema id=""GenericDataLinkDataSet"" targetNamespace=""http://www.tempuri.org/AMFIL%2FAM0105L.xsd"" xmlns:mstns=""http://www.tempuri.org/AMFIL%2FAM0105L.xsd"" xmlns=""http://www.tempuri.org/AMFIL%2FAM0105L.xsd"" xmlns:xs=""http://www.w3.org/2001/XMLSchema"" xmlns:msdata=""urn:schemas-microsoft-com:xml-msdata"" xmlns:msprop=""urn:schemas-microsoft-com:xml-msprop"" attributeFormDefault=""qualified"" elementFormDefault=""qualified"">" & vbCrLf & _
-"  <xs:element name=""GenericDataLinkDataSet"" msdata:IsDataSet=""true"" msdata:UseCurrentLocale=""true"" msprop:cFormats=""1"">" & vbCrLf & _
-"    <xs:complexType>" & vbCrLf & _
-"      <xs:choice minOccurs=""0"" maxOccurs=""unbounded"">" & vbCrLf & _
-"        <xs:element name=""AM0001P1"" msprop:formatID=""9rxZ1g1JppaopbHtZomkWQOo9xg="" msprop:iFormat=""0"" msprop:key=""&lt;?xml version=&quot;1.0&quot; encoding=&quot;utf-16&quot;?&gt;&#xD;&#xA;&lt;xs:schema id=&quot;AM0001P1_key&quot; xmlns=&quot;&quot; xmlns:xs=&quot;http://www.w3.org/2001/XMLSchema&quot; xmlns:msdata=&quot;urn:schemas-microsoft-com:xml-msdata&quot; xmlns:msprop=&quot;urn:schemas-microsoft-com:xml-msprop&quot;&gt;&#xD;&#xA;  &lt;xs:element name=&quot;AM0001P1_key&quot; msdata:IsDataSet=&quot;true&quot; msdata:UseCurrentLocale=&quot;true&quot;&gt;&#xD;&#xA;    &lt;xs:complexType&gt;&#xD;&#xA;      &lt;xs:choice minOccurs=&quot;0&quot; maxOccurs=&quot;unbounded&quot;&gt;&#xD;&#xA;        &lt;xs:element name=&quot;AM0001P1_key&quot; msprop:formatID=&quot;9rxZ1g1JppaopbHtZomkWQOo9xg=&quot; msprop:iFormat=&quot;0&quot; msprop:format=&quot;AM0001P1&quot;&gt;&#xD;&#xA;          &lt;xs:complexType&gt;&#xD;&#xA;            &lt;xs:sequence&gt;&#xD;&#xA;              &lt;xs:element name=&quot;ATFART&quot; msprop:dgtype=&quot;Zoned&quot; msprop:direction=&quot;6&quot; msprop:fieldType=&quot;Zoned&quot; msprop:scale=&quot;0&quot; msprop:precision=&quot;4&quot; type=&quot;xs:decimal&quot; default=&quot;0&quot; /&gt;&#xD;&#xA;              &lt;xs:element name=&quot;ATRANA&quot; msprop:length=&quot;31&quot; msprop:fieldType=&quot;Char&quot; msprop:direction=&quot;6&quot; default=&quot;                               &quot;&gt;&#xD;&#xA;                &lt;xs:simpleType&gt;&#xD;&#xA;                  &lt;xs:restriction base=&quot;xs:string&quot;&gt;&#xD;&#xA;                    &lt;xs:maxLength value=&quot;31&quot; /&gt;&#xD;&#xA;                  &lt;/xs:restriction&gt;&#xD;&#xA;                &lt;/xs:simpleType&gt;&#xD;&#xA;              &lt;/xs:element&gt;&#xD;&#xA;            &lt;/xs:sequence&gt;&#xD;&#xA;          &lt;/xs:complexType&gt;&#xD;&#xA;        &lt;/xs:element&gt;&#xD;&#xA;      &lt;/xs:choice&gt;&#xD;&#xA;    &lt;/xs:complexType&gt;&#xD;&#xA;  &lt;/xs:element&gt;&#xD;&#xA;&lt;/xs:schema&gt;"" msprop:format=""AM0001P1"">" & vbCrLf & _
-"          <xs:complexType>" & vbCrLf & _
-"            <xs:sequence>" & vbCrLf & _
-"              <xs:element name=""ATEINK"" msprop:length=""1"" msprop:fieldType=""Char"" msprop:direction=""6"" default="" "">" & vbCrLf & _
-"                <xs:simpleType>" & vbCrLf & _
-"                  <xs:restriction base=""xs:string"">" & vbCrLf & _
-"                    <xs:maxLength value=""1"" />" & vbCrLf & _
-"                  </xs:restriction>" & vbCrLf & _
-"                </xs:simpleType>" & vbCrLf & _
-"              </xs:element>" & vbCrLf & _
-"              <xs:element name=""ATKENN"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""10"" type=""xs:decimal"" default=""0"" />" & vbCrLf & _
-"              <xs:element name=""ATNAFN"" msprop:length=""31"" msprop:fieldType=""Char"" msprop:direction=""6"" default=""                               "">" & vbCrLf & _
-"                <xs:simpleType>" & vbCrLf & _
-"                  <xs:restriction base=""xs:string"">" & vbCrLf & _
-"                    <xs:maxLength value=""31"" />" & vbCrLf & _
-"                  </xs:restriction>" & vbCrLf & _
-"                </xs:simpleType>" & vbCrLf & _
-"              </xs:element>" & vbCrLf & _
-"              <xs:element name=""ATRANA"" msprop:length=""31"" msprop:fieldType=""Char"" msprop:direction=""6"" default=""                               "">" & vbCrLf & _
-"                <xs:simpleType>" & vbCrLf & _
-"                  <xs:restriction base=""xs:string"">" & vbCrLf & _
-"                    <xs:maxLength value=""31"" />" & vbCrLf & _
-"                  </xs:restriction>" & vbCrLf & _
-"                </xs:simpleType>" & vbCrLf & _
-"              </xs:element>" & vbCrLf & _
-"              <xs:element name=""ATHEIM"" msprop:length=""21"" msprop:fieldType=""Char"" msprop:direction=""6"" default=""                     "">" & vbCrLf & _
-"                <xs:simpleType>" & vbCrLf & _
-"                  <xs:restriction base=""xs:string"">" & vbCrLf & _
-"                    <xs:maxLength value=""21"" />" & vbCrLf & _
-"                  </xs:restriction>" & vbCrLf & _
-"                </xs:simpleType>" & vbCrLf & _
-"              </xs:element>" & vbCrLf & _
-"              <xs:element name=""ATHEIT"" msprop:length=""21"" msprop:fieldType=""Char"" msprop:direction=""6"" default=""                     "">" & vbCrLf & _
-"                <xs:simpleType>" & vbCrLf & _
-"                  <xs:restriction base=""xs:string"">" & vbCrLf & _
-"                    <xs:maxLength value=""21"" />" & vbCrLf & _
-"                  </xs:restriction>" & vbCrLf & _
-"                </xs:simpleType>" & vbCrLf & _
-"              </xs:element>" & vbCrLf & _
-"              <xs:element name=""ATPONR"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""3"" type=""xs:decimal"" default=""0"" />" & vbCrLf & _
-"              <xs:element name=""ATFDAG"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""2"" type=""xs:decimal"" default=""0"" />" & vbCrLf & _
-"              <xs:element name=""ATFMAN"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""2"" type=""xs:decimal"" default=""0"" />" & vbCrLf & _
-"              <xs:element name=""ATFART"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""4"" type=""xs:decimal"" default=""0"" />" & vbCrLf & _
-"              <xs:element name=""ATKYN"" msprop:length=""1"" msprop:fieldType=""Char"" msprop:direction=""6"" default="" "">" & vbCrLf & _
-"                <xs:simpleType>" & vbCrLf & _
-"                  <xs:restriction base=""xs:string"">" & vbCrLf & _
-"                    <xs:maxLength value=""1"" />" & vbCrLf & _
-"                  </xs:restriction>" & vbCrLf & _
-"                </xs:simpleType>" & vbCrLf & _
-"              </xs:element>" & vbCrLf & _
-"              <xs:element name=""ATFJSK"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""10"" type=""xs:decimal"" default=""0"" />" & vbCrLf & _
-"              <xs:element name=""ATHJU"" msprop:length=""1"" msprop:fieldType=""Char"" msprop:direction=""6"" default="" "">" & vbCrLf & _
-"                <xs:simpleType>" & vbCrLf & _
-"                  <xs:restriction base=""xs:string"">" & vbCrLf & _
-"                    <xs:maxLength value=""1"" />" & vbCrLf & _
-"                  </xs:restriction>" & vbCrLf & _
-"                </xs:simpleType>" & vbCrLf & _
-"              </xs:element>" & vbCrLf & _
-"              <xs:element name=""ATMAKI"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""10"" type=""xs:decimal"" default=""0"" />" & vbCrLf & _
-"              <xs:element name=""ATUMBM"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""10"" type=""xs:decimal"" default=""0"" />" & vbCrLf & _
-"              <xs:element name=""ATSOKN"" msprop:length=""3"" msprop:fieldType=""Char"" msprop:direction=""6"" default=""   "">" & vbCrLf & _
-"                <xs:simpleType>" & vbCrLf & _
-"                  <xs:restriction base=""xs:string"">" & vbCrLf & _
-"                    <xs:maxLength value=""3"" />" & vbCrLf & _
-"                  </xs:restriction>" & vbCrLf & _
-"                </xs:simpleType>" & vbCrLf & _
-"              </xs:element>" & vbCrLf & _
-"              <xs:element name=""ATBANN"" msprop:length=""1"" msprop:fieldType=""Char"" msprop:direction=""6"" default="" "">" & vbCrLf & _
-"                <xs:simpleType>" & vbCrLf & _
-"                  <xs:restriction base=""xs:string"">" & vbCrLf & _
-"                    <xs:maxLength value=""1"" />" & vbCrLf & _
-"                  </xs:restriction>" & vbCrLf & _
-"                </xs:simpleType>" & vbCrLf & _
-"              </xs:element>" & vbCrLf & _
-"              <xs:element name=""ATKEVI"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""10"" type=""xs:decimal"" default=""0"" />" & vbCrLf & _
-"              <xs:element name=""ATBTIL"" msprop:length=""31"" msprop:fieldType=""Char"" msprop:direction=""6"" default=""                               "">" & vbCrLf & _
-"                <xs:simpleType>" & vbCrLf & _
-"                  <xs:restriction base=""xs:string"">" & vbCrLf & _
-"                    <xs:maxLength value=""31"" />" & vbCrLf & _
-"                  </xs:restriction>" & vbCrLf & _
-"                </xs:simpleType>" & vbCrLf & _
-"              </xs:element>" & vbCrLf & _
-"              <xs:element name=""ATAFDR"" msprop:length=""4"" msprop:fieldType=""Char"" msprop:direction=""6"" default=""    "">" & vbCrLf & _
-"                <xs:simpleType>" & vbCrLf & _
-"                  <xs:restriction base=""xs:string"">" & vbCrLf & _
-"                    <xs:maxLength value=""4"" />" & vbCrLf & _
-"                  </xs:restriction>" & vbCrLf & _
-"                </xs:simpleType>" & vbCrLf & _
-"              </xs:element>" & vbCrLf & _
-"              <xs:element name=""ATDAGS"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""6"" type=""xs:decimal"" default=""0"" />" & vbCrLf & _
-"              <xs:element name=""ATSVFE"" msprop:length=""4"" msprop:fieldType=""Char"" msprop:direction=""6"" default=""    "">" & vbCrLf & _
-"                <xs:simpleType>" & vbCrLf & _
-"                  <xs:restriction base=""xs:string"">" & vbCrLf & _
-"                    <xs:maxLength value=""4"" />" & vbCrLf & _
-"                  </xs:restriction>" & vbCrLf & _
-"                </xs:simpleType>" & vbCrLf & _
-"              </xs:element>" & vbCrLf & _
-"              <xs:element name=""ATREKF"" msprop:length=""1"" msprop:fieldType=""Char"" msprop:direction=""6"" default="" "">" & vbCrLf & _
-"                <xs:simpleType>" & vbCrLf & _
-"                  <xs:restriction base=""xs:string"">" & vbCrLf & _
-"                    <xs:maxLength value=""1"" />" & vbCrLf & _
-"                  </xs:restriction>" & vbCrLf & _
-"                </xs:simpleType>" & vbCrLf & _
-"              </xs:element>" & vbCrLf & _
-"              <xs:element name=""ATREK2"" msprop:length=""2"" msprop:fieldType=""Char"" msprop:direction=""6"" default=""  "">" & vbCrLf & _
-"                <xs:simpleType>" & vbCrLf & _
-"                  <xs:restriction base=""xs:string"">" & vbCrLf & _
-"                    <xs:maxLength value=""2"" />" & vbCrLf & _
-"                  </xs:restriction>" & vbCrLf & _
-"                </xs:simpleType>" & vbCrLf & _
-"              </xs:element>" & vbCrLf & _
-"              <xs:element name=""ATSEMI"" msprop:length=""16"" msprop:fieldType=""Char"" msprop:direction=""6"" default=""                "">" & vbCrLf & _
-"                <xs:simpleType>" & vbCrLf & _
-"                  <xs:restriction base=""xs:string"">" & vbCrLf & _
-"                    <xs:maxLength value=""16"" />" & vbCrLf & _
-"                  </xs:restriction>" & vbCrLf & _
-"                </xs:simpleType>" & vbCrLf & _
-"              </xs:element>" & vbCrLf & _
-"              <xs:element name=""ATPOHO"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""5"" type=""xs:decimal"" default=""0"" />" & vbCrLf & _
-"              <xs:element name=""ATPOPO"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""3"" type=""xs:decimal"" default=""0"" />" & vbCrLf & _
-"              <xs:element name=""ATSVF2"" msprop:length=""4"" msprop:fieldType=""Char"" msprop:direction=""6"" default=""    "">" & vbCrLf & _
-"                <xs:simpleType>" & vbCrLf & _
-"                  <xs:restriction base=""xs:string"">" & vbCrLf & _
-"                    <xs:maxLength value=""4"" />" & vbCrLf & _
-"                  </xs:restriction>" & vbCrLf & _
-"                </xs:simpleType>" & vbCrLf & _
-"              </xs:element>" & vbCrLf & _
-"              <xs:element name=""ATSVF3"" msprop:length=""4"" msprop:fieldType=""Char"" msprop:direction=""6"" default=""    "">" & vbCrLf & _
-"                <xs:simpleType>" & vbCrLf & _
-"                  <xs:restriction base=""xs:string"">" & vbCrLf & _
-"                    <xs:maxLength value=""4"" />" & vbCrLf & _
-"                  </xs:restriction>" & vbCrLf & _
-"                </xs:simpleType>" & vbCrLf & _
-"              </xs:element>" & vbCrLf & _
-"              <xs:element name=""ATAVGR"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""3"" type=""xs:decimal"" default=""0"" />" & vbCrLf & _
-"              <xs:element name=""ATISAT"" msprop:length=""5"" msprop:fieldType=""Char"" msprop:direction=""6"" default=""     "">" & vbCrLf & _
-"                <xs:simpleType>" & vbCrLf & _
-"                  <xs:restriction base=""xs:string"">" & vbCrLf & _
-"                    <xs:maxLength value=""5"" />" & vbCrLf & _
-"                  </xs:restriction>" & vbCrLf & _
-"                </xs:simpleType>" & vbCrLf & _
-"              </xs:element>" & vbCrLf & _
-"              <xs:element name=""ATVASK"" msprop:length=""10"" msprop:fieldType=""Char"" msprop:direction=""6"" default=""          "">" & vbCrLf & _
-"                <xs:simpleType>" & vbCrLf & _
-"                  <xs:restriction base=""xs:string"">" & vbCrLf & _
-"                    <xs:maxLength value=""10"" />" & vbCrLf & _
-"                  </xs:restriction>" & vbCrLf & _
-"                </xs:simpleType>" & vbCrLf & _
-"              </xs:element>" & vbCrLf & _
-"              <xs:element name=""ATDABR"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""6"" type=""xs:decimal"" default=""0"" />" & vbCrLf & _
-"              <xs:element name=""ATADSE"" msprop:length=""12"" msprop:fieldType=""Char"" msprop:direction=""6"" default=""            "">" & vbCrLf & _
-"                <xs:simpleType>" & vbCrLf & _
-"                  <xs:restriction base=""xs:string"">" & vbCrLf & _
-"                    <xs:maxLength value=""12"" />" & vbCrLf & _
-"                  </xs:restriction>" & vbCrLf & _
-"                </xs:simpleType>" & vbCrLf & _
-"              </xs:element>" & vbCrLf & _
-"              <xs:element name=""ATSILO"" msprop:length=""12"" msprop:fieldType=""Char"" msprop:direction=""6"" default=""            "">" & vbCrLf & _
-"                <xs:simpleType>" & vbCrLf & _
-"                  <xs:restriction base=""xs:string"">" & vbCrLf & _
-"                    <xs:maxLength value=""12"" />" & vbCrLf & _
-"                  </xs:restriction>" & vbCrLf & _
-"                </xs:simpleType>" & vbCrLf & _
-"              </xs:element>" & vbCrLf & _
-"              <xs:element name=""ATL112"" msprop:length=""12"" msprop:fieldType=""Char"" msprop:direction=""6"" default=""            "">" & vbCrLf & _
-"                <xs:simpleType>" & vbCrLf & _
-"                  <xs:restriction base=""xs:string"">" & vbCrLf & _
-"                    <xs:maxLength value=""12"" />" & vbCrLf & _
-"                  </xs:restriction>" & vbCrLf & _
-"                </xs:simpleType>" & vbCrLf & _
-"              </xs:element>" & vbCrLf & _
-"              <xs:element name=""ATNYSK"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""6"" type=""xs:decimal"" default=""0"" />" & vbCrLf & _
-"              <xs:element name=""ATNYRA"" msprop:length=""1"" msprop:fieldType=""Char"" msprop:direction=""6"" default="" "">" & vbCrLf & _
-"                <xs:simpleType>" & vbCrLf & _
-"                  <xs:restriction base=""xs:string"">" & vbCrLf & _
-"                    <xs:maxLength value=""1"" />" & vbCrLf & _
-"                  </xs:restriction>" & vbCrLf & _
-"                </xs:simpleType>" & vbCrLf & _
-"              </xs:element>" & vbCrLf & _
-"              <xs:element name=""ATKDAG"" msprop:dgtype=""Zoned"" msprop:direction=""6"" msprop:fieldType=""Zoned"" msprop:scale=""0"" msprop:precision=""6"" type=""xs:decimal"" default=""0"" />" & vbCrLf & _
-"            </xs:sequence>" & vbCrLf & _
-"          </xs:complexType>" & vbCrLf & _
-"        </xs:element>" & vbCrLf & _
-"      </xs:choice>" & vbCrLf & _
-"    </xs:complexType>" & vbCrLf & _
-"  </xs:element>" & vbCrLf & _
-"</xs:schema>"
+    Public Shared ReadOnly xmlStr As String = AM0001P.SchemaOf("AM0105L", AM0001P1.Key.Schema)
     Public RecordAM0001P1 As AM0001P1
 
     Public Sub New()
@@ -234,10 +42,8 @@ Public Class AM0105L
 
             Private Shared keyFormat As System.Data.DataTable
 
-            ' The same key schema as the msprop:key attribute in xmlStr.
-            Shared Sub New()
-                Dim ds As New DataSet("AM0001P1_key")
-                ds.ReadXmlSchema(New System.IO.StringReader( _
+            ' The key schema, which xmlStr carries in its msprop:key attribute.
+            Friend Const Schema As String = _
 "<?xml version=""1.0"" encoding=""utf-16""?>" & vbCrLf & _
 "<xs:schema id=""AM0001P1_key"" xmlns="""" xmlns:xs=""http://www.w3.org/2001/XMLSchema"" xmlns:msdata=""urn:schemas-microsoft-com:xml-msdata"" xmlns:msprop=""urn:schemas-microsoft-com:xml-msprop"">" & vbCrLf & _
 "  <xs:element name=""AM0001P1_key"" msdata:IsDataSet=""true"" msdata:UseCurrentLocale=""true"">" & vbCrLf & _
@@ -260,7 +66,11 @@ Public Class AM0105L
 "      </xs:choice>" & vbCrLf & _
 "    </xs:complexType>" & vbCrLf & _
 "  </xs:element>" & vbCrLf & _
-"</xs:schema>"))
+"</xs:schema>"
+
+            Shared Sub New()
+                Dim ds As New DataSet("AM0001P1_key")
+                ds.ReadXmlSchema(New System.IO.StringReader(Schema))
                 keyFormat = ds.Tables(0)
             End Sub
 
