@@ -483,7 +483,7 @@ Partial Public Class AllirIGotuskra
         ' Day and month have no leading zero. Day 5 of month 3 gives "5.3." followed by the year.
         ' The text is padded to 35 characters and trimmed again when written.
         wValurAfHeadLine = FixedString.AdjustRightLength((wklukkudagur.Day.ToString + "." + wklukkudagur.Month.ToString + "." + wklukkudagur.Year.ToString), 35)
-        Wklukka = FixedString.AdjustRightLength(wklukkudagur.Hour.ToString + ":" + wklukkudagur.Minute.ToString, 8)
+        Wklukka = FixedString.AdjustRightLength(wklukkudagur.Hour.ToString + ":" + wklukkudagur.Minute.ToString("00"), 8)
         Wtimi = FixedString.AdjustRightLength("Kl. " & Wklukka, 30)
         xlSheet.Cells(1, 1) = "Íbúasýn - Afstemming við þjóðskrá"
 
