@@ -76,8 +76,10 @@ End Sub 'Loka skrÃ¡m
 
 Private Sub tbxNumer_TextChanged_1(sender As Object, e As EventArgs) Handles tbxNumer.TextChanged
 	'Hreinsa gridiÃ°
+	Dim numer As Decimal
 	If _
 	    HelperFunctions.CompareStrings(tbxNumer.Text, " ") <> 0 AndAlso _
+	    Decimal.TryParse(tbxNumer.Text, numer) AndAlso _
 	   HelperFunctions.CompareStrings(HelperFunctions.DoBuiltInSubSt(tbxNumer.Text, 1, 1), FixedDecimal.ConvertToString(0D, 1, 0, False)) > 0 AndAlso _
 	   Not HelperFunctions.CompareStrings(HelperFunctions.DoBuiltInSubSt(tbxNumer.Text, 1, 1), FixedDecimal.ConvertToString(9D, 1, 0, False)) > 0 Then
 		' Reached only when the text is not a single blank and its first character sorts after "0"
