@@ -235,6 +235,8 @@ Partial Public Class Hreyfingar
         EofFlag = "0"c
         ip0001L.ReadSeq("*FILE", True, False, Indicators(66))
         Me.EofFlag = If(If(EofFlag = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
+      Else
+        Exit Do
       End If
 
     Loop
@@ -357,6 +359,8 @@ Partial Public Class Hreyfingar
         EofFlag = "0"c
         ip0002L.ReadSeq("*FILE", True, False, Indicators(66))
         Me.EofFlag = If(If(EofFlag = "0"c, Convert.ToBoolean(Thread.GetData(Thread.GetNamedDataSlot("%eof"))), True), "1"c, "0"c)
+      Else
+        Exit Do
       End If
     Loop
 
