@@ -150,8 +150,8 @@ Partial Public Class Hreyfingar
             ' rows after a gap in the relative record numbers are exported.
             If awv <> "0" OrElse ekkitil = "1" Then Exit Do
 
-            progressBar1.PerformStep()
-            progressBar1.Refresh()
+            progressBar2.PerformStep()
+            progressBar2.Refresh()
 
             xlApp.Cells(Aritun, 1) = mKtal2
             xlApp.Cells(Aritun, 2) = mNafn2
@@ -222,7 +222,7 @@ Partial Public Class Hreyfingar
         xlRange = xlSheet.Columns
         xlRange.AutoFit()
 
-        Me.progressBar1.Visible = False
+        Me.progressBar2.Visible = False
         'Vinnuborðmusastilling-
         Me.Cursor = Cursors.Default
 
