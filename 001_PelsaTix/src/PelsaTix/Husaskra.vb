@@ -195,9 +195,9 @@ Partial Public Class Husaskra
         progressBar1.Value = 1
         label6.Visible = True
         LblTeljari1.Visible = True
-        ' Fitted to 21 characters to match the AHHEIM key field. The text is not uppercased here,
-        ' unlike the Excel export.
-        xHeimili = FixedString.AdjustRightLength(txtHeima.Text.ToString.Trim, 21)
+        ' Fitted to 21 characters to match the AHHEIM key field. The text is uppercased here,
+        ' as in the Excel export.
+        xHeimili = FixedString.AdjustRightLength(txtHeima.Text.ToString.Trim.ToUpper, 21)
 
         ' The key holds the municipality number and the padded address. KeyPartCount 2 makes both
         ' parts take part in positioning.
@@ -298,10 +298,10 @@ Partial Public Class Husaskra
           CStr(wklukkudagur.Month) & "." &
           CStr(wklukkudagur.Year), 35)
 
-        ' Hour and minute are joined without padding; for example, 14 and 30 give "14:30", which
-        ' Wtimi then prefixes with "Kl. ".
+        ' Hour and minute are joined with the minute padded to two digits; for example, 14 and 5
+        ' give "14:05", which Wtimi then prefixes with "Kl. ".
         Wklukka =
-         FixedString.AdjustRightLength(CStr(wklukkudagur.Hour.ToString & ":" & CStr(wklukkudagur.Minute)), 8)
+         FixedString.AdjustRightLength(CStr(wklukkudagur.Hour.ToString & ":" & wklukkudagur.Minute.ToString("00")), 8)
 
         Wtimi = FixedString.AdjustRightLength(CStr("Kl. " & Wklukka), 30)
 
