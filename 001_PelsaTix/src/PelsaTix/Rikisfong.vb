@@ -546,15 +546,15 @@ Partial Public Class Rikisfong
             xlApp.Cells(count, 4) = Me.mponr
             xlApp.Cells(count, 5) = Me.mRikisfang
             xlApp.Cells(count, 6) = Me.mFart
-            ' count is the next free sheet row, kept to 4 digits.
-            count = FixedDecimal.Truncate(count + 1D, 4, 0, False)
+            ' count is the next free sheet row, kept to 7 digits.
+            count = FixedDecimal.Truncate(count + 1D, 7, 0, False)
             i = FixedDecimal.Truncate(i + 1D, 5, 0, False)
         Loop
 
         range = "A" & FixedDecimal.ConvertToString(6D, 1, 0, False)
         ' After the loop, count is one past the last data row, so these ranges include one empty
         ' row. With 3 rows, data fills rows 6 to 8 and the range is A6:A9.
-        rangeEnd = "A" & FixedDecimal.ConvertToString(count, 4, 0, False)
+        rangeEnd = "A" & FixedDecimal.ConvertToString(count, 7, 0, False)
         xlRange = xlSheet.Range(range, rangeEnd)
         With xlRange
             .HorizontalAlignment = Excel.XlHAlign.xlHAlignCenter
@@ -565,7 +565,7 @@ Partial Public Class Rikisfong
         End With
 
         range = "B" & FixedDecimal.ConvertToString(6D, 1, 0, False)
-        rangeEnd = "C" & FixedDecimal.ConvertToString(count, 4, 0, False)
+        rangeEnd = "C" & FixedDecimal.ConvertToString(count, 7, 0, False)
         ' Name and address columns are left-aligned; the rest are centred.
         xlRange = xlSheet.Range(range, rangeEnd)
         With xlRange
@@ -574,7 +574,7 @@ Partial Public Class Rikisfong
         End With
 
         range = "D" & FixedDecimal.ConvertToString(6D, 1, 0, False)
-        rangeEnd = "F" & FixedDecimal.ConvertToString(count, 4, 0, False)
+        rangeEnd = "F" & FixedDecimal.ConvertToString(count, 7, 0, False)
         xlRange = xlSheet.Range(range, rangeEnd)
         With xlRange
             .HorizontalAlignment = Excel.XlHAlign.xlHAlignCenter
