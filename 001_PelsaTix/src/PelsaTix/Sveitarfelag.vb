@@ -146,7 +146,7 @@ Partial Public Class Sveitarfelag
     Private Sub LoadData()
         ' Convert.ToInt32 turns True into 1, not -1 as CInt would, so this test passes only while
         ' the edit panel is visible.
-        If CompareStrings(Convert.ToString(Convert.ToInt32(groupbox1.Visible)), Convert.ToString("1"c)) = 0 Then
+        If CompareStrings(Convert.ToString(Convert.ToInt32(groupbox1.Visible)), Convert.ToString("1"c)) = 0 AndAlso dataGridSvfe.SelectedRows.Count > 0 Then
             ' Reads the hidden wRRN1 value of the selected row and fetches that row back from the
             ' memory file by relative record number. This works only because LoadGrid numbers rows
             ' 1, 2, 3… in the order it writes them.
@@ -257,7 +257,9 @@ Partial Public Class Sveitarfelag
 
     Private Sub dataGridSvfe_CellMouseClick(ByVal sender As Object, ByVal e As Windows.Forms.DataGridViewCellMouseEventArgs) Handles dataGridSvfe.CellMouseClick
 
-        wlina = FixedDecimal.Truncate(AVRConvert.ToDecimal(dataGridSvfe.CurrentRow.Index), 5, 0, False)
+        If dataGridSvfe.CurrentRow IsNot Nothing Then
+            wlina = FixedDecimal.Truncate(AVRConvert.ToDecimal(dataGridSvfe.CurrentRow.Index), 5, 0, False)
+        End If
         LoadData()
 
     End Sub
