@@ -243,7 +243,7 @@ Partial Public Class Uppfaerslusaga
         wklukkudagur = Date.Now
         wDagurTimiAr = Date.Now.Day.ToString & "." & Date.Now.Month.ToString & "." & Date.Now.Year.ToString()
         wDagurTimiAr = FixedString.AdjustRightLength(wDagurTimiAr, 35)
-        Wklukka = FixedString.AdjustRightLength(wklukkudagur.Hour.ToString & ":" & wklukkudagur.Minute.ToString, 8)
+        Wklukka = FixedString.AdjustRightLength(wklukkudagur.Hour.ToString & ":" & wklukkudagur.Minute.ToString("00"), 8)
         Wtimi = FixedString.AdjustRightLength("Kl. " & Wklukka, 30)
 
         xlSheet.Cells(1, 1) = "Íbúasýn - Uppfærslusaga"
@@ -751,9 +751,9 @@ End Class
                     .ITARTAL = 0
                     .ITDAGS = 0
                     .ITTIMI = 0
+                    .ITDAGSC = "          "
+                    .ITFJOLDI = 0
                 End If
-                .ITDAGSC = "          "
-                .ITFJOLDI = 0
             End With
         End Sub
     End Class
@@ -825,7 +825,7 @@ End Class
         Friend Sub ClearMemFileUppFmt1(ByVal indicatorsOnly As Boolean, ByVal formatIndicatorsOnly As Boolean)
             With parent
 
-                If formatIndicatorsOnly Then
+                If Not (indicatorsOnly) Then
                     '* Clear the field buffers to their initial values on the form.
                     .mDags = "          "
                     .mKlukka = "        "
