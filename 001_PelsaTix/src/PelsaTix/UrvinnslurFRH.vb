@@ -165,6 +165,19 @@ Public Class UrvinnslurFRH
     ''' </summary>
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
         RemoveHandler SystemEvents.UserPreferenceChanged, AddressOf SystemEvents_UserPreferenceChanged
+        CloseDbFile(IV0000P)
+        CloseDbFile(IV0001P)
+        CloseDbFile(IH0000P)
+        CloseDbFile(IS0000P)
+        CloseDbFile(IQ0000P)
+        CloseDbFile(IL0000P)
+        CloseDbFile(IK0000P)
+    End Sub
+
+    Private Sub CloseDbFile(ByVal f As DBFile)
+        If f IsNot Nothing AndAlso f.IsOpen Then
+            f.Close()
+        End If
     End Sub
 
     ''' <summary>
@@ -217,6 +230,7 @@ Public Class UrvinnslurFRH
         If CBool(Thread.GetData(Thread.GetNamedDataSlot("%error"))) Then
             MessageBox.Show(Me, "Gat ekki opnað iv0000p - Member " & Globals.xglbMember.Trim() & "  - tala við tölvudeild", "Ekki hægt að opna skrá", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
             Close()
+            Return
         End If
         IV0001P.MemberName = Globals.xglbMember.Trim()
         Thread.SetData(Thread.GetNamedDataSlot("%error"), False)
@@ -225,6 +239,7 @@ Public Class UrvinnslurFRH
         If CBool(Thread.GetData(Thread.GetNamedDataSlot("%error"))) Then
             MessageBox.Show(Me, "Gat ekki opnað iv0001p - Member " & Globals.xglbMember.Trim() & "  - tala við tölvudeild", "Ekki hægt að opna skrá", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
             Close()
+            Return
         End If
 
         ' The file is chosen by string comparison. "4" and anything that sorts at or below it,
