@@ -506,9 +506,9 @@ Partial Class Adsetur
         xlSheet.Name = "Adsetur"
         wDagur = 0
         wklukkudagur = System.DateTime.Now()
-        ' Date and time parts are not zero-padded; for example, hour 9 and minute 5 give "9:5".
+        ' Date parts and the hour are not zero-padded; for example, hour 9 and minute 5 give "9:05".
         wstof = FixedString.AdjustRightLength(wklukkudagur.Day.ToString & "." & wklukkudagur.Month.ToString & "." & wklukkudagur.Year.ToString, 35)
-        Wklukka = FixedString.AdjustRightLength(wklukkudagur.Hour.ToString & ":" & wklukkudagur.Minute.ToString, 8)
+        Wklukka = FixedString.AdjustRightLength(wklukkudagur.Hour.ToString & ":" & wklukkudagur.Minute.ToString("00"), 8)
         Wtimi = FixedString.AdjustRightLength("Kl. " & Wklukka, 30)
         xlSheet.Cells(1, 1) = "Íbúasýn - " & lblFyrirsogn.Text
         ' The title spans columns A to I, the nine exported columns.

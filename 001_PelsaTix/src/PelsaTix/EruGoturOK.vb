@@ -544,7 +544,7 @@ Partial Public Class EruGoturOK
         ' characters. The padding is trimmed off again when the text is written to the sheet.
         OrdMan = FixedString.AdjustRightLength(wklukkudagur.Day.ToString() & "." & wklukkudagur.Month.ToString() & "." & wklukkudagur.Year.ToString(), 35)
 
-        Wklukka = FixedString.AdjustRightLength(wklukkudagur.Hour.ToString() & ":" & wklukkudagur.Minute.ToString(), 8)
+        Wklukka = FixedString.AdjustRightLength(wklukkudagur.Hour.ToString() & ":" & wklukkudagur.Minute.ToString("00"), 8)
         ' Wklukka is 8 characters, so Wtimi is "Kl. " plus that field plus blanks up to 30
         ' characters. It is written trimmed.
         Wtimi = FixedString.AdjustRightLength("Kl. " & Wklukka, 30)

@@ -1091,10 +1091,10 @@ Partial Public Class Gotuskra
         wDagur = 0
         wklukkudagur = Date.Now()
 
-        ' Day, month, hour and minute are not zero-padded, so 9 hours 5 minutes gives "Kl. 9:5".
+        ' Day, month and hour are not zero-padded, so 9 hours 5 minutes gives "Kl. 9:05".
         xxexcel = FixedString.AdjustRightLength((wklukkudagur.Day.ToString & ".") & (wklukkudagur.Month.ToString & ".") & wklukkudagur.Year.ToString, 35)
 
-        Wklukka = FixedString.AdjustRightLength((wklukkudagur.Hour.ToString & ":") & wklukkudagur.Minute.ToString, 8)
+        Wklukka = FixedString.AdjustRightLength((wklukkudagur.Hour.ToString & ":") & wklukkudagur.Minute.ToString("00"), 8)
 
         Wtimi = FixedString.AdjustRightLength("Kl. " & Wklukka, 30)
 

@@ -365,8 +365,8 @@ Partial Public Class Horfnir
         ' cell.
         wLeitadDags = ASNA.VisualRPG.Runtime.FixedString.AdjustRightLength(wLeitadDags, 35)
 
-        ' Hour and minute are not zero-padded: 14 and 35 give "14:35".
-        Wklukka = (wklukkudagur.Hour.ToString + ":") + wklukkudagur.Minute.ToString
+        ' The hour is not zero-padded and the minute is: 9 and 5 give "9:05".
+        Wklukka = (wklukkudagur.Hour.ToString + ":") + wklukkudagur.Minute.ToString("00")
 
         Wklukka = Wklukka.PadRight(8, " "c)
         Wtimi = "Kl. " + Wklukka

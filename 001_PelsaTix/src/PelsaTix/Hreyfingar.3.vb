@@ -47,10 +47,10 @@ Partial Public Class Hreyfingar
         wDagur = 0
         wklukkudagur = Now
 
-        ' Day, month, hour and minute are not zero-padded. Padding to a fixed width is undone by
+        ' Day, month and hour are not zero-padded. Padding to a fixed width is undone by
         ' the Trim calls when the cells are written.
         i = ASNA.VisualRPG.Runtime.FixedString.AdjustRightLength(CStr(wklukkudagur.Day) & "." & CStr(wklukkudagur.Month) & "." & CStr(wklukkudagur.Year), 35)
-        Wklukka = ASNA.VisualRPG.Runtime.FixedString.AdjustRightLength(CStr(wklukkudagur.Hour) & ":" & CStr(wklukkudagur.Minute), 8)
+        Wklukka = ASNA.VisualRPG.Runtime.FixedString.AdjustRightLength(CStr(wklukkudagur.Hour) & ":" & wklukkudagur.Minute.ToString("00"), 8)
         Wtimi = ASNA.VisualRPG.Runtime.FixedString.AdjustRightLength("Kl. " & Wklukka, 30)
         xlSheet.Cells(1, 1) = "Íbúasýn - Hreyfingar m.v keyrsludag - " & lblFyrirsogn.Text & " " & "Frá: " & dateTimePickerFra.Text & " " & "Til: " & dateTimePickerTil.Text
 

@@ -52,9 +52,9 @@ Partial Public Class Hreyfingar
                                             + Wklukkudagur.Month.ToString() + "." _
                                             + Wklukkudagur.Year.ToString(), 35)
 
-        ' Minutes are not zero-padded either: 9:05 comes out as "9:5".
+        ' Minutes are zero-padded: 9:05 comes out as "9:05".
         Wklukka = FixedString.AdjustRightLength(Wklukkudagur.Hour.ToString() + ":" _
-                                                + Wklukkudagur.Minute.ToString(), 8)
+                                                + Wklukkudagur.Minute.ToString("00"), 8)
 
         Wtimi = FixedString.AdjustRightLength("Kl. " + Wklukka, 30)
 

@@ -871,9 +871,8 @@ Partial Public Class HreyfingarEinn
         Ktala = FixedString.AdjustRightLength(wklukkudagur.Day.ToString & "." & wklukkudagur.Month.ToString & "." & wklukkudagur.Year.ToString, 35)
 
         'Sækja tíma
-        Wklukka = FixedString.AdjustRightLength(wklukkudagur.Hour.ToString & ":" & wklukkudagur.Minute.ToString, 8)
-        ' Wklukka above also uses ToString for hour and minute, so hour 9 and minute 5 give "Kl.
-        ' 9:5".
+        Wklukka = FixedString.AdjustRightLength(wklukkudagur.Hour.ToString & ":" & wklukkudagur.Minute.ToString("00"), 8)
+        ' Wklukka above pads the minute to two digits, so hour 9 and minute 5 give "Kl. 9:05".
         Wtimi = FixedString.AdjustRightLength("Kl. " & Wklukka, 30)
 
         xlSheet.Cells(1, 1) = "Íbúasýn - Hreyfingar á ákveðinn aðila"

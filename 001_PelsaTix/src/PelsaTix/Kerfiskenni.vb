@@ -380,8 +380,8 @@ Public Class Kerfiskenni
         Dim wMan As String = wDagurinn & wklukkudagur.Month.ToString() & "."
         wSAMANAFN = FixedString.AdjustRightLength(wMan & wklukkudagur.Year.ToString(), 35)
 
-        ' Minutes are not padded: 9 hours and 5 minutes gives "9:5".
-        Me.Wklukka = FixedString.AdjustRightLength(wklukkudagur.Hour.ToString() & ":" & wklukkudagur.Minute.ToString(), 8)
+        ' Minutes are padded: 9 hours and 5 minutes gives "9:05".
+        Me.Wklukka = FixedString.AdjustRightLength(wklukkudagur.Hour.ToString() & ":" & wklukkudagur.Minute.ToString("00"), 8)
         Me.Wtimi = FixedString.AdjustRightLength("Kl. " & Wklukka, 30)
 
         ' *** Setja haus í skýrsluna

@@ -745,8 +745,8 @@ Namespace PelsaTix
         ' Built by hand rather than from the culture, and without zero padding: day 5 of month 3
         ' gives "5.3." followed by the year.
         wDags = FixedString.AdjustRightLength(wklukkudagur.Day.ToString() + "." + wklukkudagur.Month.ToString() + "." + wklukkudagur.Year.ToString(), 35)
-        ' Minutes are not padded either: 9 hours 5 minutes gives "9:5".
-        Wklukka = FixedString.AdjustRightLength(wklukkudagur.Hour.ToString() + ":" + wklukkudagur.Minute.ToString(), 8)
+        ' Minutes are padded: 9 hours 5 minutes gives "9:05".
+        Wklukka = FixedString.AdjustRightLength(wklukkudagur.Hour.ToString() + ":" + wklukkudagur.Minute.ToString("00"), 8)
         Wtimi = FixedString.AdjustRightLength("Kl. " + Wklukka, 30) ' Prentar tímann
         xlSheet.Cells(1, 1) = "Íbúasýn - Kynjaskipting í götum"
 

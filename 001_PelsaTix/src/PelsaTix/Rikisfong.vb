@@ -461,7 +461,7 @@ Partial Public Class Rikisfong
         ' year.
         Xtxt = FixedString.AdjustRightLength(wklukkudagur.Day.ToString & "." & wklukkudagur.Month.ToString & "." & wklukkudagur.Year.ToString, 35)
 
-        Wklukka = FixedString.AdjustRightLength(wklukkudagur.Hour.ToString & ":" & wklukkudagur.Minute.ToString, 8)
+        Wklukka = FixedString.AdjustRightLength(wklukkudagur.Hour.ToString & ":" & wklukkudagur.Minute.ToString("00"), 8)
         Wtimi = FixedString.AdjustRightLength("Kl. " & Wklukka, 30)
 
         ' Vista fyrirsögn

@@ -871,11 +871,11 @@ Public Class Samtolulisti
                      wklukkudagur.Day.ToString() & "." & _
                      wklukkudagur.Month.ToString() & "." & _
                      wklukkudagur.Year.ToString(), 35)
-        ' Hours and minutes are written without leading zeros, so 09:05 gives "9:5".
+        ' Hours are written without a leading zero, so 09:05 gives "9:05".
         Wklukka = _
              FixedString.AdjustRightLength( _
                      wklukkudagur.Hour.ToString() & ":" & _
-                     wklukkudagur.Minute.ToString(), 8)
+                     wklukkudagur.Minute.ToString("00"), 8)
 
         Wtimi = FixedString.AdjustRightLength( _
                     "Kl. " & _

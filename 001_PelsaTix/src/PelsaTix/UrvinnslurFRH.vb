@@ -626,8 +626,8 @@ Public Class UrvinnslurFRH
         Dim wFra As String = Nothing, wTil As String = Nothing
         Dim wDalkur, wExDalkur, wStgrDalkur As Decimal
         wDags = FixedString.AdjustRightLength(wklukkudagur.Day.ToString() & "." & wklukkudagur.Month.ToString() & "." & wklukkudagur.Year.ToString(), 35)
-        ' Hour and minute are not zero-padded: 9 hours and 5 minutes gives "9:5".
-        Wklukka = FixedString.AdjustRightLength(wklukkudagur.Hour.ToString() & ":" & wklukkudagur.Minute.ToString(), 8)
+        ' The hour is not zero-padded: 9 hours and 5 minutes gives "9:05".
+        Wklukka = FixedString.AdjustRightLength(wklukkudagur.Hour.ToString() & ":" & wklukkudagur.Minute.ToString("00"), 8)
         Wtimi = FixedString.AdjustRightLength("Kl. " & Wklukka, 30)
         xlSheet.Cells(1, 1) = Me.Text
         ' The title band always spans columns A to F, whatever the number of exported columns.

@@ -361,8 +361,8 @@ Partial Public Class UtangardsIbuar
       D0 = D0 + D9.ToString()
       Ktal11 = FixedString.AdjustRightLength(D0, 35)
 
-      ' Hour and minute are not zero-padded either, so 9 h 5 min is written as "9:5".
-      Wklukka = FixedString.AdjustRightLength(wklukkudagur.Hour.ToString + ":" + wklukkudagur.Minute.ToString, 8)
+      ' The hour is not zero-padded either, so 9 h 5 min is written as "9:05".
+      Wklukka = FixedString.AdjustRightLength(wklukkudagur.Hour.ToString + ":" + wklukkudagur.Minute.ToString("00"), 8)
       Wtimi = FixedString.AdjustRightLength("Kl. " + Wklukka, 30)
       xlSheet.Cells(1D, 1D) = "Íbúasýn - Utangarðs í sveitarfélaginu"
       xlRange = xlSheet.Range("A1", "E1")
