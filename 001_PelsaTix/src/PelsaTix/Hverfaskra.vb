@@ -113,9 +113,10 @@ Partial Public Class Hverfaskra : Inherits System.Windows.Forms.Form
   End Sub
 
   Private Sub tbxNumer_TextChanged_1(sender As Object, e As EventArgs) Handles tbxNumer.TextChanged
-    If HelperFunctions.CompareStrings(tbxNumer.Text, " ") <> 0 Then
-      ' Only input whose first character is 1 to 9 triggers a search. A leading 0, a blank or a
-      ' letter leaves the grid as it is.
+    Dim numer As Decimal
+    If HelperFunctions.CompareStrings(tbxNumer.Text, " ") <> 0 AndAlso Decimal.TryParse(tbxNumer.Text, numer) Then
+      ' Only a number whose first character is 1 to 9 triggers a search. A leading 0, a blank or
+      ' a letter leaves the grid as it is.
       If HelperFunctions.CompareStrings(HelperFunctions.DoBuiltInSubSt(tbxNumer.Text, 1, 1), FixedDecimal.ConvertToString(0D, 1, 0, False)) > 0 Then
         If HelperFunctions.CompareStrings(HelperFunctions.DoBuiltInSubSt(tbxNumer.Text, 1, 1), FixedDecimal.ConvertToString(9D, 1, 0, False)) <= 0 Then
           IHHVER = FixedDecimal.Truncate(AVRConvert.ToDecimal(tbxNumer.Text), 4, 0, False)

@@ -206,8 +206,11 @@ Partial Public Class Kjorskra
     Private Sub tbxNumer_TextChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbxNumer.TextChanged
 
         ' The search only runs when the first character is 1 to 9. Blank text, a leading zero and
-        ' a non-digit first character are ignored. For example, "12" seeks district 12.
+        ' a non-digit first character are ignored, as is text that is not a number. For example,
+        ' "12" seeks district 12.
+        Dim numer As Decimal
         If HelperFunctions.CompareStrings(tbxNumer.Text, " ") <> 0 AndAlso _
+            Decimal.TryParse(tbxNumer.Text, numer) AndAlso _
             HelperFunctions.CompareStrings(HelperFunctions.DoBuiltInSubSt(tbxNumer.Text, 1, 1), FixedDecimal.ConvertToString(0D, 1, 0, False)) > 0 AndAlso _
             Not HelperFunctions.CompareStrings(HelperFunctions.DoBuiltInSubSt(tbxNumer.Text, 1, 1), FixedDecimal.ConvertToString(9D, 1, 0, False)) > 0 Then
 

@@ -84,12 +84,14 @@ Partial Public Class Leikskolar
     End Sub
 
     ''' <summary>
-    ''' A blank, a leading zero or any non-digit first character leaves the grid where it is. Each
-    ''' keystroke that passes repositions again, so typing "12" repositions at 1 and then at 12.
+    ''' A blank, a leading zero, any non-digit first character or text that is not a number leaves
+    ''' the grid where it is. Each keystroke that passes repositions again, so typing "12"
+    ''' repositions at 1 and then at 12.
     ''' </summary>
     Private Sub tbxNumer_TextChanged_1(ByVal sender As Object, ByVal e As EventArgs) Handles tbxNumer.TextChanged
         ' Svið talna er frá 1 til 9
-        If HelperFunctions.CompareStrings(tbxNumer.Text, " ") <> 0 AndAlso HelperFunctions.CompareStrings(HelperFunctions.DoBuiltInSubSt(tbxNumer.Text, 1, 1), FixedDecimal.ConvertToString(0D, 1, 0, False)) > 0 AndAlso Not HelperFunctions.CompareStrings(HelperFunctions.DoBuiltInSubSt(tbxNumer.Text, 1, 1), FixedDecimal.ConvertToString(9D, 1, 0, False)) > 0 Then
+        Dim numer As Decimal
+        If HelperFunctions.CompareStrings(tbxNumer.Text, " ") <> 0 AndAlso Decimal.TryParse(tbxNumer.Text, numer) AndAlso HelperFunctions.CompareStrings(HelperFunctions.DoBuiltInSubSt(tbxNumer.Text, 1, 1), FixedDecimal.ConvertToString(0D, 1, 0, False)) > 0 AndAlso Not HelperFunctions.CompareStrings(HelperFunctions.DoBuiltInSubSt(tbxNumer.Text, 1, 1), FixedDecimal.ConvertToString(9D, 1, 0, False)) > 0 Then
             ILHVER = FixedDecimal.Truncate(AVRConvert.ToDecimal(tbxNumer.Text), 4, 0, False)
             Refresh_Grid()
         End If

@@ -278,9 +278,10 @@ Partial Public Class Skolaskra : Inherits System.Windows.Forms.Form
 #Region "Events"
 #Region "KEYFIELD change"
     Private Sub tbxNumer_TextChanged_1(sender As Object, e As EventArgs) Handles tbxNumer.TextChanged
-        If HelperFunctions.CompareStrings(tbxNumer.Text, " ") <> 0 Then
-            ' Skipped while the box holds only a blank. The value is cut to 4 whole digits, and
-            ' the box itself allows 3 characters.
+        Dim numer As Decimal
+        If HelperFunctions.CompareStrings(tbxNumer.Text, " ") <> 0 AndAlso Decimal.TryParse(tbxNumer.Text, numer) Then
+            ' Skipped while the box holds only a blank or text that is not a number. The value is cut
+            ' to 4 whole digits, and the box itself allows 3 characters.
             ISHVER = FixedDecimal.Truncate(AVRConvert.ToDecimal(tbxNumer.Text), 4, 0, False)
 
             Refresh_Grid()
