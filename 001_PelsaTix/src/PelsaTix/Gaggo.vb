@@ -132,7 +132,7 @@ End Sub
 
 Private Sub LoadData()
 	' Reload a row
-	If HelperFunctions.CompareStrings(System.Convert.ToString(System.Convert.ToInt32(groupbox1.Visible)), System.Convert.ToString("1"c)) = 0 Then
+	If HelperFunctions.CompareStrings(System.Convert.ToString(System.Convert.ToInt32(groupbox1.Visible)), System.Convert.ToString("1"c)) = 0 AndAlso dataGridView.SelectedRows.Count > 0 Then
 		' The hidden wRRN1 column holds the mRRN1 that LoadGrid gave the row. Chaining MemGaggo by
 		' it brings back that row's number and name.
 		cRRN1 = FixedDecimal.Truncate(AVRConvert.ToDecimal(dataGridView.SelectedRows.Item(0).Cells("wRRN1").Value.ToString), 5, 0, False)
@@ -216,7 +216,9 @@ Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.Event
 End Sub 'Uppeyðuhnappur
 
 Private Sub dataGridView_CellMouseClick(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs) Handles dataGridView.CellMouseClick
-	wlina = FixedDecimal.Truncate(AVRConvert.ToDecimal(dataGridView.CurrentRow.Index), 5, 0, False)
+	If dataGridView.CurrentRow IsNot Nothing Then
+		wlina = FixedDecimal.Truncate(AVRConvert.ToDecimal(dataGridView.CurrentRow.Index), 5, 0, False)
+	End If
     LoadData()
 End Sub 
 

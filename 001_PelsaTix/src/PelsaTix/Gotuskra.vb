@@ -266,7 +266,7 @@ Partial Public Class Gotuskra
         minustillengju = "    "
 
 
-        If groupbox1.Visible Then
+        If groupbox1.Visible AndAlso dataGridView.SelectedRows.Count > 0 Then
 
             ' Needs a selected row. Its hidden wRRN1 cell gives the memory-file row number, which
             ' ChainRRN reads back into the mG* fields.
@@ -659,7 +659,9 @@ Partial Public Class Gotuskra
     End Sub
     Private Sub dataGridView_CellMouseClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dataGridView.CellMouseClick
 
-        wlina = dataGridView.CurrentRow.Index
+        If dataGridView.CurrentRow IsNot Nothing Then
+            wlina = dataGridView.CurrentRow.Index
+        End If
         LoadData()
 
     End Sub

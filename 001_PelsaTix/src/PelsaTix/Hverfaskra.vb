@@ -166,7 +166,7 @@ Partial Public Class Hverfaskra : Inherits System.Windows.Forms.Form
   Private Sub LoadData()
     ' Runs only while the edit box is shown, so a plain grid click never overwrites the fields
     ' being edited.
-    If HelperFunctions.CompareStrings(Convert.ToString(Convert.ToInt32(groupbox1.Visible)), "1") = 0 Then
+    If HelperFunctions.CompareStrings(Convert.ToString(Convert.ToInt32(groupbox1.Visible)), "1") = 0 AndAlso dataGridView.SelectedRows.Count > 0 Then
       cRRN1 = FixedDecimal.Truncate(AVRConvert.ToDecimal(dataGridView.SelectedRows(0).Cells("wRRN1").Value.ToString()), 5, 0, False)
 
 
@@ -270,7 +270,9 @@ Partial Public Class Hverfaskra : Inherits System.Windows.Forms.Form
   End Sub
 
   Private Sub dataGridView_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dataGridView.CellMouseClick
-    wlina = FixedDecimal.Truncate(AVRConvert.ToDecimal(dataGridView.CurrentRow.Index), 5, 0, False)
+    If dataGridView.CurrentRow IsNot Nothing Then
+      wlina = FixedDecimal.Truncate(AVRConvert.ToDecimal(dataGridView.CurrentRow.Index), 5, 0, False)
+    End If
 
     LoadData()
   End Sub

@@ -276,7 +276,7 @@ Partial Public Class Kjorskra
 
         ' This only acts while the edit panel is shown. Menu handlers therefore set
         ' groupbox1.Visible to True before calling LoadData.
-        If HelperFunctions.CompareStrings(Convert.ToString(Convert.ToInt32(groupbox1.Visible)), Convert.ToString("1"c)) = 0 Then
+        If HelperFunctions.CompareStrings(Convert.ToString(Convert.ToInt32(groupbox1.Visible)), Convert.ToString("1"c)) = 0 AndAlso dataGridView.SelectedRows.Count > 0 Then
             ' This needs a selected grid row. The hidden wRRN1 cell holds the memory-file record
             ' number given in LoadGrid.
             cRRN1 = FixedDecimal.Truncate(AVRConvert.ToDecimal(dataGridView.SelectedRows(0).Cells("wRRN1").Value.ToString), 5, 0, False)
@@ -385,7 +385,9 @@ Partial Public Class Kjorskra
 
     Private Sub dataGridView_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dataGridView.CellMouseClick
 
-        wlina = FixedDecimal.Truncate(AVRConvert.ToDecimal(dataGridView.CurrentRow.Index), 5, 0, False)
+        If dataGridView.CurrentRow IsNot Nothing Then
+            wlina = FixedDecimal.Truncate(AVRConvert.ToDecimal(dataGridView.CurrentRow.Index), 5, 0, False)
+        End If
         LoadData()
 
     End Sub

@@ -143,7 +143,7 @@ Partial Public Class Leikskolar
     ''' row, and the chain refills mNumer and mLysing from that row's memory record.
     ''' </summary>
     Private Sub LoadData()
-        If HelperFunctions.CompareStrings(Convert.ToString(Convert.ToInt32(groupbox1.Visible)), Convert.ToString("1"c)) = 0 Then
+        If HelperFunctions.CompareStrings(Convert.ToString(Convert.ToInt32(groupbox1.Visible)), Convert.ToString("1"c)) = 0 AndAlso dataGridView.SelectedRows.Count > 0 Then
             cRRN1 = FixedDecimal.Truncate(AVRConvert.ToDecimal(dataGridView.SelectedRows(0).Cells("wRRN1").Value.ToString()), 5, 0, False)
             MemLeikFile.ChainRRN("*FILE", AVRConvert.ToInt32(cRRN1), False)
             txtwNumer.Text = FixedDecimal.ConvertToString(mNumer, 4, 0, False)
@@ -237,7 +237,9 @@ Partial Public Class Leikskolar
     End Sub
 
     Private Sub dataGridView_CellMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dataGridView.CellMouseClick
-        wlina = FixedDecimal.Truncate(AVRConvert.ToDecimal(dataGridView.CurrentRow.Index), 5, 0, False)
+        If dataGridView.CurrentRow IsNot Nothing Then
+            wlina = FixedDecimal.Truncate(AVRConvert.ToDecimal(dataGridView.CurrentRow.Index), 5, 0, False)
+        End If
         LoadData()
     End Sub
 

@@ -334,7 +334,7 @@ Partial Public Class Skolaskra : Inherits System.Windows.Forms.Form
     Private Sub LoadData()
         ' Tek bara völdu línuna og set svæðin í gluggum
 
-        If Convert.ToString(Convert.ToInt32(groupbox1.Visible)) = Convert.ToString("1"c) Then
+        If Convert.ToString(Convert.ToInt32(groupbox1.Visible)) = Convert.ToString("1"c) AndAlso dataGridView.SelectedRows.Count > 0 Then
 
             ' Takes the hidden wRRN1 value of the selected row, which is the 1-based position
             ' LoadGrid gave that record. At least one row must be selected.
@@ -476,7 +476,9 @@ Partial Public Class Skolaskra : Inherits System.Windows.Forms.Form
 
 
     Private Sub dataGridView_CellMouseClick(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs) Handles dataGridView.CellMouseClick
-        wlina = FixedDecimal.Truncate(AVRConvert.ToDecimal(dataGridView.CurrentRow.Index), 5, 0, False)  'True line Record
+        If dataGridView.CurrentRow IsNot Nothing Then
+            wlina = FixedDecimal.Truncate(AVRConvert.ToDecimal(dataGridView.CurrentRow.Index), 5, 0, False)  'True line Record
+        End If
         LoadData()                                 'Hleð inn víkjandi upplýsingum
     End Sub
 
