@@ -424,6 +424,16 @@ Partial Public Class Urvinnslur
 
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
         RemoveHandler SystemEvents.UserPreferenceChanged, AddressOf SystemEvents_UserPreferenceChanged
+        IL0000P.Close()
+        IS0000P.Close()
+        IK0000P.Close()
+        IG0002L.Close()
+        IG0003L.Close()
+        IG0004L.Close()
+        IG0005L.Close()
+        IG0010L.Close()
+        IH0000P.Close()
+        IQ0000P.Close()
     End Sub
 
     Private Sub fyllaCboAldur()
