@@ -575,14 +575,14 @@ Partial Class Adsetur
             xlApp.Cells((wi), 7) = mAdsetur
             xlApp.Cells((wi), 8) = mPonrAdseturs
             xlApp.Cells((wi), 9) = mPostAdseturs
-            ' wi holds four digits, so the sheet row number stays within 9999.
-            wi = FixedDecimal.Truncate(wi + 1, 4, 0, False)
+            ' wi holds seven digits, so the sheet row number stays within 9999999.
+            wi = FixedDecimal.Truncate(wi + 1, 7, 0, False)
             wj = FixedDecimal.Truncate(wj + 1, 5, 0, False)
         Loop
         ' After the loop wi is one past the last data row. For example, three rows fill rows 6 to
         ' 8, wi is 9, and the range is D6:D9. ConvertToString(6, 1, 0) yields "6".
         Dim wnr As String = "D" & FixedDecimal.ConvertToString(6, 1, 0, False)
-        Dim wnstod As String = "D" & FixedDecimal.ConvertToString(wi, 4, 0, False)
+        Dim wnstod As String = "D" & FixedDecimal.ConvertToString(wi, 7, 0, False)
         xlRange = xlSheet.Range(wnr, wnstod)
         With xlRange
             .HorizontalAlignment = Excel.XlHAlign.xlHAlignCenter  'Miðja
@@ -593,7 +593,7 @@ Partial Class Adsetur
         End With
         ' Same row extent for column H, the residence postal number.
         wnr = "H" & FixedDecimal.ConvertToString(6, 1, 0, False)
-        wnstod = "H" & FixedDecimal.ConvertToString(wi, 4, 0, False)
+        wnstod = "H" & FixedDecimal.ConvertToString(wi, 7, 0, False)
         xlRange = xlSheet.Range(wnr, wnstod)
         With xlRange
             .HorizontalAlignment = Excel.XlHAlign.xlHAlignCenter  'Miðja

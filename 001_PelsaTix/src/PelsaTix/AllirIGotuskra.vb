@@ -551,12 +551,12 @@ Partial Public Class AllirIGotuskra
             xlApp.Cells(gLine, 2) = mStadgr
             xlApp.Cells(gLine, 3) = mGata
             xlApp.Cells(gLine, 4) = mSkyring
-            ' gLine is held to four digits.
-            gLine = FixedDecimal.Truncate(gLine + 1D, 4, 0, False)
+            ' gLine is held to seven digits.
+            gLine = FixedDecimal.Truncate(gLine + 1D, 7, 0, False)
         Next
         '*
         wEndir = "A" + FixedDecimal.ConvertToString(6D, 1, 0, False)
-        wEndir2 = "B" + FixedDecimal.ConvertToString(gLine, 4, 0, False)
+        wEndir2 = "B" + FixedDecimal.ConvertToString(gLine, 7, 0, False)
         xlRange = xlSheet.Range(wEndir, wEndir2)
         With xlRange
             .HorizontalAlignment = Excel.XlHAlign.xlHAlignCenter
@@ -565,7 +565,7 @@ Partial Public Class AllirIGotuskra
             .NumberFormat = "0000"  '* "0000" keeps the leading zeros of the four-digit staðgreinir in column B.
         End With
         ' The kennitala column A is ten digits wide, so a leading zero is kept too.
-        xlSheet.Range(wEndir, "A" + FixedDecimal.ConvertToString(gLine, 4, 0, False)).NumberFormat = "0000000000"
+        xlSheet.Range(wEndir, "A" + FixedDecimal.ConvertToString(gLine, 7, 0, False)).NumberFormat = "0000000000"
         ' AutoFit runs after all values are in place, so column widths match the longest entry.
         xlRange = xlSheet.Columns
         xlRange.AutoFit()

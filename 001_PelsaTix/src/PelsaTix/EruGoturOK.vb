@@ -633,7 +633,7 @@ Partial Public Class EruGoturOK
             xlApp.Cells(LoopValue, 2) = mHus
             xlApp.Cells(LoopValue, 3) = mGata
 
-            LoopValue = FixedDecimal.Truncate(LoopValue + 1D, 4, 0, False)
+            LoopValue = FixedDecimal.Truncate(LoopValue + 1D, 7, 0, False)
             ix = FixedDecimal.Truncate(ix + 1D, 5, 0, False)
 
         Loop
@@ -641,7 +641,7 @@ Partial Public Class EruGoturOK
         ' LoopValue is already one past the last data row. With 3 hits the range is A6:B9, which
         ' includes one empty row.
         range = "A" & FixedDecimal.ConvertToString(6D, 1, 0, False)
-        range2 = "B" & FixedDecimal.ConvertToString(LoopValue, 4, 0, False)
+        range2 = "B" & FixedDecimal.ConvertToString(LoopValue, 7, 0, False)
 
         xlRange = xlSheet.Range(range, range2)
         With xlRange

@@ -177,9 +177,9 @@ Partial Public Class Hreyfingar
 
             xlApp.Cells(Aritun, 13) = mRfang2
 
-            ' Aritun is kept to 4 whole digits and Arow to 5, the same widths used when turning
+            ' Aritun is kept to 7 whole digits and Arow to 5, the same widths used when turning
             ' Aritun into a cell address below.
-            Aritun = FixedDecimal.Truncate(Aritun + 1, 4, 0, False)
+            Aritun = FixedDecimal.Truncate(Aritun + 1, 7, 0, False)
             Arow = FixedDecimal.Truncate(Arow + 1, 5, 0, False)
         Loop
 
@@ -187,7 +187,7 @@ Partial Public Class Hreyfingar
         ' After the loop Aritun is one past the last data row: with 3 records rows 6 to 8 are
         ' filled, Aritun is 9, and the range is A6:A9.
         cell1 = "A" + FixedDecimal.ConvertToString(6D, 1, 0, False)
-        cell2 = "A" + FixedDecimal.ConvertToString(Aritun, 4, 0, False)
+        cell2 = "A" + FixedDecimal.ConvertToString(Aritun, 7, 0, False)
         xlRange = xlSheet.Range(cell1, cell2)
         With xlRange
             .HorizontalAlignment = XlHAlign.xlHAlignCenter
@@ -197,7 +197,7 @@ Partial Public Class Hreyfingar
         End With
 
         cell1 = "D" + FixedDecimal.ConvertToString(6D, 1, 0, False)
-        cell2 = "D" + FixedDecimal.ConvertToString(Aritun, 4, 0, False)
+        cell2 = "D" + FixedDecimal.ConvertToString(Aritun, 7, 0, False)
         xlRange = xlSheet.Range(cell1, cell2)
         With xlRange
             .HorizontalAlignment = XlHAlign.xlHAlignCenter
@@ -207,7 +207,7 @@ Partial Public Class Hreyfingar
         End With
 
         cell1 = "E" + FixedDecimal.ConvertToString(6D, 1, 0, False)
-        cell2 = "M" + FixedDecimal.ConvertToString(Aritun, 4, 0, False)
+        cell2 = "M" + FixedDecimal.ConvertToString(Aritun, 7, 0, False)
         xlRange = xlSheet.Range(cell1, cell2)
         With xlRange
             .HorizontalAlignment = XlHAlign.xlHAlignCenter

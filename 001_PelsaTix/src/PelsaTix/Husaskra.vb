@@ -412,7 +412,7 @@ Partial Public Class Husaskra
                 xlApp.Cells(ssString, 4) = "Finnst ekki"
             End If
 
-            ssString = FixedDecimal.Truncate(ssString + 1D, 4, 0, False)
+            ssString = FixedDecimal.Truncate(ssString + 1D, 7, 0, False)
 
             ekkitil = "0"c
             AM0030L.ReadSeq("*FILE", True, False, nn(99))

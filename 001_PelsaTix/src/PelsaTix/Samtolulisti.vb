@@ -945,8 +945,8 @@ Public Class Samtolulisti
             ' Frjálst hvort maður vill hafa Mánaðarlínuna gráa
             '*
             If HelperFunctions.CompareStrings(mKenni, "           ") = 0 Then
-                wStoRasA = "A" & FixedDecimal.ConvertToString(wExcelIOnnurLina, 4, 0, False)
-                wStoRasL = "C" & FixedDecimal.ConvertToString(wExcelIOnnurLina, 4, 0, False)
+                wStoRasA = "A" & FixedDecimal.ConvertToString(wExcelIOnnurLina, 7, 0, False)
+                wStoRasL = "C" & FixedDecimal.ConvertToString(wExcelIOnnurLina, 7, 0, False)
                 xlRange = xlSheet.Range(wStoRasA, wStoRasL)
                 With xlRange
                     .HorizontalAlignment = Microsoft.Office.Interop.Excel.XlHAlign.xlHAlignCenter
@@ -959,7 +959,7 @@ Public Class Samtolulisti
             End If
             '
             '*
-            wExcelIOnnurLina = FixedDecimal.Truncate(wExcelIOnnurLina + 1D, 4, 0, False)
+            wExcelIOnnurLina = FixedDecimal.Truncate(wExcelIOnnurLina + 1D, 7, 0, False)
             wTeljari = FixedDecimal.Truncate(wTeljari + 1D, 5, 0, False)
         End While
 
@@ -967,7 +967,7 @@ Public Class Samtolulisti
         wStoRasA = "A" & FixedDecimal.ConvertToString(5D, 1, 0, False)
         ' wExcelIOnnurLina already points one past the last written row, so the range covers the
         ' headers, every data row and one empty row.
-        wStoRasL = "A" & FixedDecimal.ConvertToString(wExcelIOnnurLina, 4, 0, False)
+        wStoRasL = "A" & FixedDecimal.ConvertToString(wExcelIOnnurLina, 7, 0, False)
         xlRange = xlSheet.Range(wStoRasA, wStoRasL)
         With xlRange   ' Kennitölur og nöfn standi uppá rönd 
             .HorizontalAlignment = Microsoft.Office.Interop.Excel.XlHAlign.xlHAlignCenter

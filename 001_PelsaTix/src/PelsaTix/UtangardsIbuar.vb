@@ -438,11 +438,11 @@ Partial Public Class UtangardsIbuar
          xlApp.Cells(wEndir, 5D) = mUmbm
          ' After the loop wEndir is one past the last written row, so the ranges below reach one
          ' empty row further.
-         wEndir = FixedDecimal.Truncate(wEndir + 1D, 4, 0, False)
+         wEndir = FixedDecimal.Truncate(wEndir + 1D, 7, 0, False)
          lrn = FixedDecimal.Truncate(lrn + 1D, 5, 0, False)
       Loop
       D0 = "A" + FixedDecimal.ConvertToString(6D, 1, 0, False)
-      D2 = "A" + FixedDecimal.ConvertToString(wEndir, 4, 0, False)
+      D2 = "A" + FixedDecimal.ConvertToString(wEndir, 7, 0, False)
       xlRange = xlSheet.Range(D0, D2)
       With xlRange
          .HorizontalAlignment = Microsoft.Office.Interop.Excel.XlHAlign.xlHAlignCenter
@@ -452,7 +452,7 @@ Partial Public Class UtangardsIbuar
       End With
 
       D0 = "C" + FixedDecimal.ConvertToString(6D, 1, 0, False)
-      D2 = "E" + FixedDecimal.ConvertToString(wEndir, 4, 0, False)
+      D2 = "E" + FixedDecimal.ConvertToString(wEndir, 7, 0, False)
       xlRange = xlSheet.Range(D0, D2)
       With xlRange
          .HorizontalAlignment = Microsoft.Office.Interop.Excel.XlHAlign.xlHAlignCenter
