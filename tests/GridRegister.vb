@@ -16,6 +16,11 @@ Public Module GridRegister
         Assert.Equal({"1|Austur", "2|Mið", "10|Vestur"}, GridRows(grid))
         Member(Of TextBox)(f, "tbxNumer").Text = "2"
         Assert.Equal({"2|Mið", "10|Vestur"}, GridRows(grid))
+        Member(Of TextBox)(f, "tbxNumer").Text = "2a"
+        Assert.Equal({"2|Mið", "10|Vestur"}, GridRows(grid))
+        Member(Of TextBox)(f, "tbxNumer").Text = "99"
+        Assert.Empty(GridRows(grid))
+        Member(Of ToolStripMenuItem)(f, "toolStripMnuBreyta").PerformClick()
     End Sub
 
     Public Sub AddsAndRefusesAnExistingNumber(f As Form, file As String, num As String, name As String)

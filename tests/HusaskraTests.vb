@@ -19,10 +19,12 @@ Public Class HusaskraTests
     <Fact>
     Public Sub SearchesFromTheAddressWithinTheMunicipality()
         Using f = Open()
-            Member(Of TextBox)(f, "txtHeima").Text = "BÆJ"
-            Member(Of Button)(f, "btnLeita").PerformClick()
-            Assert.Equal({"BÆJARGATA 5|130000200010|112", "DALBRAUT 1|130000300010|999"},
-                         GridRows(Member(Of DataGridView)(f, "dataGridView")))
+            For Each typed In {"BÆJ", "bæj"}
+                Member(Of TextBox)(f, "txtHeima").Text = typed
+                Member(Of Button)(f, "btnLeita").PerformClick()
+                Assert.Equal({"BÆJARGATA 5|130000200010|112", "DALBRAUT 1|130000300010|999"},
+                             GridRows(Member(Of DataGridView)(f, "dataGridView")))
+            Next
         End Using
     End Sub
 

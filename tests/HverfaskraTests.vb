@@ -22,6 +22,11 @@ Public Class HverfaskraTests
             Assert.Equal({"1|Austur", "2|Mið", "10|Vestur"}, GridRows(grid))
             Member(Of TextBox)(f, "tbxNumer").Text = "2"
             Assert.Equal({"2|Mið", "10|Vestur"}, GridRows(grid))
+            Member(Of TextBox)(f, "tbxNumer").Text = "2a"
+            Assert.Equal({"2|Mið", "10|Vestur"}, GridRows(grid))
+            Member(Of TextBox)(f, "tbxNumer").Text = "99"
+            Assert.Empty(GridRows(grid))
+            Member(Of ToolStripMenuItem)(f, "toolStripMnuBreyta").PerformClick()
         End Using
     End Sub
 

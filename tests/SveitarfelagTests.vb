@@ -16,6 +16,9 @@ Public Class SveitarfelagTests
             Assert.Equal({"0000|Reykjavík|Reykjavík", "1000|Kópavogur|Kópavogi", "1400|Hafnarfjörður|Hafnarfirði"}, GridRows(Member(Of DataGridView)(f, "dataGridSvfe")))
             Member(Of TextBox)(f, "tbxSvfe").Text = "1000"
             Assert.Equal({"1000|Kópavogur|Kópavogi", "1400|Hafnarfjörður|Hafnarfirði"}, GridRows(Member(Of DataGridView)(f, "dataGridSvfe")))
+            Member(Of TextBox)(f, "tbxSvfe").Text = "9999"
+            Assert.Empty(GridRows(Member(Of DataGridView)(f, "dataGridSvfe")))
+            Member(Of ToolStripMenuItem)(f, "toolStripMnuBreyta").PerformClick()
         End Using
     End Sub
 
