@@ -42,24 +42,17 @@ Namespace Microsoft.Office.Interop.Excel
     Public Enum XlBorderWeight
         xlHairline = 1
         xlThin = 2
+        xlThick = 4
     End Enum
 
     Public Enum XlPattern
         xlPatternSolid = 1
-        ''' <summary>Not in the real XlPattern (Hreyfingar.3.vb uses it); the same as xlPatternSolid.</summary>
-        xlSolid = 1
     End Enum
 
     Public Enum Constants
         xlCenter = -4108
         xlLeft = -4131
         xlSolid = 1
-        ''' <summary>Not in the real Constants (see XlLineStyle); used by the program.</summary>
-        xlContinuous = 1
-        ''' <summary>Not in the real Constants (see XlBorderWeight); used by the program.</summary>
-        xlThin = 2
-        ''' <summary>Not in the real Constants (see XlBorderWeight); used by the program.</summary>
-        xlThick = 4
     End Enum
 
 #End Region

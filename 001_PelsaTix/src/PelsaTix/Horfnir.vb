@@ -387,7 +387,7 @@ Partial Public Class Horfnir
             .Font.Size = 9
             .Interior.ColorIndex = 15
             .Interior.Pattern = Excel.Constants.xlSolid
-            .Borders.LineStyle = Excel.Constants.xlContinuous
+            .Borders.LineStyle = Excel.XlLineStyle.xlContinuous
             .Borders.Weight = Excel.XlBorderWeight.xlThin
         End With
 
@@ -418,7 +418,7 @@ Partial Public Class Horfnir
             .Font.Size = 9
             .Interior.ColorIndex = 15
             .Interior.Pattern = Excel.Constants.xlSolid
-            .Borders.LineStyle = Excel.Constants.xlContinuous
+            .Borders.LineStyle = Excel.XlLineStyle.xlContinuous
             .Borders.Weight = Excel.XlBorderWeight.xlHairline
         End With
 

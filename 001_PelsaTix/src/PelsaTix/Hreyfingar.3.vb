@@ -65,8 +65,8 @@ Partial Public Class Hreyfingar
             .Font.Name = "Arial"
             .Font.Size = 9
             .Interior.ColorIndex = 15
-            .Interior.Pattern = Excel.XlPattern.xlSolid
-            .Borders.LineStyle = Excel.Constants.xlContinuous
+            .Interior.Pattern = Excel.XlPattern.xlPatternSolid
+            .Borders.LineStyle = Excel.XlLineStyle.xlContinuous
             .Borders.Weight = Excel.XlBorderWeight.xlThin
         End With
 
@@ -105,8 +105,8 @@ Partial Public Class Hreyfingar
             .Font.Name = "Arial"
             .Font.Size = 9
             .Interior.ColorIndex = 15
-            .Interior.Pattern = Excel.XlPattern.xlSolid
-            .Borders.LineStyle = Excel.Constants.xlContinuous
+            .Interior.Pattern = Excel.XlPattern.xlPatternSolid
+            .Borders.LineStyle = Excel.XlLineStyle.xlContinuous
             .Borders.Weight = Excel.XlBorderWeight.xlHairline
         End With
 

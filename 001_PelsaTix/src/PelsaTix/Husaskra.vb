@@ -321,7 +321,7 @@ Partial Public Class Husaskra
             .Interior.ColorIndex = 15
             .Interior.Pattern = Microsoft.Office.Interop.Excel.Constants.xlSolid
             .Borders.LineStyle = Microsoft.Office.Interop.Excel.Constants.xlSolid
-            .Borders.Weight = Microsoft.Office.Interop.Excel.Constants.xlThick
+            .Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlThick
         End With
 
         xlApp.Cells(2, 1) = "Gert: " & Timi22.Trim
@@ -349,7 +349,7 @@ Partial Public Class Husaskra
             .Interior.ColorIndex = 15
             .Interior.Pattern = Microsoft.Office.Interop.Excel.Constants.xlSolid
             .Borders.LineStyle = Microsoft.Office.Interop.Excel.Constants.xlSolid
-            .Borders.Weight = Microsoft.Office.Interop.Excel.Constants.xlThin
+            .Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlThin
         End With
         ' Data rows start at row 6: rows 1 to 3 hold the title and time stamp, row 4 is empty and
         ' row 5 holds the column headers.
