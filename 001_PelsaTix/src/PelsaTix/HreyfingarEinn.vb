@@ -428,7 +428,7 @@ Partial Public Class HreyfingarEinn
     ''' Gives every fixed-width field its declared length in spaces, e.g. 11 for mKtal. It also
     ''' creates the data structures, both database file objects and the memory file.
     ''' </summary>
-    Private Sub nk()
+    Private Sub AddVarsTo_HreyfingarEinn()
 
         stadgr = New stadgr_DS
         dagsDMY = New dagsDMY_DS
@@ -520,9 +520,9 @@ Partial Public Class HreyfingarEinn
             Indicators(i) = "0"c
         Next
 
-        ' nk must run first. It creates the cell styles whose colours are set below, and the file
-        ' and memory-file objects the form uses.
-        nk()
+        ' AddVarsTo_HreyfingarEinn must run first. It creates the cell styles whose colours are set
+        ' below, and the file and memory-file objects the form uses.
+        AddVarsTo_HreyfingarEinn()
 
         ' This call is required by the designer.
         InitializeComponent()

@@ -328,7 +328,7 @@ Partial Public Class Urvinnslur
 
     Public Sub New()
         ' Runs before InitializeComponent, so every control field is still Nothing at this point.
-        aro()
+        AddVarsTo_Urvinnslur()
         ' Þessi kall er áskilið af hönnuði
         InitializeComponent()
         Me.Font = SystemFonts.IconTitleFont

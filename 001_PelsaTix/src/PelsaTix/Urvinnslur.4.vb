@@ -851,9 +851,9 @@ Partial Public Class Urvinnslur
 #End Region
 
 #Region "Assignments"
-    Private Sub aro()
-        ' aro must run before athaldur18 or any DS-backed property is used, because those
-        ' dereference stadgr, dagsidag, athktal4 and athktal.
+    Private Sub AddVarsTo_Urvinnslur()
+        ' AddVarsTo_Urvinnslur must run before athaldur18 or any DS-backed property is used,
+        ' because those dereference stadgr, dagsidag, athktal4 and athktal.
         stadgr = New stadgr_DS
         dagsidag = New dagsidag_DS
         athktal4 = New athktal4_DS
