@@ -521,9 +521,9 @@ Partial Class Adsetur
             .Font.Name = "Arial"
             .Font.Size = 9
             .Interior.ColorIndex = 15
-            .Interior.Pattern = 1
-            .Borders.LineStyle = 1
-            .Borders.Weight = 2
+            .Interior.Pattern = Excel.XlPattern.xlPatternSolid
+            .Borders.LineStyle = Excel.XlLineStyle.xlContinuous
+            .Borders.Weight = Excel.XlBorderWeight.xlThin
         End With
 
         xlApp.Cells(2, 1) = "Gert: " & wstof.Trim
@@ -544,9 +544,9 @@ Partial Class Adsetur
             .Font.Name = "Arial"
             .Font.Size = 9
             .Interior.ColorIndex = 15
-            .Interior.Pattern = 1
-            .Borders.LineStyle = 1
-            .Borders.Weight = 1
+            .Interior.Pattern = Excel.XlPattern.xlPatternSolid
+            .Borders.LineStyle = Excel.XlLineStyle.xlContinuous
+            .Borders.Weight = Excel.XlBorderWeight.xlHairline
         End With
         Dim wi As Decimal
         Dim wj As Decimal

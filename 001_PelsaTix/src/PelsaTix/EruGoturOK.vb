@@ -561,9 +561,9 @@ Partial Public Class EruGoturOK
             .Font.Name = "Arial"
             .Font.Size = 9
             .Interior.ColorIndex = 15
-            .Interior.Pattern = 1
-            .Borders.LineStyle = 1
-            .Borders.Weight = 2
+            .Interior.Pattern = Microsoft.Office.Interop.Excel.XlPattern.xlPatternSolid
+            .Borders.LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
+            .Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlThin
         End With
         xlApp.Cells(2, 1) = "Gert: " & OrdMan.Trim()
         xlApp.Cells(3, 1) = Wtimi.Trim()
@@ -587,9 +587,9 @@ Partial Public Class EruGoturOK
             .Font.Name = "Arial"
             .Font.Size = 9
             .Interior.ColorIndex = 15
-            .Interior.Pattern = 1
-            .Borders.LineStyle = 1
-            .Borders.Weight = 1
+            .Interior.Pattern = Microsoft.Office.Interop.Excel.XlPattern.xlPatternSolid
+            .Borders.LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
+            .Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlHairline
         End With
 
         ' B5:B6 is left-aligned here, but the data range formatted after the loop centres B6

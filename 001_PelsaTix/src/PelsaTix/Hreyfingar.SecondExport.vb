@@ -74,9 +74,9 @@ Partial Public Class Hreyfingar
             .Font.Name = "Arial"
             .Font.Size = 9
             .Interior.ColorIndex = 15
-            .Interior.Pattern = 1
-            .Borders.LineStyle = 1
-            .Borders.Weight = 2
+            .Interior.Pattern = XlPattern.xlPatternSolid
+            .Borders.LineStyle = XlLineStyle.xlContinuous
+            .Borders.Weight = XlBorderWeight.xlThin
         End With
 
         xlApp.Cells(2, 1) = "Gert: " + Ex1.Trim()
@@ -113,10 +113,10 @@ Partial Public Class Hreyfingar
             .Font.Name = "Arial"
             .Font.Size = 9
             .Interior.ColorIndex = 15
-            .Interior.Pattern = 1
+            .Interior.Pattern = XlPattern.xlPatternSolid
 
-            .Borders.LineStyle = 1
-            .Borders.Weight = 1
+            .Borders.LineStyle = XlLineStyle.xlContinuous
+            .Borders.Weight = XlBorderWeight.xlHairline
         End With
 
         Dim cell1 As String = "B5"

@@ -888,9 +888,9 @@ Partial Public Class HreyfingarEinn
             .Font.Name = "Arial"
             .Font.Size = 9
             .Interior.ColorIndex = 15
-            .Interior.Pattern = 1
-            .Borders.LineStyle = 1
-            .Borders.Weight = 2
+            .Interior.Pattern = Microsoft.Office.Interop.Excel.XlPattern.xlPatternSolid
+            .Borders.LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
+            .Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlThin
         End With
 
         ' xlApp.Cells writes to the active sheet. That is xlSheet here, because the workbook was
@@ -929,9 +929,9 @@ Partial Public Class HreyfingarEinn
             .Font.Name = "Arial"
             .Font.Size = 9
             .Interior.ColorIndex = 15
-            .Interior.Pattern = 1
-            .Borders.LineStyle = 1
-            .Borders.Weight = 1
+            .Interior.Pattern = Microsoft.Office.Interop.Excel.XlPattern.xlPatternSolid
+            .Borders.LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
+            .Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlHairline
         End With
 
         'Vinstrijafna texta í frumum B5 og B6

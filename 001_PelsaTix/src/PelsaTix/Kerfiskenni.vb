@@ -397,9 +397,9 @@ Public Class Kerfiskenni
             .Font.Name = "Arial"
             .Font.Size = 9
             .Interior.ColorIndex = 15
-            .Interior.Pattern = 1
-            .Borders.LineStyle = 1
-            .Borders.Weight = 2
+            .Interior.Pattern = Excel.XlPattern.xlPatternSolid
+            .Borders.LineStyle = Excel.XlLineStyle.xlContinuous
+            .Borders.Weight = Excel.XlBorderWeight.xlThin
         End With
 
         ' xlApp.Cells addresses the active sheet, which is the new workbook's first sheet,
@@ -429,9 +429,9 @@ Public Class Kerfiskenni
             .Font.Name = "Arial"
             .Font.Size = 9
             .Interior.ColorIndex = 15
-            .Interior.Pattern = 1
-            .Borders.LineStyle = 1
-            .Borders.Weight = 1
+            .Interior.Pattern = Excel.XlPattern.xlPatternSolid
+            .Borders.LineStyle = Excel.XlLineStyle.xlContinuous
+            .Borders.Weight = Excel.XlBorderWeight.xlHairline
         End With
 
         ' Overrides the centered header alignment for B5 and for the first data row only.

@@ -762,7 +762,7 @@ Namespace PelsaTix
             .Interior.ColorIndex = 15
             .Interior.Pattern = Excel.Constants.xlSolid
             .Borders.LineStyle = Excel.XlLineStyle.xlContinuous
-            .Borders.Weight = 2
+            .Borders.Weight = Excel.XlBorderWeight.xlThin
         End With
         ' Límir inn upplýsingar undir Haus
         xlApp.Cells(2, 1) = "Gert: " + wDags.Trim()
@@ -805,7 +805,7 @@ Namespace PelsaTix
             .Interior.ColorIndex = 15
             .Interior.Pattern = Excel.Constants.xlSolid
             .Borders.LineStyle = Excel.XlLineStyle.xlContinuous
-            .Borders.Weight = 1
+            .Borders.Weight = Excel.XlBorderWeight.xlHairline
         End With
 
         ' Data starts on row 7, below the header rows. After the loop, minustadgr is the row for

@@ -892,9 +892,9 @@ Public Class Samtolulisti
             .Font.Name = "Arial"
             .Font.Size = 9D
             .Interior.ColorIndex = 15D
-            .Interior.Pattern = 1D
-            .Borders.LineStyle = 1D
-            .Borders.Weight = 2D
+            .Interior.Pattern = Microsoft.Office.Interop.Excel.XlPattern.xlPatternSolid
+            .Borders.LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
+            .Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlThin
         End With
         '
         xlApp.Cells(2D, 1D) = "Gert: " & Wtim.Trim()
@@ -912,9 +912,9 @@ Public Class Samtolulisti
             .Font.Name = "Arial"
             .Font.Size = 9D
             .Interior.ColorIndex = 15D
-            .Interior.Pattern = 1D
-            .Borders.LineStyle = 1D
-            .Borders.Weight = 1D
+            .Interior.Pattern = Microsoft.Office.Interop.Excel.XlPattern.xlPatternSolid
+            .Borders.LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
+            .Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlHairline
         End With
 
         ' Rows 1 to 3 hold title, date and time, row 4 stays empty and row 5 holds the headers, so
@@ -952,9 +952,9 @@ Public Class Samtolulisti
                     .HorizontalAlignment = Microsoft.Office.Interop.Excel.XlHAlign.xlHAlignCenter
                     .Font.Bold = 1D
                     .Interior.ColorIndex = 15D
-                    .Interior.Pattern = 1D
-                    .Borders.LineStyle = 1D
-                    .Borders.Weight = 2D
+                    .Interior.Pattern = Microsoft.Office.Interop.Excel.XlPattern.xlPatternSolid
+                    .Borders.LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
+                    .Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlThin
                 End With
             End If
             '

@@ -257,9 +257,9 @@ Partial Public Class Uppfaerslusaga
             .Font.Name = "Arial"
             .Font.Size = 9
             .Interior.ColorIndex = 15
-            .Interior.Pattern = 1 'xlSolid
-            .Borders.LineStyle = 1
-            .Borders.Weight = 2
+            .Interior.Pattern = Microsoft.Office.Interop.Excel.XlPattern.xlPatternSolid
+            .Borders.LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
+            .Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlThin
         End With
         xlApp.Cells(2, 1) = "Gert: " & wDagurTimiAr.Trim()
         xlApp.Cells(3, 1) = Wtimi.Trim()
@@ -281,9 +281,9 @@ Partial Public Class Uppfaerslusaga
             .Font.Name = "Arial"
             .Font.Size = 9
             .Interior.ColorIndex = 15
-            .Interior.Pattern = 1 'xlSolid
-            .Borders.LineStyle = 1
-            .Borders.Weight = 1
+            .Interior.Pattern = Microsoft.Office.Interop.Excel.XlPattern.xlPatternSolid
+            .Borders.LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
+            .Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlHairline
         End With
 
         '------   Nú þarf að fara að sækja dagana og færa þá úr memory file og yfir í Excel

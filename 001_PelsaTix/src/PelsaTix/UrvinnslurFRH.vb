@@ -640,9 +640,9 @@ Public Class UrvinnslurFRH
             .Font.Name = "Arial"
             .Font.Size = 9
             .Interior.ColorIndex = 15
-            .Interior.Pattern = 1
-            .Borders.LineStyle = 1
-            .Borders.Weight = 2
+            .Interior.Pattern = excel.XlPattern.xlPatternSolid
+            .Borders.LineStyle = excel.XlLineStyle.xlContinuous
+            .Borders.Weight = excel.XlBorderWeight.xlThin
         End With
         xlApp.Cells(2, 1) = "Gert: " & wDags.Trim()
         xlApp.Cells(3, 1) = Wtimi.Trim()
@@ -702,9 +702,9 @@ Public Class UrvinnslurFRH
             .Font.Name = "Arial"
             .Font.Size = 9
             .Interior.ColorIndex = 15
-            .Interior.Pattern = 1
-            .Borders.LineStyle = 1
-            .Borders.Weight = 1
+            .Interior.Pattern = excel.XlPattern.xlPatternSolid
+            .Borders.LineStyle = excel.XlLineStyle.xlContinuous
+            .Borders.Weight = excel.XlBorderWeight.xlHairline
         End With
 
         wLina = 7D

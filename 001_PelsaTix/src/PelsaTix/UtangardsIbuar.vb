@@ -376,9 +376,9 @@ Partial Public Class UtangardsIbuar
          .Font.Name = "Arial"
          .Font.Size = 9D
          .Interior.ColorIndex = 15D
-         .Interior.Pattern = 1D
-         .Borders.LineStyle = 1D '1 xlContinuous
-         .Borders.Weight = 2D '2 xlThin
+         .Interior.Pattern = Microsoft.Office.Interop.Excel.XlPattern.xlPatternSolid
+         .Borders.LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
+         .Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlThin
       End With
 
       ' Cells on the application object address the active sheet, which is the only sheet just
@@ -406,9 +406,9 @@ Partial Public Class UtangardsIbuar
          .Font.Name = "Arial"
          .Font.Size = 9D
          .Interior.ColorIndex = 15D
-         .Interior.Pattern = 1D
-         .Borders.LineStyle = 1D '1 xlContinuous
-         .Borders.Weight = 1D
+         .Interior.Pattern = Microsoft.Office.Interop.Excel.XlPattern.xlPatternSolid
+         .Borders.LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
+         .Borders.Weight = Microsoft.Office.Interop.Excel.XlBorderWeight.xlHairline
       End With
       D0 = "B5"
       D2 = "B6"
