@@ -161,29 +161,11 @@ Public Class UrvinnslurFRH
 
     ''' <summary>
     ''' SystemEvents is static and holds a reference to this handler. Removing the handler on close
-    ''' lets the form be collected.
+    ''' lets the form be collected. The seven DB files opened in InitFiles and Fylla are closed here,
+    ''' however the form is closed.
     ''' </summary>
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
         RemoveHandler SystemEvents.UserPreferenceChanged, AddressOf SystemEvents_UserPreferenceChanged
-        CloseDbFile(IV0000P)
-        CloseDbFile(IV0001P)
-        CloseDbFile(IH0000P)
-        CloseDbFile(IS0000P)
-        CloseDbFile(IQ0000P)
-        CloseDbFile(IL0000P)
-        CloseDbFile(IK0000P)
-    End Sub
-
-    Private Sub CloseDbFile(ByVal f As DBFile)
-        If f IsNot Nothing AndAlso f.IsOpen Then
-            f.Close()
-        End If
-    End Sub
-
-    ''' <summary>
-    ''' Closes the seven DB files opened in InitFiles and Fylla, then the form.
-    ''' </summary>
-    Private Sub btnExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click
         IV0000P.Close()
         IV0001P.Close()
         IH0000P.Close()
@@ -191,6 +173,9 @@ Public Class UrvinnslurFRH
         IQ0000P.Close()
         IL0000P.Close()
         IK0000P.Close()
+    End Sub
+
+    Private Sub btnExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click
         Close()
     End Sub
 
