@@ -117,6 +117,10 @@ Public Class Globals
                 If xgblTilBaka.ToString() = "OK" Then
 
                     Globals.ValneroDB.Open(Globals.ErrorIndicator)
+                    If Globals.ErrorIndicator = "1"c Then
+                        MessageBox.Show("Ekki tókst að tengjast grunninum !", "Laga þarf gagnagrunnstengingu ! ", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        Return
+                    End If
                     Globals.Upphafsmynd.Hide()
                     Dim Ibua = New Cynelix()
                     Ibua.ShowDialog()
@@ -147,6 +151,10 @@ Public Class Globals
                     If xgblTilBaka.ToString() = "OK" Then
 
                         Globals.ValneroDB.Open(Globals.ErrorIndicator)
+                        If Globals.ErrorIndicator = "1"c Then
+                            MessageBox.Show("Ekki tókst að tengjast grunninum !", "Laga þarf gagnagrunnstengingu ! ", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                            Return
+                        End If
                         Globals.Upphafsmynd.Hide()
                         Dim Ibua = New Cynelix()
                         Ibua.ShowDialog()
