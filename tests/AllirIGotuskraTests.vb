@@ -53,6 +53,8 @@ Public Class AllirIGotuskraTests
             grid.SelectAll()
             Member(Of Button)(f, "btnClip").PerformClick()
             Assert.Contains("1203805519", Clipboard.GetText())
+            grid.ClearSelection()
+            Member(Of Button)(f, "btnClip").PerformClick()
         End Using
     End Sub
 

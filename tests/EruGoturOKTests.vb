@@ -23,6 +23,8 @@ Public Class EruGoturOKTests
             grid.SelectAll()
             Member(Of Button)(f, "btnClip").PerformClick()
             Assert.Contains("Nesvegur 7", Clipboard.GetText())
+            grid.ClearSelection()
+            Member(Of Button)(f, "btnClip").PerformClick()
         End Using
     End Sub
 

@@ -27,6 +27,8 @@ Public Class HorfnirTests
             grid.SelectAll()
             Member(Of Button)(f, "btnClip").PerformClick()
             Assert.Contains("Jón Jónsson", Clipboard.GetText())
+            grid.ClearSelection()
+            Member(Of Button)(f, "btnClip").PerformClick()
         End Using
     End Sub
 

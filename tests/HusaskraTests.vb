@@ -25,6 +25,8 @@ Public Class HusaskraTests
                 Assert.Equal({"BÆJARGATA 5|130000200010|112", "DALBRAUT 1|130000300010|999"},
                              GridRows(Member(Of DataGridView)(f, "dataGridView")))
             Next
+            Member(Of DataGridView)(f, "dataGridView").ClearSelection()
+            Member(Of Button)(f, "btnClip").PerformClick()
         End Using
     End Sub
 

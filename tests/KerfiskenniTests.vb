@@ -24,6 +24,8 @@ Public Class KerfiskenniTests
             grid.SelectAll()
             Member(Of Button)(f, "btnClip").PerformClick()
             Assert.Contains("Ole Hansen", Clipboard.GetText())
+            grid.ClearSelection()
+            Member(Of Button)(f, "btnClip").PerformClick()
         End Using
     End Sub
 

@@ -43,6 +43,8 @@ Public Class RikisfongTests
             Member(Of DataGridView)(f, "dataGridView").SelectAll()
             Member(Of Button)(f, "btnClip").PerformClick()
             Assert.Contains("Ede Xu", Clipboard.GetText())
+            Member(Of DataGridView)(f, "dataGridView").ClearSelection()
+            Member(Of Button)(f, "btnClip").PerformClick()
         End Using
     End Sub
 

@@ -47,6 +47,8 @@ Public Class UppfaerslusagaTests
             Member(Of Button)(f, "btnClip").PerformClick()
             Assert.Contains("04.02.2025", Clipboard.GetText())
             Assert.DoesNotContain("03.02.2025", Clipboard.GetText())
+            grid.ClearSelection()
+            Member(Of Button)(f, "btnClip").PerformClick()
         End Using
     End Sub
 

@@ -23,6 +23,8 @@ Public Class UtangardsIbuarTests
             grid.SelectAll()
             Member(Of Button)(f, "btnClip").PerformClick()
             Assert.Contains("Ole Hansen", Clipboard.GetText())
+            grid.ClearSelection()
+            Member(Of Button)(f, "btnClip").PerformClick()
         End Using
     End Sub
 

@@ -595,7 +595,7 @@ Partial Public Class AllirIGotuskra
     Private Sub btnClip_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClip.Click
         ' This copies the current selection. Because of FullRowSelect, a selection always covers
         ' whole rows.
-        System.Windows.Forms.Clipboard.SetDataObject(dataGridView.GetClipboardContent())
+        If dataGridView.SelectedCells.Count > 0 Then System.Windows.Forms.Clipboard.SetDataObject(dataGridView.GetClipboardContent())
     End Sub
 
 #Region "Idle timer functions"

@@ -677,7 +677,7 @@ Partial Public Class EruGoturOK
     Private Sub btnClip_Click(sender As Object, e As EventArgs) Handles btnClip.Click
         ' Only the selected cells are copied. They are whole rows because the grid uses
         ' FullRowSelect.
-        Clipboard.SetDataObject(dataGridView.GetClipboardContent())
+        If dataGridView.SelectedCells.Count > 0 Then Clipboard.SetDataObject(dataGridView.GetClipboardContent())
     End Sub
 
 

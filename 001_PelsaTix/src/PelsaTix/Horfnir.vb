@@ -522,7 +522,7 @@ Partial Public Class Horfnir
     Private Sub btnClip_Click(sender As Object, e As EventArgs) Handles btnClip.Click
 
         ' Copy to clipboard     
-        Clipboard.SetDataObject(dataGridView.GetClipboardContent())
+        If dataGridView.SelectedCells.Count > 0 Then Clipboard.SetDataObject(dataGridView.GetClipboardContent())
         '
     End Sub
     ''' <summary>

@@ -493,7 +493,7 @@ Partial Public Class Husaskra
     Private Sub btnClip_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClip.Click
         ' Copies the selected rows in the grid's clipboard format. The button is shown only after
         ' a search that found rows.
-        Clipboard.SetDataObject(dataGridView.GetClipboardContent())
+        If dataGridView.SelectedCells.Count > 0 Then Clipboard.SetDataObject(dataGridView.GetClipboardContent())
         Msg.Text = "Búið er að afrita valin gögn í klippiborðið"
     End Sub
 

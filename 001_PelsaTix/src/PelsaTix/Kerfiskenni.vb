@@ -518,7 +518,7 @@ Public Class Kerfiskenni
     Private Sub btnClip_Click(sender As Object, e As EventArgs) Handles btnClip.Click
         ' Copies only the selected cells. The grid's tooltip tells users to select everything with
         ' Ctrl+A first.
-        Clipboard.SetDataObject(Me.dataGridView.GetClipboardContent())
+        If Me.dataGridView.SelectedCells.Count > 0 Then Clipboard.SetDataObject(Me.dataGridView.GetClipboardContent())
     End Sub
 
     Private Sub UpDateTimer()

@@ -605,9 +605,9 @@ Partial Public Class Rikisfong
     End Sub
 
     Private Sub btnClip_Click(sender As Object, e As EventArgs) Handles btnClip.Click
-        ' With FullRowSelect this copies the selected rows. With nothing selected,
-        ' GetClipboardContent returns Nothing and SetDataObject throws ArgumentNullException.
-        Clipboard.SetDataObject(dataGridView.GetClipboardContent())
+        ' With FullRowSelect this copies the selected rows. With nothing selected nothing is
+        ' copied.
+        If dataGridView.SelectedCells.Count > 0 Then Clipboard.SetDataObject(dataGridView.GetClipboardContent())
     End Sub
 
     Private Sub Msg_Click(sender As Object, e As EventArgs) Handles Msg.Click

@@ -357,7 +357,7 @@ Partial Public Class Uppfaerslusaga
     btnClip.Click
         ' Only the selected cells are copied. With FullRowSelect a selection is made of whole
         ' rows.
-        Clipboard.SetDataObject(dataGridView.GetClipboardContent)
+        If dataGridView.SelectedCells.Count > 0 Then Clipboard.SetDataObject(dataGridView.GetClipboardContent)
         Msg.Text = "Búið er að afrita valin gögn í klippiborðið"
     End Sub
     '******************************************************************************

@@ -482,8 +482,8 @@ Partial Public Class UtangardsIbuar
 
    Private Sub btnClip_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClip.Click
       ' Copies only the selected cells; Ctrl+A in the grid selects all, as the tooltip says. With
-      ' nothing selected GetClipboardContent returns Nothing, which SetDataObject does not accept.
-      Clipboard.SetDataObject(dataGridView.GetClipboardContent())
+      ' nothing selected nothing is copied.
+      If dataGridView.SelectedCells.Count > 0 Then Clipboard.SetDataObject(dataGridView.GetClipboardContent())
    End Sub
 
    ''' <summary>
