@@ -91,6 +91,11 @@ Public Class GotuskraTests
     <Fact>
     Public Sub ChangesTheSelectedEntryOfAStreet()
         Using f = Open()
+            ' District 9, which the district register lacks, is left unchosen.
+            Menu(f, 3, "toolStripMnuBreyta")
+            Member(Of Button)(f, "btnChange").PerformClick()
+            Assert.Equal("HVERFI verður að vera útfyllt!", Member(Of Label)(f, "Msg").Text)
+
             Menu(f, 2, "toolStripMnuBreyta")
             Assert.Equal("002", Member(Of TextBox)(f, "txtFraNum1").Text)
             Member(Of TextBox)(f, "txtStutt").Text = "Bakki"

@@ -291,7 +291,8 @@ Partial Public Class Gotuskra
             ' after it. Removing the probe and selecting that index then picks the real item. For
             ' example, "2" is inserted at index 1, before "2 Hluti götu", is removed, and index 1
             ' then selects "2 Hluti götu". If no item starts with the code, the next item in sort
-            ' order is selected instead.
+            ' order is selected instead; a code past the last item leaves the register boxes
+            ' unchosen.
             x = cbogFlokkur.Items.Add(mGFLOK.ToString.Trim)
             cbogFlokkur.Items.RemoveAt(x)
             cbogFlokkur.SelectedIndex = x
@@ -314,7 +315,7 @@ Partial Public Class Gotuskra
 
             x = cbogHverfi.Items.Add(minustillengju)
             cbogHverfi.Items.RemoveAt(x)
-            cbogHverfi.SelectedIndex = x
+            cbogHverfi.SelectedIndex = If(x < cbogHverfi.Items.Count, x, -1)
 
             txtStadgr.Text = mGSTGR
 
@@ -330,7 +331,7 @@ Partial Public Class Gotuskra
 
             x = cbogLeikskoli.Items.Add(minustillengju)
             cbogLeikskoli.Items.RemoveAt(x)
-            cbogLeikskoli.SelectedIndex = x
+            cbogLeikskoli.SelectedIndex = If(x < cbogLeikskoli.Items.Count, x, -1)
 
             minustillengju = MemUnit.MergeRight(MemUnit.DecimalToMemUnits(mGSKOL, 4, 0), minustillengju)
 
@@ -344,7 +345,7 @@ Partial Public Class Gotuskra
 
             x = cbogSkolahverfi.Items.Add(minustillengju)
             cbogSkolahverfi.Items.RemoveAt(x)
-            cbogSkolahverfi.SelectedIndex = x
+            cbogSkolahverfi.SelectedIndex = If(x < cbogSkolahverfi.Items.Count, x, -1)
 
             minustillengju = MemUnit.MergeRight(MemUnit.DecimalToMemUnits(mGGAGG, 4, 0), minustillengju)
 
@@ -358,7 +359,7 @@ Partial Public Class Gotuskra
 
             x = cbogGaggoHverfi.Items.Add(minustillengju)
             cbogGaggoHverfi.Items.RemoveAt(x)
-            cbogGaggoHverfi.SelectedIndex = x
+            cbogGaggoHverfi.SelectedIndex = If(x < cbogGaggoHverfi.Items.Count, x, -1)
 
             minustillengju = MemUnit.MergeRight(MemUnit.DecimalToMemUnits(mGKJOR, 4, 0), minustillengju)
 
@@ -372,7 +373,7 @@ Partial Public Class Gotuskra
 
             x = cbogKjordeild.Items.Add(minustillengju)
             cbogKjordeild.Items.RemoveAt(x)
-            cbogKjordeild.SelectedIndex = x
+            cbogKjordeild.SelectedIndex = If(x < cbogKjordeild.Items.Count, x, -1)
 
         End If
     End Sub
